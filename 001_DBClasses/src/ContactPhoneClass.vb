@@ -1,0 +1,39 @@
+Imports ModMain
+
+''' <summary>
+''' Phone contact. Only Description has an accent-stripped search copy; Phone is searched as stored.
+''' </summary>
+<Serializable()> _
+Public Class ContactPhoneClass
+    Inherits StandardClassProceduresClass
+    Public Property Phone() As String
+        Get
+            Return _Phone
+        End Get
+        Set(ByVal value As String)
+            _Phone = value
+        End Set
+    End Property
+    Public Property Description() As String
+        Get
+            Return _Description
+        End Get
+        Set(ByVal value As String)
+            _Description = value
+        End Set
+    End Property
+    Public ReadOnly Property DescriptionForSearch() As String
+        Get
+            Return RemoveAccentedCharacters(_Description)
+        End Get
+    End Property
+    Private _Phone As String = ""
+    Private _Description As String = ""
+    ''' <summary>
+    ''' Takes the next WorkUID from the shared counter.
+    ''' </summary>
+    Public Sub New()
+        WorkUIDCount += 1
+        WorkUID = WorkUIDCount
+    End Sub
+End Class

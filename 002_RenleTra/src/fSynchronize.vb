@@ -1,0 +1,3 @@
+Public Class fSynchronize
+
+End Class

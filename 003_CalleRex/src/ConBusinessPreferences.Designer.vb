@@ -1,0 +1,253 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class conBusinessPreferences
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(conBusinessPreferences))
+        Me.Panel51 = New System.Windows.Forms.Panel
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel
+        Me.bCancel = New System.Windows.Forms.Button
+        Me.bOK = New System.Windows.Forms.Button
+        Me.Panel50 = New System.Windows.Forms.Panel
+        Me.Label71 = New System.Windows.Forms.Label
+        Me.FlowLayoutPanel6 = New System.Windows.Forms.FlowLayoutPanel
+        Me.PictureBox5 = New System.Windows.Forms.PictureBox
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.rImperial = New System.Windows.Forms.RadioButton
+        Me.rMetric = New System.Windows.Forms.RadioButton
+        Me.Panel51.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.Panel50.SuspendLayout()
+        Me.FlowLayoutPanel6.SuspendLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel51
+        '
+        Me.Panel51.BackgroundImage = My.Resources.Resources.Main_Grey
+        Me.Panel51.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel51.Controls.Add(Me.TableLayoutPanel3)
+        Me.Panel51.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel51.Location = New System.Drawing.Point(0, 501)
+        Me.Panel51.Name = "Panel51"
+        Me.Panel51.Size = New System.Drawing.Size(765, 70)
+        Me.Panel51.TabIndex = 57
+        '
+        'TableLayoutPanel3
+        '
+        Me.TableLayoutPanel3.BackColor = System.Drawing.Color.Transparent
+        Me.TableLayoutPanel3.ColumnCount = 4
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle)
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle)
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.Controls.Add(Me.bCancel, 2, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.bOK, 1, 0)
+        Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        Me.TableLayoutPanel3.RowCount = 1
+        Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel3.Size = New System.Drawing.Size(765, 70)
+        Me.TableLayoutPanel3.TabIndex = 31
+        '
+        'bCancel
+        '
+        Me.bCancel.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bCancel.BackColor = System.Drawing.SystemColors.Control
+        Me.bCancel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.bCancel.Image = CType(resources.GetObject("bCancel.Image"), System.Drawing.Image)
+        Me.bCancel.Location = New System.Drawing.Point(392, 5)
+        Me.bCancel.Margin = New System.Windows.Forms.Padding(10, 0, 3, 0)
+        Me.bCancel.Name = "bCancel"
+        Me.bCancel.Size = New System.Drawing.Size(60, 60)
+        Me.bCancel.TabIndex = 1
+        Me.bCancel.UseVisualStyleBackColor = True
+        '
+        'bOK
+        '
+        Me.bOK.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bOK.BackColor = System.Drawing.SystemColors.Control
+        Me.bOK.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bOK.Image = CType(resources.GetObject("bOK.Image"), System.Drawing.Image)
+        Me.bOK.Location = New System.Drawing.Point(312, 5)
+        Me.bOK.Margin = New System.Windows.Forms.Padding(3, 0, 10, 0)
+        Me.bOK.Name = "bOK"
+        Me.bOK.Size = New System.Drawing.Size(60, 60)
+        Me.bOK.TabIndex = 0
+        Me.bOK.UseVisualStyleBackColor = True
+        '
+        'Panel50
+        '
+        Me.Panel50.BackgroundImage = My.Resources.Resources.Gradient_Blue
+        Me.Panel50.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel50.Controls.Add(Me.Label71)
+        Me.Panel50.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel50.Location = New System.Drawing.Point(0, 0)
+        Me.Panel50.Name = "Panel50"
+        Me.Panel50.Size = New System.Drawing.Size(765, 25)
+        Me.Panel50.TabIndex = 64
+        '
+        'Label71
+        '
+        Me.Label71.BackColor = System.Drawing.Color.Transparent
+        Me.Label71.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label71.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label71.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label71.ForeColor = System.Drawing.Color.Black
+        Me.Label71.Location = New System.Drawing.Point(0, 0)
+        Me.Label71.Name = "Label71"
+        Me.Label71.Size = New System.Drawing.Size(765, 25)
+        Me.Label71.TabIndex = 0
+        Me.Label71.Text = "Preferences Editor"
+        Me.Label71.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'FlowLayoutPanel6
+        '
+        Me.FlowLayoutPanel6.AutoSize = True
+        Me.FlowLayoutPanel6.BackgroundImage = My.Resources.Resources.Gradient
+        Me.FlowLayoutPanel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.FlowLayoutPanel6.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.FlowLayoutPanel6.Controls.Add(Me.PictureBox5)
+        Me.FlowLayoutPanel6.Dock = System.Windows.Forms.DockStyle.Left
+        Me.FlowLayoutPanel6.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.FlowLayoutPanel6.Location = New System.Drawing.Point(0, 25)
+        Me.FlowLayoutPanel6.Name = "FlowLayoutPanel6"
+        Me.FlowLayoutPanel6.Size = New System.Drawing.Size(56, 476)
+        Me.FlowLayoutPanel6.TabIndex = 65
+        '
+        'PictureBox5
+        '
+        Me.PictureBox5.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox5.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
+        Me.PictureBox5.Location = New System.Drawing.Point(1, 1)
+        Me.PictureBox5.Margin = New System.Windows.Forms.Padding(1)
+        Me.PictureBox5.Name = "PictureBox5"
+        Me.PictureBox5.Size = New System.Drawing.Size(50, 50)
+        Me.PictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox5.TabIndex = 0
+        Me.PictureBox5.TabStop = False
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 3
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle)
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(56, 25)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 3
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 37.5!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle)
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 62.5!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(709, 476)
+        Me.TableLayoutPanel1.TabIndex = 66
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.GroupBox1)
+        Me.Panel1.Location = New System.Drawing.Point(263, 146)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(182, 88)
+        Me.Panel1.TabIndex = 49
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.rImperial)
+        Me.GroupBox1.Controls.Add(Me.rMetric)
+        Me.GroupBox1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(179, 74)
+        Me.GroupBox1.TabIndex = 50
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Units"
+        '
+        'rImperial
+        '
+        Me.rImperial.AutoSize = True
+        Me.rImperial.Location = New System.Drawing.Point(6, 45)
+        Me.rImperial.Name = "rImperial"
+        Me.rImperial.Size = New System.Drawing.Size(121, 17)
+        Me.rImperial.TabIndex = 50
+        Me.rImperial.TabStop = True
+        Me.rImperial.Text = "Imperial (Inches, lbs)"
+        Me.rImperial.UseVisualStyleBackColor = True
+        '
+        'rMetric
+        '
+        Me.rMetric.AutoSize = True
+        Me.rMetric.Location = New System.Drawing.Point(6, 20)
+        Me.rMetric.Name = "rMetric"
+        Me.rMetric.Size = New System.Drawing.Size(96, 17)
+        Me.rMetric.TabIndex = 49
+        Me.rMetric.TabStop = True
+        Me.rMetric.Text = "Metric (cm, Kg)"
+        Me.rMetric.UseVisualStyleBackColor = True
+        '
+        'conBusinessPreferences
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.FlowLayoutPanel6)
+        Me.Controls.Add(Me.Panel50)
+        Me.Controls.Add(Me.Panel51)
+        Me.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Name = "conBusinessPreferences"
+        Me.Size = New System.Drawing.Size(765, 571)
+        Me.Panel51.ResumeLayout(False)
+        Me.TableLayoutPanel3.ResumeLayout(False)
+        Me.Panel50.ResumeLayout(False)
+        Me.FlowLayoutPanel6.ResumeLayout(False)
+        Me.FlowLayoutPanel6.PerformLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Panel51 As System.Windows.Forms.Panel
+    Friend WithEvents Panel50 As System.Windows.Forms.Panel
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents FlowLayoutPanel6 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents rImperial As System.Windows.Forms.RadioButton
+    Friend WithEvents rMetric As System.Windows.Forms.RadioButton
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents bCancel As System.Windows.Forms.Button
+    Friend WithEvents bOK As System.Windows.Forms.Button
+
+End Class

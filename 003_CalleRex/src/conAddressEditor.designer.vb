@@ -1,0 +1,383 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class conAddressEditor
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(conAddressEditor))
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.comboLocations = New CalleRex.DataCombo()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.tCountry = New System.Windows.Forms.TextBox()
+        Me.tState = New System.Windows.Forms.TextBox()
+        Me.tPostalCode = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.tCity = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.tStreet = New System.Windows.Forms.TextBox()
+        Me.tName = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.FlowLayoutPanel6 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.PictureBox5 = New System.Windows.Forms.PictureBox()
+        Me.Panel51 = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.bCancel = New System.Windows.Forms.Button()
+        Me.bOK = New System.Windows.Forms.Button()
+        Me.Panel50 = New System.Windows.Forms.Panel()
+        Me.Label71 = New System.Windows.Forms.Label()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Panel1.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.FlowLayoutPanel6.SuspendLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel51.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.Panel50.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.comboLocations)
+        Me.Panel1.Controls.Add(Me.Label7)
+        Me.Panel1.Controls.Add(Me.tCountry)
+        Me.Panel1.Controls.Add(Me.tState)
+        Me.Panel1.Controls.Add(Me.tPostalCode)
+        Me.Panel1.Controls.Add(Me.Label6)
+        Me.Panel1.Controls.Add(Me.Label5)
+        Me.Panel1.Controls.Add(Me.Label4)
+        Me.Panel1.Controls.Add(Me.tCity)
+        Me.Panel1.Controls.Add(Me.Label3)
+        Me.Panel1.Controls.Add(Me.tStreet)
+        Me.Panel1.Controls.Add(Me.tName)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Location = New System.Drawing.Point(96, 69)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(488, 266)
+        Me.Panel1.TabIndex = 0
+        '
+        'comboLocations
+        '
+        Me.comboLocations.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.comboLocations.FormattingEnabled = True
+        Me.comboLocations.Location = New System.Drawing.Point(167, 232)
+        Me.comboLocations.Name = "comboLocations"
+        Me.comboLocations.Size = New System.Drawing.Size(312, 23)
+        Me.comboLocations.Sorted = True
+        Me.comboLocations.TabIndex = 45
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(5, 235)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(92, 15)
+        Me.Label7.TabIndex = 42
+        Me.Label7.Text = "Default location"
+        '
+        'tCountry
+        '
+        Me.tCountry.Location = New System.Drawing.Point(167, 171)
+        Me.tCountry.Name = "tCountry"
+        Me.tCountry.Size = New System.Drawing.Size(312, 21)
+        Me.tCountry.TabIndex = 41
+        '
+        'tState
+        '
+        Me.tState.Location = New System.Drawing.Point(167, 140)
+        Me.tState.Name = "tState"
+        Me.tState.Size = New System.Drawing.Size(312, 21)
+        Me.tState.TabIndex = 40
+        '
+        'tPostalCode
+        '
+        Me.tPostalCode.Location = New System.Drawing.Point(167, 202)
+        Me.tPostalCode.Name = "tPostalCode"
+        Me.tPostalCode.Size = New System.Drawing.Size(312, 21)
+        Me.tPostalCode.TabIndex = 39
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(5, 205)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(75, 15)
+        Me.Label6.TabIndex = 38
+        Me.Label6.Text = "Postal Code"
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(5, 174)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(49, 15)
+        Me.Label5.TabIndex = 36
+        Me.Label5.Text = "Country"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(5, 143)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(91, 15)
+        Me.Label4.TabIndex = 34
+        Me.Label4.Text = "State / Province"
+        '
+        'tCity
+        '
+        Me.tCity.Location = New System.Drawing.Point(167, 110)
+        Me.tCity.Name = "tCity"
+        Me.tCity.Size = New System.Drawing.Size(312, 21)
+        Me.tCity.TabIndex = 33
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(5, 113)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(27, 15)
+        Me.Label3.TabIndex = 32
+        Me.Label3.Text = "City"
+        '
+        'tStreet
+        '
+        Me.tStreet.AcceptsReturn = True
+        Me.tStreet.Location = New System.Drawing.Point(167, 33)
+        Me.tStreet.Multiline = True
+        Me.tStreet.Name = "tStreet"
+        Me.tStreet.Size = New System.Drawing.Size(312, 69)
+        Me.tStreet.TabIndex = 31
+        '
+        'tName
+        '
+        Me.tName.Location = New System.Drawing.Point(167, 3)
+        Me.tName.Name = "tName"
+        Me.tName.Size = New System.Drawing.Size(312, 21)
+        Me.tName.TabIndex = 29
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(5, 7)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(41, 15)
+        Me.Label1.TabIndex = 28
+        Me.Label1.Text = "Name"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(5, 37)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(39, 15)
+        Me.Label2.TabIndex = 30
+        Me.Label2.Text = "Street"
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 3
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(60, 25)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 3
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 37.5!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 62.5!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(680, 448)
+        Me.TableLayoutPanel1.TabIndex = 1
+        '
+        'FlowLayoutPanel6
+        '
+        Me.FlowLayoutPanel6.AutoSize = True
+        Me.FlowLayoutPanel6.BackgroundImage = My.Resources.Resources.Gradient
+        Me.FlowLayoutPanel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.FlowLayoutPanel6.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.FlowLayoutPanel6.Controls.Add(Me.PictureBox5)
+        Me.FlowLayoutPanel6.Dock = System.Windows.Forms.DockStyle.Left
+        Me.FlowLayoutPanel6.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.FlowLayoutPanel6.Location = New System.Drawing.Point(0, 3)
+        Me.FlowLayoutPanel6.Name = "FlowLayoutPanel6"
+        Me.FlowLayoutPanel6.Size = New System.Drawing.Size(56, 442)
+        Me.FlowLayoutPanel6.TabIndex = 46
+        '
+        'PictureBox5
+        '
+        Me.PictureBox5.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox5.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
+        Me.PictureBox5.Location = New System.Drawing.Point(1, 1)
+        Me.PictureBox5.Margin = New System.Windows.Forms.Padding(1)
+        Me.PictureBox5.Name = "PictureBox5"
+        Me.PictureBox5.Size = New System.Drawing.Size(50, 50)
+        Me.PictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox5.TabIndex = 0
+        Me.PictureBox5.TabStop = False
+        '
+        'Panel51
+        '
+        Me.Panel51.BackgroundImage = My.Resources.Resources.Main_Grey
+        Me.Panel51.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel51.Controls.Add(Me.TableLayoutPanel3)
+        Me.Panel51.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel51.Location = New System.Drawing.Point(0, 473)
+        Me.Panel51.Name = "Panel51"
+        Me.Panel51.Size = New System.Drawing.Size(740, 70)
+        Me.Panel51.TabIndex = 43
+        '
+        'TableLayoutPanel3
+        '
+        Me.TableLayoutPanel3.BackColor = System.Drawing.Color.Transparent
+        Me.TableLayoutPanel3.ColumnCount = 4
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.Controls.Add(Me.bCancel, 2, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.bOK, 1, 0)
+        Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        Me.TableLayoutPanel3.RowCount = 1
+        Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel3.Size = New System.Drawing.Size(740, 70)
+        Me.TableLayoutPanel3.TabIndex = 31
+        '
+        'bCancel
+        '
+        Me.bCancel.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bCancel.BackColor = System.Drawing.SystemColors.Control
+        Me.bCancel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.bCancel.Image = CType(resources.GetObject("bCancel.Image"), System.Drawing.Image)
+        Me.bCancel.Location = New System.Drawing.Point(380, 5)
+        Me.bCancel.Margin = New System.Windows.Forms.Padding(10, 0, 3, 0)
+        Me.bCancel.Name = "bCancel"
+        Me.bCancel.Size = New System.Drawing.Size(60, 60)
+        Me.bCancel.TabIndex = 1
+        Me.bCancel.UseVisualStyleBackColor = True
+        '
+        'bOK
+        '
+        Me.bOK.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bOK.BackColor = System.Drawing.SystemColors.Control
+        Me.bOK.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bOK.Image = CType(resources.GetObject("bOK.Image"), System.Drawing.Image)
+        Me.bOK.Location = New System.Drawing.Point(300, 5)
+        Me.bOK.Margin = New System.Windows.Forms.Padding(3, 0, 10, 0)
+        Me.bOK.Name = "bOK"
+        Me.bOK.Size = New System.Drawing.Size(60, 60)
+        Me.bOK.TabIndex = 0
+        Me.bOK.UseVisualStyleBackColor = True
+        '
+        'Panel50
+        '
+        Me.Panel50.BackgroundImage = My.Resources.Resources.Gradient_Blue
+        Me.Panel50.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel50.Controls.Add(Me.Label71)
+        Me.Panel50.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel50.Location = New System.Drawing.Point(0, 0)
+        Me.Panel50.Name = "Panel50"
+        Me.Panel50.Size = New System.Drawing.Size(740, 25)
+        Me.Panel50.TabIndex = 48
+        '
+        'Label71
+        '
+        Me.Label71.BackColor = System.Drawing.Color.Transparent
+        Me.Label71.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label71.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label71.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label71.ForeColor = System.Drawing.Color.Black
+        Me.Label71.Location = New System.Drawing.Point(0, 0)
+        Me.Label71.Name = "Label71"
+        Me.Label71.Size = New System.Drawing.Size(740, 25)
+        Me.Label71.TabIndex = 0
+        Me.Label71.Text = "Address Editor"
+        Me.Label71.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.FlowLayoutPanel6)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Panel2.Location = New System.Drawing.Point(0, 25)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Padding = New System.Windows.Forms.Padding(0, 3, 0, 3)
+        Me.Panel2.Size = New System.Drawing.Size(60, 448)
+        Me.Panel2.TabIndex = 1
+        '
+        'conAddressEditor
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel50)
+        Me.Controls.Add(Me.Panel51)
+        Me.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Name = "conAddressEditor"
+        Me.Size = New System.Drawing.Size(740, 543)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.FlowLayoutPanel6.ResumeLayout(False)
+        Me.FlowLayoutPanel6.PerformLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel51.ResumeLayout(False)
+        Me.TableLayoutPanel3.ResumeLayout(False)
+        Me.Panel50.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents tPostalCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tCity As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents tStreet As System.Windows.Forms.TextBox
+    Friend WithEvents tName As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents FlowLayoutPanel6 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel51 As System.Windows.Forms.Panel
+    Friend WithEvents Panel50 As System.Windows.Forms.Panel
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents tCountry As System.Windows.Forms.TextBox
+    Friend WithEvents tState As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents bCancel As System.Windows.Forms.Button
+    Friend WithEvents bOK As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents comboLocations As CalleRex.DataCombo
+End Class

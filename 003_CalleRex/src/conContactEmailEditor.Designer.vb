@@ -1,0 +1,284 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class conContactEmailEditor
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(conContactEmailEditor))
+        Me.tDescription = New System.Windows.Forms.TextBox()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.tEmail = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.panelModifyLater = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.FlowLayoutPanel6 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.PictureBox5 = New System.Windows.Forms.PictureBox()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Panel50 = New System.Windows.Forms.Panel()
+        Me.Label71 = New System.Windows.Forms.Label()
+        Me.Panel51 = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.bCancel = New System.Windows.Forms.Button()
+        Me.bOK = New System.Windows.Forms.Button()
+        Me.Panel1.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.FlowLayoutPanel6.SuspendLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        Me.Panel50.SuspendLayout()
+        Me.Panel51.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'tDescription
+        '
+        Me.tDescription.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.tDescription.Location = New System.Drawing.Point(167, 29)
+        Me.tDescription.Name = "tDescription"
+        Me.tDescription.Size = New System.Drawing.Size(312, 21)
+        Me.tDescription.TabIndex = 31
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.tDescription)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.tEmail)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Location = New System.Drawing.Point(48, 127)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(488, 57)
+        Me.Panel1.TabIndex = 0
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Label2.Location = New System.Drawing.Point(5, 33)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(70, 15)
+        Me.Label2.TabIndex = 30
+        Me.Label2.Text = "Description"
+        '
+        'tEmail
+        '
+        Me.tEmail.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.tEmail.Location = New System.Drawing.Point(167, 3)
+        Me.tEmail.Name = "tEmail"
+        Me.tEmail.Size = New System.Drawing.Size(312, 21)
+        Me.tEmail.TabIndex = 29
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Label1.Location = New System.Drawing.Point(5, 7)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(36, 15)
+        Me.Label1.TabIndex = 28
+        Me.Label1.Text = "eMail"
+        '
+        'panelModifyLater
+        '
+        Me.panelModifyLater.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panelModifyLater.Location = New System.Drawing.Point(48, 190)
+        Me.panelModifyLater.Name = "panelModifyLater"
+        Me.panelModifyLater.Size = New System.Drawing.Size(488, 202)
+        Me.panelModifyLater.TabIndex = 1
+        Me.panelModifyLater.Visible = False
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 3
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.panelModifyLater, 1, 2)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(60, 25)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 3
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 37.5!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 62.5!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(584, 395)
+        Me.TableLayoutPanel1.TabIndex = 53
+        '
+        'FlowLayoutPanel6
+        '
+        Me.FlowLayoutPanel6.AutoSize = True
+        Me.FlowLayoutPanel6.BackgroundImage = My.Resources.Resources.Gradient
+        Me.FlowLayoutPanel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.FlowLayoutPanel6.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.FlowLayoutPanel6.Controls.Add(Me.PictureBox5)
+        Me.FlowLayoutPanel6.Dock = System.Windows.Forms.DockStyle.Left
+        Me.FlowLayoutPanel6.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.FlowLayoutPanel6.Location = New System.Drawing.Point(0, 0)
+        Me.FlowLayoutPanel6.Name = "FlowLayoutPanel6"
+        Me.FlowLayoutPanel6.Size = New System.Drawing.Size(56, 395)
+        Me.FlowLayoutPanel6.TabIndex = 46
+        '
+        'PictureBox5
+        '
+        Me.PictureBox5.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox5.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
+        Me.PictureBox5.Location = New System.Drawing.Point(1, 1)
+        Me.PictureBox5.Margin = New System.Windows.Forms.Padding(1)
+        Me.PictureBox5.Name = "PictureBox5"
+        Me.PictureBox5.Size = New System.Drawing.Size(50, 50)
+        Me.PictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox5.TabIndex = 0
+        Me.PictureBox5.TabStop = False
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.FlowLayoutPanel6)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Panel2.Location = New System.Drawing.Point(0, 25)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(60, 395)
+        Me.Panel2.TabIndex = 54
+        '
+        'Panel50
+        '
+        Me.Panel50.BackgroundImage = My.Resources.Resources.Gradient_Blue
+        Me.Panel50.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel50.Controls.Add(Me.Label71)
+        Me.Panel50.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel50.Location = New System.Drawing.Point(0, 0)
+        Me.Panel50.Name = "Panel50"
+        Me.Panel50.Size = New System.Drawing.Size(644, 25)
+        Me.Panel50.TabIndex = 56
+        '
+        'Label71
+        '
+        Me.Label71.BackColor = System.Drawing.Color.Transparent
+        Me.Label71.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label71.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label71.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label71.ForeColor = System.Drawing.Color.Black
+        Me.Label71.Location = New System.Drawing.Point(0, 0)
+        Me.Label71.Name = "Label71"
+        Me.Label71.Size = New System.Drawing.Size(644, 25)
+        Me.Label71.TabIndex = 0
+        Me.Label71.Text = "eMail Editor"
+        Me.Label71.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Panel51
+        '
+        Me.Panel51.BackgroundImage = My.Resources.Resources.Main_Grey
+        Me.Panel51.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel51.Controls.Add(Me.TableLayoutPanel3)
+        Me.Panel51.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel51.Location = New System.Drawing.Point(0, 420)
+        Me.Panel51.Name = "Panel51"
+        Me.Panel51.Size = New System.Drawing.Size(644, 70)
+        Me.Panel51.TabIndex = 55
+        '
+        'TableLayoutPanel3
+        '
+        Me.TableLayoutPanel3.BackColor = System.Drawing.Color.Transparent
+        Me.TableLayoutPanel3.ColumnCount = 4
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.Controls.Add(Me.bCancel, 2, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.bOK, 1, 0)
+        Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        Me.TableLayoutPanel3.RowCount = 1
+        Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel3.Size = New System.Drawing.Size(644, 70)
+        Me.TableLayoutPanel3.TabIndex = 31
+        '
+        'bCancel
+        '
+        Me.bCancel.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bCancel.BackColor = System.Drawing.SystemColors.Control
+        Me.bCancel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.bCancel.Image = CType(resources.GetObject("bCancel.Image"), System.Drawing.Image)
+        Me.bCancel.Location = New System.Drawing.Point(332, 5)
+        Me.bCancel.Margin = New System.Windows.Forms.Padding(10, 0, 3, 0)
+        Me.bCancel.Name = "bCancel"
+        Me.bCancel.Size = New System.Drawing.Size(60, 60)
+        Me.bCancel.TabIndex = 1
+        Me.bCancel.UseVisualStyleBackColor = True
+        '
+        'bOK
+        '
+        Me.bOK.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bOK.BackColor = System.Drawing.SystemColors.Control
+        Me.bOK.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bOK.Image = CType(resources.GetObject("bOK.Image"), System.Drawing.Image)
+        Me.bOK.Location = New System.Drawing.Point(252, 5)
+        Me.bOK.Margin = New System.Windows.Forms.Padding(3, 0, 10, 0)
+        Me.bOK.Name = "bOK"
+        Me.bOK.Size = New System.Drawing.Size(60, 60)
+        Me.bOK.TabIndex = 0
+        Me.bOK.UseVisualStyleBackColor = True
+        '
+        'conContactEmailEditor
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel50)
+        Me.Controls.Add(Me.Panel51)
+        Me.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Name = "conContactEmailEditor"
+        Me.Size = New System.Drawing.Size(644, 490)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.FlowLayoutPanel6.ResumeLayout(False)
+        Me.FlowLayoutPanel6.PerformLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.Panel50.ResumeLayout(False)
+        Me.Panel51.ResumeLayout(False)
+        Me.TableLayoutPanel3.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents tDescription As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents tEmail As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents panelModifyLater As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents FlowLayoutPanel6 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel50 As System.Windows.Forms.Panel
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Panel51 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents bCancel As System.Windows.Forms.Button
+    Friend WithEvents bOK As System.Windows.Forms.Button
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Marks screens still in development; its title bar comes from the designer.
+''' </summary>
+Public Class conInDevelopment
+
+End Class

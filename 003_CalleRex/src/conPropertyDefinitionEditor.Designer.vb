@@ -1,0 +1,396 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class conPropertyDefinitionEditor
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(conPropertyDefinitionEditor))
+        Me.FlowLayoutPanel6 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.PictureBox5 = New System.Windows.Forms.PictureBox()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.chFormatNumber = New System.Windows.Forms.CheckBox()
+        Me.tabTongues = New CalleRex.LanguageTab()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.chUsePossible = New System.Windows.Forms.CheckBox()
+        Me.groupAllowedValues = New System.Windows.Forms.GroupBox()
+        Me.listPossibleValues = New System.Windows.Forms.ListBox()
+        Me.bSetDefault = New System.Windows.Forms.Button()
+        Me.bRemove = New System.Windows.Forms.Button()
+        Me.chAllowNewValues = New System.Windows.Forms.CheckBox()
+        Me.bAdd = New System.Windows.Forms.Button()
+        Me.chIsNumeric = New System.Windows.Forms.CheckBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.tDefaultValue = New System.Windows.Forms.TextBox()
+        Me.Panel50 = New System.Windows.Forms.Panel()
+        Me.Label71 = New System.Windows.Forms.Label()
+        Me.Panel51 = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.bCancel = New System.Windows.Forms.Button()
+        Me.bOK = New System.Windows.Forms.Button()
+        Me.FlowLayoutPanel6.SuspendLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.tabTongues.SuspendLayout()
+        Me.groupAllowedValues.SuspendLayout()
+        Me.Panel50.SuspendLayout()
+        Me.Panel51.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'FlowLayoutPanel6
+        '
+        Me.FlowLayoutPanel6.AutoSize = True
+        Me.FlowLayoutPanel6.BackgroundImage = My.Resources.Resources.Gradient
+        Me.FlowLayoutPanel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.FlowLayoutPanel6.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.FlowLayoutPanel6.Controls.Add(Me.PictureBox5)
+        Me.FlowLayoutPanel6.Dock = System.Windows.Forms.DockStyle.Left
+        Me.FlowLayoutPanel6.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.FlowLayoutPanel6.Location = New System.Drawing.Point(0, 25)
+        Me.FlowLayoutPanel6.Name = "FlowLayoutPanel6"
+        Me.FlowLayoutPanel6.Size = New System.Drawing.Size(56, 608)
+        Me.FlowLayoutPanel6.TabIndex = 49
+        '
+        'PictureBox5
+        '
+        Me.PictureBox5.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox5.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
+        Me.PictureBox5.Location = New System.Drawing.Point(1, 1)
+        Me.PictureBox5.Margin = New System.Windows.Forms.Padding(1)
+        Me.PictureBox5.Name = "PictureBox5"
+        Me.PictureBox5.Size = New System.Drawing.Size(50, 50)
+        Me.PictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox5.TabIndex = 0
+        Me.PictureBox5.TabStop = False
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 3
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(56, 25)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 3
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 37.5!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 62.5!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(810, 608)
+        Me.TableLayoutPanel1.TabIndex = 61
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.chFormatNumber)
+        Me.Panel1.Controls.Add(Me.tabTongues)
+        Me.Panel1.Controls.Add(Me.chUsePossible)
+        Me.Panel1.Controls.Add(Me.groupAllowedValues)
+        Me.Panel1.Controls.Add(Me.chIsNumeric)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.tDefaultValue)
+        Me.Panel1.Location = New System.Drawing.Point(196, 60)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(418, 448)
+        Me.Panel1.TabIndex = 49
+        '
+        'chFormatNumber
+        '
+        Me.chFormatNumber.AutoSize = True
+        Me.chFormatNumber.Location = New System.Drawing.Point(129, 128)
+        Me.chFormatNumber.Name = "chFormatNumber"
+        Me.chFormatNumber.Size = New System.Drawing.Size(138, 19)
+        Me.chFormatNumber.TabIndex = 63
+        Me.chFormatNumber.Text = "Format as a number"
+        Me.chFormatNumber.UseVisualStyleBackColor = True
+        '
+        'tabTongues
+        '
+        Me.tabTongues.Controls.Add(Me.TabPage1)
+        Me.tabTongues.Controls.Add(Me.TabPage2)
+        Me.tabTongues.Location = New System.Drawing.Point(3, 12)
+        Me.tabTongues.Name = "tabTongues"
+        Me.tabTongues.SelectedIndex = 0
+        Me.tabTongues.Size = New System.Drawing.Size(408, 85)
+        Me.tabTongues.TabIndex = 62
+        '
+        'TabPage1
+        '
+        Me.TabPage1.Location = New System.Drawing.Point(4, 24)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(400, 57)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "TabPage1"
+        Me.TabPage1.UseVisualStyleBackColor = True
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Location = New System.Drawing.Point(4, 24)
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage2.Size = New System.Drawing.Size(400, 57)
+        Me.TabPage2.TabIndex = 1
+        Me.TabPage2.Text = "TabPage2"
+        Me.TabPage2.UseVisualStyleBackColor = True
+        '
+        'chUsePossible
+        '
+        Me.chUsePossible.AutoSize = True
+        Me.chUsePossible.Location = New System.Drawing.Point(129, 180)
+        Me.chUsePossible.Name = "chUsePossible"
+        Me.chUsePossible.Size = New System.Drawing.Size(159, 19)
+        Me.chUsePossible.TabIndex = 61
+        Me.chUsePossible.Text = "Use only allowed values"
+        Me.chUsePossible.UseVisualStyleBackColor = True
+        '
+        'groupAllowedValues
+        '
+        Me.groupAllowedValues.Controls.Add(Me.listPossibleValues)
+        Me.groupAllowedValues.Controls.Add(Me.bSetDefault)
+        Me.groupAllowedValues.Controls.Add(Me.bRemove)
+        Me.groupAllowedValues.Controls.Add(Me.chAllowNewValues)
+        Me.groupAllowedValues.Controls.Add(Me.bAdd)
+        Me.groupAllowedValues.Location = New System.Drawing.Point(7, 205)
+        Me.groupAllowedValues.Name = "groupAllowedValues"
+        Me.groupAllowedValues.Size = New System.Drawing.Size(402, 234)
+        Me.groupAllowedValues.TabIndex = 60
+        Me.groupAllowedValues.TabStop = False
+        Me.groupAllowedValues.Text = "Allowed Values"
+        '
+        'listPossibleValues
+        '
+        Me.listPossibleValues.FormattingEnabled = True
+        Me.listPossibleValues.ItemHeight = 15
+        Me.listPossibleValues.Location = New System.Drawing.Point(129, 20)
+        Me.listPossibleValues.Name = "listPossibleValues"
+        Me.listPossibleValues.Size = New System.Drawing.Size(260, 184)
+        Me.listPossibleValues.Sorted = True
+        Me.listPossibleValues.TabIndex = 54
+        '
+        'bSetDefault
+        '
+        Me.bSetDefault.BackColor = System.Drawing.SystemColors.Control
+        Me.bSetDefault.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bSetDefault.Location = New System.Drawing.Point(9, 53)
+        Me.bSetDefault.Name = "bSetDefault"
+        Me.bSetDefault.Size = New System.Drawing.Size(114, 27)
+        Me.bSetDefault.TabIndex = 58
+        Me.bSetDefault.Text = "Set as Default"
+        Me.bSetDefault.UseVisualStyleBackColor = True
+        '
+        'bRemove
+        '
+        Me.bRemove.BackColor = System.Drawing.SystemColors.Control
+        Me.bRemove.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bRemove.Location = New System.Drawing.Point(9, 86)
+        Me.bRemove.Name = "bRemove"
+        Me.bRemove.Size = New System.Drawing.Size(114, 27)
+        Me.bRemove.TabIndex = 55
+        Me.bRemove.Text = "Remove"
+        Me.bRemove.UseVisualStyleBackColor = True
+        '
+        'chAllowNewValues
+        '
+        Me.chAllowNewValues.AutoSize = True
+        Me.chAllowNewValues.Location = New System.Drawing.Point(129, 210)
+        Me.chAllowNewValues.Name = "chAllowNewValues"
+        Me.chAllowNewValues.Size = New System.Drawing.Size(146, 17)
+        Me.chAllowNewValues.TabIndex = 57
+        Me.chAllowNewValues.Text = "Allow users to add values"
+        Me.chAllowNewValues.UseVisualStyleBackColor = True
+        '
+        'bAdd
+        '
+        Me.bAdd.BackColor = System.Drawing.SystemColors.Control
+        Me.bAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bAdd.Location = New System.Drawing.Point(9, 20)
+        Me.bAdd.Name = "bAdd"
+        Me.bAdd.Size = New System.Drawing.Size(114, 27)
+        Me.bAdd.TabIndex = 56
+        Me.bAdd.Text = "Add"
+        Me.bAdd.UseVisualStyleBackColor = True
+        '
+        'chIsNumeric
+        '
+        Me.chIsNumeric.AutoSize = True
+        Me.chIsNumeric.Location = New System.Drawing.Point(129, 103)
+        Me.chIsNumeric.Name = "chIsNumeric"
+        Me.chIsNumeric.Size = New System.Drawing.Size(200, 19)
+        Me.chIsNumeric.TabIndex = 59
+        Me.chIsNumeric.Text = "This property is a numeric value"
+        Me.chIsNumeric.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Label1.Location = New System.Drawing.Point(6, 156)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(79, 15)
+        Me.Label1.TabIndex = 45
+        Me.Label1.Text = "Default Value"
+        '
+        'tDefaultValue
+        '
+        Me.tDefaultValue.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.tDefaultValue.Location = New System.Drawing.Point(129, 153)
+        Me.tDefaultValue.Name = "tDefaultValue"
+        Me.tDefaultValue.Size = New System.Drawing.Size(282, 21)
+        Me.tDefaultValue.TabIndex = 46
+        '
+        'Panel50
+        '
+        Me.Panel50.BackgroundImage = My.Resources.Resources.Gradient_Blue
+        Me.Panel50.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel50.Controls.Add(Me.Label71)
+        Me.Panel50.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel50.Location = New System.Drawing.Point(0, 0)
+        Me.Panel50.Name = "Panel50"
+        Me.Panel50.Size = New System.Drawing.Size(866, 25)
+        Me.Panel50.TabIndex = 60
+        '
+        'Label71
+        '
+        Me.Label71.BackColor = System.Drawing.Color.Transparent
+        Me.Label71.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label71.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label71.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label71.ForeColor = System.Drawing.Color.Black
+        Me.Label71.Location = New System.Drawing.Point(0, 0)
+        Me.Label71.Name = "Label71"
+        Me.Label71.Size = New System.Drawing.Size(866, 25)
+        Me.Label71.TabIndex = 0
+        Me.Label71.Text = "Property Definition Editor"
+        Me.Label71.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Panel51
+        '
+        Me.Panel51.BackgroundImage = My.Resources.Resources.Main_Grey
+        Me.Panel51.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel51.Controls.Add(Me.TableLayoutPanel3)
+        Me.Panel51.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel51.Location = New System.Drawing.Point(0, 633)
+        Me.Panel51.Name = "Panel51"
+        Me.Panel51.Size = New System.Drawing.Size(866, 70)
+        Me.Panel51.TabIndex = 53
+        '
+        'TableLayoutPanel3
+        '
+        Me.TableLayoutPanel3.BackColor = System.Drawing.Color.Transparent
+        Me.TableLayoutPanel3.ColumnCount = 4
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.Controls.Add(Me.bCancel, 2, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.bOK, 1, 0)
+        Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        Me.TableLayoutPanel3.RowCount = 1
+        Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel3.Size = New System.Drawing.Size(866, 70)
+        Me.TableLayoutPanel3.TabIndex = 31
+        '
+        'bCancel
+        '
+        Me.bCancel.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bCancel.BackColor = System.Drawing.SystemColors.Control
+        Me.bCancel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.bCancel.Image = CType(resources.GetObject("bCancel.Image"), System.Drawing.Image)
+        Me.bCancel.Location = New System.Drawing.Point(443, 5)
+        Me.bCancel.Margin = New System.Windows.Forms.Padding(10, 0, 3, 0)
+        Me.bCancel.Name = "bCancel"
+        Me.bCancel.Size = New System.Drawing.Size(60, 60)
+        Me.bCancel.TabIndex = 1
+        Me.bCancel.UseVisualStyleBackColor = True
+        '
+        'bOK
+        '
+        Me.bOK.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bOK.BackColor = System.Drawing.SystemColors.Control
+        Me.bOK.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bOK.Image = CType(resources.GetObject("bOK.Image"), System.Drawing.Image)
+        Me.bOK.Location = New System.Drawing.Point(363, 5)
+        Me.bOK.Margin = New System.Windows.Forms.Padding(3, 0, 10, 0)
+        Me.bOK.Name = "bOK"
+        Me.bOK.Size = New System.Drawing.Size(60, 60)
+        Me.bOK.TabIndex = 0
+        Me.bOK.UseVisualStyleBackColor = True
+        '
+        'conPropertyDefinitionEditor
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.FlowLayoutPanel6)
+        Me.Controls.Add(Me.Panel50)
+        Me.Controls.Add(Me.Panel51)
+        Me.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Name = "conPropertyDefinitionEditor"
+        Me.Size = New System.Drawing.Size(866, 703)
+        Me.FlowLayoutPanel6.ResumeLayout(False)
+        Me.FlowLayoutPanel6.PerformLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.tabTongues.ResumeLayout(False)
+        Me.groupAllowedValues.ResumeLayout(False)
+        Me.groupAllowedValues.PerformLayout()
+        Me.Panel50.ResumeLayout(False)
+        Me.Panel51.ResumeLayout(False)
+        Me.TableLayoutPanel3.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Panel51 As System.Windows.Forms.Panel
+    Friend WithEvents FlowLayoutPanel6 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel50 As System.Windows.Forms.Panel
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tDefaultValue As System.Windows.Forms.TextBox
+    Friend WithEvents bAdd As System.Windows.Forms.Button
+    Friend WithEvents bRemove As System.Windows.Forms.Button
+    Friend WithEvents listPossibleValues As System.Windows.Forms.ListBox
+    Friend WithEvents chAllowNewValues As System.Windows.Forms.CheckBox
+    Friend WithEvents bSetDefault As System.Windows.Forms.Button
+    Friend WithEvents chIsNumeric As System.Windows.Forms.CheckBox
+    Friend WithEvents chUsePossible As System.Windows.Forms.CheckBox
+    Friend WithEvents groupAllowedValues As System.Windows.Forms.GroupBox
+    Friend WithEvents tabTongues As CalleRex.LanguageTab
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents bCancel As System.Windows.Forms.Button
+    Friend WithEvents bOK As System.Windows.Forms.Button
+    Friend WithEvents chFormatNumber As System.Windows.Forms.CheckBox
+
+End Class

@@ -1,0 +1,290 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class conPropertyValueEditor
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(conPropertyValueEditor))
+        Me.Panel51 = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.bCancel = New System.Windows.Forms.Button()
+        Me.bOK = New System.Windows.Forms.Button()
+        Me.FlowLayoutPanel6 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.PictureBox5 = New System.Windows.Forms.PictureBox()
+        Me.Panel50 = New System.Windows.Forms.Panel()
+        Me.Label71 = New System.Windows.Forms.Label()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.listValues = New System.Windows.Forms.ListBox()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.bSelect = New System.Windows.Forms.Button()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label65 = New System.Windows.Forms.Label()
+        Me.tValue = New System.Windows.Forms.TextBox()
+        Me.Panel51.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.FlowLayoutPanel6.SuspendLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel50.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel51
+        '
+        Me.Panel51.BackgroundImage = My.Resources.Resources.Main_Grey
+        Me.Panel51.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel51.Controls.Add(Me.TableLayoutPanel3)
+        Me.Panel51.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel51.Location = New System.Drawing.Point(0, 465)
+        Me.Panel51.Name = "Panel51"
+        Me.Panel51.Size = New System.Drawing.Size(826, 70)
+        Me.Panel51.TabIndex = 54
+        '
+        'TableLayoutPanel3
+        '
+        Me.TableLayoutPanel3.BackColor = System.Drawing.Color.Transparent
+        Me.TableLayoutPanel3.ColumnCount = 4
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel3.Controls.Add(Me.bCancel, 2, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.bOK, 1, 0)
+        Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        Me.TableLayoutPanel3.RowCount = 1
+        Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel3.Size = New System.Drawing.Size(826, 70)
+        Me.TableLayoutPanel3.TabIndex = 31
+        '
+        'bCancel
+        '
+        Me.bCancel.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bCancel.BackColor = System.Drawing.SystemColors.Control
+        Me.bCancel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.bCancel.Image = CType(resources.GetObject("bCancel.Image"), System.Drawing.Image)
+        Me.bCancel.Location = New System.Drawing.Point(423, 5)
+        Me.bCancel.Margin = New System.Windows.Forms.Padding(10, 0, 3, 0)
+        Me.bCancel.Name = "bCancel"
+        Me.bCancel.Size = New System.Drawing.Size(60, 60)
+        Me.bCancel.TabIndex = 1
+        Me.bCancel.UseVisualStyleBackColor = True
+        '
+        'bOK
+        '
+        Me.bOK.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.bOK.BackColor = System.Drawing.SystemColors.Control
+        Me.bOK.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bOK.Image = CType(resources.GetObject("bOK.Image"), System.Drawing.Image)
+        Me.bOK.Location = New System.Drawing.Point(343, 5)
+        Me.bOK.Margin = New System.Windows.Forms.Padding(3, 0, 10, 0)
+        Me.bOK.Name = "bOK"
+        Me.bOK.Size = New System.Drawing.Size(60, 60)
+        Me.bOK.TabIndex = 0
+        Me.bOK.UseVisualStyleBackColor = True
+        '
+        'FlowLayoutPanel6
+        '
+        Me.FlowLayoutPanel6.AutoSize = True
+        Me.FlowLayoutPanel6.BackgroundImage = My.Resources.Resources.Gradient
+        Me.FlowLayoutPanel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.FlowLayoutPanel6.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.FlowLayoutPanel6.Controls.Add(Me.PictureBox5)
+        Me.FlowLayoutPanel6.Dock = System.Windows.Forms.DockStyle.Left
+        Me.FlowLayoutPanel6.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.FlowLayoutPanel6.Location = New System.Drawing.Point(0, 25)
+        Me.FlowLayoutPanel6.Name = "FlowLayoutPanel6"
+        Me.FlowLayoutPanel6.Size = New System.Drawing.Size(56, 440)
+        Me.FlowLayoutPanel6.TabIndex = 55
+        '
+        'PictureBox5
+        '
+        Me.PictureBox5.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox5.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
+        Me.PictureBox5.Location = New System.Drawing.Point(1, 1)
+        Me.PictureBox5.Margin = New System.Windows.Forms.Padding(1)
+        Me.PictureBox5.Name = "PictureBox5"
+        Me.PictureBox5.Size = New System.Drawing.Size(50, 50)
+        Me.PictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox5.TabIndex = 0
+        Me.PictureBox5.TabStop = False
+        '
+        'Panel50
+        '
+        Me.Panel50.BackgroundImage = My.Resources.Resources.Gradient_Blue
+        Me.Panel50.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel50.Controls.Add(Me.Label71)
+        Me.Panel50.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel50.Location = New System.Drawing.Point(0, 0)
+        Me.Panel50.Name = "Panel50"
+        Me.Panel50.Size = New System.Drawing.Size(826, 25)
+        Me.Panel50.TabIndex = 61
+        '
+        'Label71
+        '
+        Me.Label71.BackColor = System.Drawing.Color.Transparent
+        Me.Label71.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label71.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label71.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label71.ForeColor = System.Drawing.Color.Black
+        Me.Label71.Location = New System.Drawing.Point(0, 0)
+        Me.Label71.Name = "Label71"
+        Me.Label71.Size = New System.Drawing.Size(826, 25)
+        Me.Label71.TabIndex = 0
+        Me.Label71.Text = "Property Value Editor"
+        Me.Label71.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 3
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(56, 25)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 3
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 5.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 90.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 5.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(770, 440)
+        Me.TableLayoutPanel1.TabIndex = 64
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.listValues)
+        Me.Panel1.Controls.Add(Me.Panel3)
+        Me.Panel1.Controls.Add(Me.Panel2)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(188, 25)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(393, 390)
+        Me.Panel1.TabIndex = 49
+        '
+        'listValues
+        '
+        Me.listValues.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.listValues.FormattingEnabled = True
+        Me.listValues.ItemHeight = 15
+        Me.listValues.Location = New System.Drawing.Point(78, 29)
+        Me.listValues.Name = "listValues"
+        Me.listValues.Size = New System.Drawing.Size(315, 361)
+        Me.listValues.Sorted = True
+        Me.listValues.TabIndex = 47
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.bSelect)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Panel3.Location = New System.Drawing.Point(0, 29)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(78, 361)
+        Me.Panel3.TabIndex = 49
+        '
+        'bSelect
+        '
+        Me.bSelect.BackColor = System.Drawing.SystemColors.Control
+        Me.bSelect.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bSelect.Location = New System.Drawing.Point(3, 3)
+        Me.bSelect.Name = "bSelect"
+        Me.bSelect.Size = New System.Drawing.Size(68, 23)
+        Me.bSelect.TabIndex = 46
+        Me.bSelect.Text = "Select"
+        Me.bSelect.UseVisualStyleBackColor = True
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Label65)
+        Me.Panel2.Controls.Add(Me.tValue)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(393, 29)
+        Me.Panel2.TabIndex = 48
+        '
+        'Label65
+        '
+        Me.Label65.AutoSize = True
+        Me.Label65.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Label65.Location = New System.Drawing.Point(3, 3)
+        Me.Label65.Name = "Label65"
+        Me.Label65.Size = New System.Drawing.Size(37, 15)
+        Me.Label65.TabIndex = 43
+        Me.Label65.Text = "Value"
+        '
+        'tValue
+        '
+        Me.tValue.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.tValue.Location = New System.Drawing.Point(72, 0)
+        Me.tValue.Name = "tValue"
+        Me.tValue.Size = New System.Drawing.Size(260, 21)
+        Me.tValue.TabIndex = 44
+        '
+        'conPropertyValueEditor
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.FlowLayoutPanel6)
+        Me.Controls.Add(Me.Panel51)
+        Me.Controls.Add(Me.Panel50)
+        Me.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.Name = "conPropertyValueEditor"
+        Me.Size = New System.Drawing.Size(826, 535)
+        Me.Panel51.ResumeLayout(False)
+        Me.TableLayoutPanel3.ResumeLayout(False)
+        Me.FlowLayoutPanel6.ResumeLayout(False)
+        Me.FlowLayoutPanel6.PerformLayout()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel50.ResumeLayout(False)
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Panel51 As System.Windows.Forms.Panel
+    Friend WithEvents FlowLayoutPanel6 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel50 As System.Windows.Forms.Panel
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents bSelect As System.Windows.Forms.Button
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents tValue As System.Windows.Forms.TextBox
+    Friend WithEvents listValues As System.Windows.Forms.ListBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents bCancel As System.Windows.Forms.Button
+    Friend WithEvents bOK As System.Windows.Forms.Button
+
+End Class
