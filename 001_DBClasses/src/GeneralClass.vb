@@ -1044,7 +1044,7 @@ L0:
         Dim bFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
         Using ms As New MemoryStream()
             bFormatter.Serialize(ms, TempObject)
-            RetVal = System.Text.Encoding.Default.GetString(ms.ToArray)
+            RetVal = System.Text.Encoding.GetEncoding(1252).GetString(ms.ToArray)
         End Using
 
         Return RetVal
@@ -1055,7 +1055,7 @@ L0:
 
         Dim TempObjectData1(TempObjectData.Length) As Byte
 
-        TempObjectData1 = System.Text.Encoding.Default.GetBytes(TempObjectData)
+        TempObjectData1 = System.Text.Encoding.GetEncoding(1252).GetBytes(TempObjectData)
 
         bFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
         Using ms As New MemoryStream(TempObjectData1)

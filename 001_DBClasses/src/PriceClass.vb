@@ -168,10 +168,10 @@ Public Class PriceClass
         If Not (IsNothing(_Discount)) Then
             If _Discount.Active = True Then
                 Select Case _Discount.DiscountType
-                    Case DiscountClass.eDiscountTypes.Percent
+                    Case DiscountClass.eDiscountType.Percentage
                         'Percent Discount
                         TempFinalPrice -= Val(Format((TempFinalPrice * _Discount.Value) / 100, "#0.00"))
-                    Case DiscountClass.eDiscountTypes.Dollar
+                    Case DiscountClass.eDiscountType.FixedAmount
                         'Dollar Discount
                         TempFinalPrice -= _Discount.Value
                 End Select

@@ -5,7 +5,7 @@ Imports System.Web.HttpUtility
 Imports System.Text
 Imports System.IO
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
     ''' <summary>
     ''' Each ListBox item is read as a String before searching, so the result is a 0-based ListBox

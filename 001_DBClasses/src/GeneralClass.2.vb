@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports DBClasses
 Imports Microsoft.Win32
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
 #Region "FORM/CONTROL SIZE/POSITION"
 

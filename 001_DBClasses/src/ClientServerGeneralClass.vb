@@ -1,6 +1,7 @@
 Imports System.IO
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
+    Inherits GeneralClass
 
     'This variable will be used only to build errors or information and show it only when it is needed (used and cleared in Sub AddInfo, Sub ShowInfo and Sub ClearInfo)
     Private mstrInfo As System.Text.StringBuilder = Nothing
@@ -20,7 +21,7 @@ Partial Public Class GeneralClass
     Private Declare Auto Function GetPrinter Lib "winspool.drv" Alias "GetPrinterW" (hPrinter As IntPtr, dwLevel As Integer, pPrinter As IntPtr, cbBuf As Integer, ByRef pcbNeeded As Integer) As Boolean
 
     Private Sub ShowError(TempText As String)
-        Prg.ErrorManager.AddError(TempText)
+        MsgBox(TempText)
     End Sub
 
 
@@ -188,7 +189,7 @@ ErrLabel:
 
             Return ByteArrayToString(gzBuffer)
         Else
-            Prg.ErrorManager.AddError("GeneralClass->Unzip: No value to unzip")
+            MsgBox("GeneralClass->Unzip: No value to unzip")
             Return ""
         End If
     End Function
@@ -610,7 +611,7 @@ ErrLabel:
                 ' A failed delete is only logged; WriteAllBytes below still runs.
                 IO.File.Delete(TempFileName)
             Catch ex As Exception
-                Prg.ErrorManager.AddError("GeneralClass->SaveBinaryFile: Could not delete existing file: " & TempFileName & " error: " & ex.Message)
+                MsgBox("GeneralClass->SaveBinaryFile: Could not delete existing file: " & TempFileName & " error: " & ex.Message)
             End Try
         End If
 

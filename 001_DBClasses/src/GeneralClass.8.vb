@@ -2,7 +2,7 @@ Option Explicit On
 
 Imports System.Reflection
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 #Region "Function: IsLastControl(ByRef TempControlList As Object, ByRef TempControlToCheck As Object) As Boolean"
     Function IsLastControl(ByRef TempControlList As Object, ByRef TempControlToCheck As Object) As Boolean
 

@@ -3,7 +3,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.IO.Compression
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
 #Region "Variables"
 
@@ -410,7 +410,7 @@ Partial Public Class GeneralClass
     Public Function GetDecimalFormatString(ByVal TempNumbers As Decimal(), ByVal TempFormat As String) As String
 
         Dim Result As String = TempFormat
-        Dim iL As Integer = General.GetLongestDecimalNumberCount(TempNumbers)
+        Dim iL As Integer = Me.GetLongestDecimalNumberCount(TempNumbers)
 
         If iL > 0 Then
             ' The format "0" with 1.5 and 2.125 gives "0.000".

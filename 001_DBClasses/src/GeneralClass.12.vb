@@ -4,7 +4,7 @@ Imports System.Drawing.Drawing2D
 
 #End Region
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
 #Region " SplitContainer Layout "
 

@@ -6,7 +6,7 @@ Imports System.Management
 Imports System.Drawing.Printing
 
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
 
     ''' <summary>

@@ -12,7 +12,7 @@ Imports System.Windows.Forms
 Imports System.Web
 Imports System.Security.Cryptography
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
 
 #Region "Grid Methods"
@@ -309,7 +309,7 @@ Partial Public Class GeneralClass
                 ' Values with a Count property are treated as item lists. More than one item gives
                 ' an editable combo with the first item selected. Otherwise a text cell holds
                 ' element 0.
-                If ModGeneral.General.GetProperties(ValueCell).Contains("Count") Then
+                If GetProperties(ValueCell).Contains("Count") Then
                     If GetPropertyValue(ValueCell, "Count", False, False) > 1 Then
                         NewComboCell = New DataGridViewComboBoxCell
                         For Each ValueItem In ValueCell

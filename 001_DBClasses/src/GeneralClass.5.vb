@@ -1,6 +1,6 @@
 Imports System.Net
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
     Public Function GridFindHeaderCol(ByVal TempGrid As DataGridView, ByVal TempHeaderName As String) As Integer
         Dim TempResult As Integer = -1

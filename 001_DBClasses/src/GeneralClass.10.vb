@@ -1,4 +1,4 @@
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
 #Region "SaveObjectToString"
     Public Function SaveObjectToString(ByRef TempMainObject As Object, Optional ByVal TempExcludedProperties As List(Of String) = Nothing, Optional ByVal TempSaveSubObjects As Boolean = False) As String
@@ -202,7 +202,7 @@ Partial Public Class GeneralClass
             For TempCounter As Integer = 0 To TempPropertyTypes.Count - 1
                 Dim TempObject As Object = Nothing
                 If TempPropertyTypes(TempCounter).StartsWith("DBClasses.") = True Then
-                    TempObject = DBClasses.DBClasses.GetNewInstanceOf(TempPropertyTypes(TempCounter))
+                    TempObject = DBClasses.GetNewInstanceOf(TempPropertyTypes(TempCounter))
                 Else
                     TempObject = Activator.CreateInstance(Type.GetType(TempPropertyTypes(TempCounter)))
                 End If

@@ -8,7 +8,7 @@ Imports System.Web
 Imports System.Windows.Forms
 Imports DBClasses
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
 #Region "Objects and Properies"
 
@@ -152,7 +152,7 @@ Partial Public Class GeneralClass
         Using TempMemoryStream As New MemoryStream()
 
             TempBinaryFormatter.Serialize(TempMemoryStream, TempObject)
-            TempReturn = System.Text.Encoding.Default.GetString(TempMemoryStream.ToArray)
+            TempReturn = System.Text.Encoding.GetEncoding(1252).GetString(TempMemoryStream.ToArray)
 
         End Using
 
@@ -187,7 +187,7 @@ Partial Public Class GeneralClass
             ' -----------------------------------
             ' DeSerilize string to object
             Dim TempByteArray As Byte() = New Byte(TempObjectData.Length) {}
-            TempByteArray = System.Text.Encoding.Default.GetBytes(TempObjectData)
+            TempByteArray = System.Text.Encoding.GetEncoding(1252).GetBytes(TempObjectData)
 
             Dim TempBinaryFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
             Using TempMemoryStream As New MemoryStream(TempByteArray)
@@ -196,7 +196,7 @@ Partial Public Class GeneralClass
 
             End Using
         Else
-            Prg.ErrorManager.AddError("GeneralClass->DeSerialize: No data to deserialize")
+            MsgBox("GeneralClass->DeSerialize: No data to deserialize")
         End If
 
         '-------------------------------

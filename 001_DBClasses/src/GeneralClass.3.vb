@@ -12,7 +12,7 @@ Imports System.Management
 
 #End Region
 
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
 
 #Region "Classees - Fields - Properties"
 
@@ -127,7 +127,7 @@ Partial Public Class GeneralClass
         Dim TempReturnedValue As Object = Nothing
 
         Dim TempList As New Collection
-        General.ObjectGetAllControls(TempForm, TempList)
+        Me.ObjectGetAllControls(TempForm, TempList)
 
         ' The whole tree is walked again on every call. The lookup ignores case, and the first
         ' control found with that name wins.
@@ -241,8 +241,8 @@ Partial Public Class GeneralClass
     End Function
 
     Public Sub SaveThumbnailJpg(ByRef TempImage As Image, ByVal TempSize As Size, ByVal TempFileName As String, ByVal TempQuality As Integer)
-        Dim TempThumbnail As Image = General.GetThumbnail(TempImage, TempSize.Width, TempSize.Height)
-        General.SaveJPG(TempThumbnail, TempFileName, TempQuality)
+        Dim TempThumbnail As Image = Me.GetThumbnail(TempImage, TempSize.Width, TempSize.Height)
+        Me.SaveJPG(TempThumbnail, TempFileName, TempQuality)
     End Sub
     'Creates a transperent image with a rectangle in it with tempcolor
     Public Function FillRectangle(ByVal TempColor As Color, ByVal TempRectangle As Rectangle) As Image

@@ -1,10 +1,9 @@
 Imports System.Net.Mail
 Imports System.IO
 Imports System.Data.SqlClient
-Imports RenleTra.clsExtensionMethods
 Imports System.Net.Sockets
 Imports System.Runtime.InteropServices
-Partial Public Class GeneralClass
+Partial Public Class ClientServerGeneralClass
   
     '''<summary>
     ''' This is an usefull method for internal usage.
