@@ -31,6 +31,8 @@ Public Class CommunicationsClass
         ConnectedToDB
         NotConnected
         Disconnected
+        NeedLogin
+        EditInitializationDB
     End Enum
 
     Public Enum eWaitingStep
@@ -57,11 +59,15 @@ Public Class CommunicationsClass
         If TempBool = True Then
             If TempName = "" Or TempPassword = "" Then
                 If Prg.Client.Name = "" Or Prg.Client.Password = "" Then
+                    _ConnectionStatus = eConnectionStatus.NeedLogin
+                    RaiseEvent ConnectionStatusUpdated()
                     Dim TempPassWordInfo As New List(Of String)
                     TempPassWordInfo = UI.MainForm.RequestSalesRepPassword
 
-                    If TempPassWordInfo.Count > 0 Then
+                    If TempPassWordInfo.Count > 0 AndAlso TempPassWordInfo(0) <> "" Then
                         TempBool = True
+                        TempName = TempPassWordInfo(0)
+                        TempPassword = TempPassWordInfo(1)
                     Else
                         TempBool = False
                     End If
@@ -258,6 +264,8 @@ Public Class CommunicationsClass
     Private Sub ProcessEventInitialiseDB(ByRef TempList As List(Of String))
         Prg.DB.Business = General.DeSerialize(TempList(0), True)
         WaitingSatus.StopWaiting()
+        _ConnectionStatus = eConnectionStatus.EditInitializationDB
+        RaiseEvent ConnectionStatusUpdated()
 
         RaiseEvent InitialiseDB()
 

@@ -142,6 +142,26 @@ Partial Public Class conPOSInvoice
     ''' This is created with the control, so there is an invoice from the start even before any item
     ''' is added.
     ''' </summary>
+    Enum eSearchFrom
+        eCode
+        eID
+    End Enum
+    Enum eMsgBoxEvent
+        ConfirmedInvoice
+        RequestPrintInvoice
+    End Enum
+    Delegate Sub Delegate_GotSearchResultDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_GotPersonSearchResultDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_DiscountsEditOKDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_DiscountsEditCancelDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_PaymentsEditOKDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_PaymentsEditCancelDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_ShippingInfosEditOKDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_ShippingInfosEditCancelDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_DepositEditOKDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_DepositEditCancelDelegate(ByRef TempData As Object)
+    Delegate Sub Delegate_MsgBoxOKDelegate(ByVal TempMsgboxEvent As eMsgBoxEvent)
+    Delegate Sub Delegate_MsgBoxCancelDelegate(ByVal TempMsgboxEvent As eMsgBoxEvent)
     Private CurrentInvoice As New InvoiceClass
     Private SearchFrom As eSearchFrom = eSearchFrom.eCode
     Private OverrideSearchFromForID As Boolean = False

@@ -3,14 +3,6 @@ Imports DBClasses
 Imports System.Threading
 
 Partial Public Class DBClass
-    ''' <summary>
-    ''' The values go to the server as numbers (Simple is 0, WithSingleObjects is 1), so reordering
-    ''' the members changes what is sent.
-    ''' </summary>
-    Enum eRemoveMode
-        Simple
-        WithSingleObjects
-    End Enum
 
 #Region "Event Handlers"
     Private Sub ProcessDBReady()
@@ -26,10 +18,10 @@ Partial Public Class DBClass
         EventMonitorClass.ProcessEvent(EventMonitorClass.eEventType.ObjectModified, TempWorkUID, TempItem, "", 0, TempObject)
     End Sub
     Private Sub DBObjectAddedHandler(ByVal TempItem As String, ByVal TempPropertyName As String, ByVal TempWorkUID As Long, ByVal TempObjectAddedToWorkUID As Integer) Handles Communications.DBObjectAddedEvent
-        EventMonitorClass.ProcessEvent(EventMonitorClass.eEventType.ObjectAdded, TempWorkUID, TempItem, TempPropertyName, TempObjectAddedToWorkUID, Nothing)
+        EventMonitorClass.ProcessEvent(EventMonitorClass.eEventType.ObjectAddedToThisObject, TempWorkUID, TempItem, TempPropertyName, TempObjectAddedToWorkUID, Nothing)
     End Sub
     Private Sub DBObjectRemovedHandler(ByVal TempItem As String, ByVal TempWorkUID As Long, ByVal TempObjectRemovedFromWorkUID As Integer) Handles Communications.DBObjectRemovedEvent
-        EventMonitorClass.ProcessEvent(EventMonitorClass.eEventType.ObjectRemoved, TempWorkUID, TempItem, TempItem, TempObjectRemovedFromWorkUID, Nothing)
+        EventMonitorClass.ProcessEvent(EventMonitorClass.eEventType.ObjectRemovedFromThisObject, TempWorkUID, TempItem, TempItem, TempObjectRemovedFromWorkUID, Nothing)
     End Sub
     Private Sub GotBasket(ByRef TempBasketData As Object) Handles Communications.GotBasket
         ' The server's basket replaces the local one entirely.
@@ -68,7 +60,7 @@ Partial Public Class DBClass
             StoresLoaded = True
         End If
     End Sub
-    Public Sub AddObject(ByVal TempObjectToAddToWorkUID As Integer, ByVal TempObjectType As String, ByVal TempPropertyName As String, ByVal TempObjectToAddWorkUID As String, ByVal TempCopyFromThisObjectWorkUID As Integer)
+    Public Sub AddObject(ByVal TempObjectToAddToWorkUID As Integer, ByVal TempObjectType As String, ByVal TempPropertyName As String, ByVal TempObjectToAddWorkUID As String, Optional ByVal TempCopyFromThisObjectWorkUID As Integer = 0)
         Dim BlankBool As Boolean = False
         Dim ParametersList As New List(Of String)
         ParametersList.Add(TempObjectToAddToWorkUID.ToString)
@@ -103,7 +95,7 @@ Partial Public Class DBClass
         ParametersList.Add(TempPropertyName)
 
         ParametersList.Add(TempObjectToRemoveWorkUID.ToString)
-        ' Val turns the enum into its number, for example 1 for WithSingleObjects.
+        ' Val turns the enum into its number, for example 1 for RemoveFromAllParents.
         ParametersList.Add(Val(TempRemoveMode))
         Dim TempObject As Object = RequestClass.GetRequest("[DBRemoveObject]", ModGeneral.General.EncodeMessage(ParametersList), BlankBool)
     End Sub

@@ -4,28 +4,6 @@ Imports DBClasses
 
 Partial Public Class DBClass
 
-    Public Delegate Sub GotStartingDataEventHandler()
-
-    Public Delegate Sub UpdateAccessEventHandler(ByRef TempAccess As System.Collections.Generic.List(Of String))
-
-    Private Delegate Sub UpdateAccessDelegate()
-
-    Public Delegate Sub GotBusinessEventHandler()
-
-    'temp delegate for the normalization function
-    Public Delegate Sub NormalizeThreadEventHandler(ByRef TempData As Object, ByRef p1 As Object)
-    'Temp for checking if DB is disconnected
-    Public Delegate Sub DBDisconnectedEventHandler()
-
-    Public Delegate Sub BusinessModifiedEventHandler()
-
-    Public Delegate Sub GotObjectEventHandler(ByRef TempObject As Object)
-
-    Public Delegate Sub ObjectRemovedEventHandler(TempItem As String, TempWorkUID As Long, TempRemovedFromObjectWorkUID As Integer)
-
-    Public Delegate Sub ObjectAddedEventHandler(TempItem As String, TempPropertyName As String, TempWorkUID As Long, TempAddedToObjectWorkUID As Integer)
-
-
     Public Enum eRemoveMode
         'just Remove
         Simple

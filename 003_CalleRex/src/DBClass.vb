@@ -31,9 +31,9 @@ Partial Public Class DBClass
 
     Public Event DBDisconnected()
     Public Event BusinessModified(ByVal TempBusiness As DBClasses.BusinessClass)
-    Public Event GotObject()
-    Public Event ObjectAdded()
-    Public Event ObjectRemoved()
+    Public Event GotObject(ByRef TempObject As Collection)
+    Public Event ObjectAdded(TempItem As String, TempPropertyName As String, TempWorkUID As Long, TempAddedToObjectWorkUID As Integer)
+    Public Event ObjectRemoved(TempItem As String, TempWorkUID As Long, TempRemovedFromObjectWorkUID As Integer)
     Public Event GotStartingData()
     Public Event UpdateAccess(ByRef TempAccess As List(Of String))
     Public Event NormalizeThread(ByRef TempACustom As Object, ByRef TempB As Object)

@@ -35,7 +35,7 @@ Public Class DBGrid
     ''' <summary>
     ''' Indexes past the stored range return -1 instead of throwing.
     ''' </summary>
-    Default Public Property ComboSelectedIndex(ByVal TempIndex As Integer)
+    Public Property ComboSelectedIndex(ByVal TempIndex As Integer)
         Get
             If TempIndex > _ComboSelectedIndex.GetUpperBound(0) Then Return -1
             Return _ComboSelectedIndex(TempIndex)

@@ -320,7 +320,7 @@ Public Class UIClass
     ''' Converted to the List form that UIShowSection(List, conFlowMenu) consumes one name at a
     ''' time.
     ''' </summary>
-    Public Sub UIShowSection(ByVal TempSectionNames() As String)
+    Public Sub UIShowSection(ByVal ParamArray TempSectionNames() As String)
         Dim tmpList As New List(Of String)
 
         tmpList = General.ArrayStringToList(TempSectionNames)

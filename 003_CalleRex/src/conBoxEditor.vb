@@ -1,7 +1,7 @@
 Public Class conBoxEditor
 #Region "Event Handlers"
     Event EditCanceled(ByVal TempWorkUID)
-    Event EditOK(ByVal TempWorkUID As Long, ByVal TempList)
+    Event EditOK(ByVal TempWorkUID As Long, ByVal TempList As Object)
 #End Region
 #Region "Public Variables"
     Private ItemToEdit As DBClasses.BoxClass

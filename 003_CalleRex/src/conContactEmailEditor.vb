@@ -43,7 +43,7 @@ Public Class conContactEmailEditor
 
         ' The "Email" and "Description" keys must exist in this collection, or the lookups below
         ' throw.
-        ShortProperties = DBClasses.GetShortProperties(ItemEditObject)
+        ShortProperties = DBClasses.DBClasses.GetShortProperties(ItemEditObject)
 
         If ItemEditObject.Email <> tEmail.Text Then
             ' Each changed field adds two entries: "=" plus its short key, then the new text. A

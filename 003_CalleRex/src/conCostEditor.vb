@@ -11,7 +11,7 @@ Public Class conCostEditor
 #Region "Always Needed"
 
     Public Event EditCanceled(ByVal TempWorkUID)
-    Public Event EditOK(ByVal TempWorkUID As Int64, ByVal TempList)
+    Public Event EditOK(ByVal TempWorkUID As Int64, ByVal TempList As Object)
 
     Public Sub New(Optional ByRef TempItemToEdit As CostClass = Nothing)
 
@@ -43,7 +43,7 @@ Public Class conCostEditor
 
         Dim LocalShortItemProperties As Collection = Nothing
 
-        LocalShortItemProperties = ItemToEdit.GetShortProperties
+        LocalShortItemProperties = GetShortProperties(ItemToEdit)
         Dim CurrentPrice As Decimal = 0
 
         ' Val reads only the leading number with a period as decimal point and gives 0 for

@@ -4,7 +4,7 @@ Public Class conCouponEditor
 
     Private ItemToEdit As DBClasses.CouponClass
     Public Event EditCanceled(ByVal TempWorkUID)
-    Public Event EditOK(ByVal TempWorkUID As Long, ByVal TempList)
+    Public Event EditOK(ByVal TempWorkUID As Long, ByVal TempList As Object)
 
     ''' <summary>
     ''' Load and every button dereference ItemToEdit, so a coupon must be passed.
@@ -15,7 +15,7 @@ Public Class conCouponEditor
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Call SetCulture()
+        Call Prg.SetCulture()
 
         ItemToEdit = TempItemToEdit
 
@@ -107,7 +107,7 @@ Public Class conCouponEditor
 
         ' Stored under this control's Name, so Paste only finds data copied by an editor with the
         ' same Name. Code and Notes are not copied.
-        MyClipboard.SetData(MyCollection, Me.Name)
+        Prg.MyClipboard.SetData(MyCollection, Me.Name)
 
     End Sub
 
@@ -115,7 +115,7 @@ Public Class conCouponEditor
 
         Dim MyCollection As Collection = Nothing
 
-        MyCollection = CType(MyClipboard.GetData(Me.Name), Collection)
+        MyCollection = CType(Prg.MyClipboard.GetData(Me.Name), Collection)
 
         ' If nothing was copied under this name, the fields are left unchanged.
         If IsNothing(MyCollection) = True Then Exit Sub

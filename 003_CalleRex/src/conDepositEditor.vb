@@ -6,7 +6,7 @@ Public Class conDepositEditor
 
     Private ItemToEdit As DBClasses.DepositClass
     Public Event EditCanceled(TempWorkUID)
-    Public Event EditOK(TempWorkUID As Long, TempList)
+    Public Event EditOK(TempWorkUID As Long, TempList As Object)
 
     Sub New(Optional ByRef TempItemToEdit As DBClasses.DepositClass = Nothing)
 

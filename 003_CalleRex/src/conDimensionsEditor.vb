@@ -34,7 +34,7 @@ Public Class conDimensionsEditor
         ' go in, so an unchanged edit raises EditOK with an empty list.
         Dim SQLs As New List(Of String)
         Dim Col As Collection = Nothing
-        Col = DBClasses.GetShortProperties(ItemToEdit)
+        Col = DBClasses.DBClasses.GetShortProperties(ItemToEdit)
 
         Dim L As Decimal = 0.0
         ' Val reads digits up to the first character it cannot parse and gives 0 for empty text,

@@ -39,10 +39,10 @@ Public Class conFlowMenu
     ''' The name must have been added with AddButton, because the lookup result is dereferenced
     ''' directly.
     ''' </summary>
-    Default Public ReadOnly Property MyControls(ByVal TempName As String) As Control
+    Default Public ReadOnly Property Item(ByVal TempName As String) As Object
         Get
             'Retrieve a control
-            MyControls = GetFlowMenuData(TempName).Control
+            Item = GetFlowMenuData(TempName).Control
         End Get
     End Property
 
@@ -727,4 +727,13 @@ Public Class conFlowMenu
         ' Leaving starts the delayed collapse when the bar holds no notes.
         ResizeFlowNotes()
     End Sub
+End Class
+''' <summary>
+''' One entry of a flow menu: the big and mini buttons and the control they show.
+''' </summary>
+Public Class FlowMenuButtonsAndControlsClass
+    Public Name As String = ""
+    Public BackButtonBig As BackButton = Nothing
+    Public BackButtonMini As BackButton = Nothing
+    Public Control As Control = Nothing
 End Class

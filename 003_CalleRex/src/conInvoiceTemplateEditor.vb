@@ -79,7 +79,7 @@ Public Class conInvoiceTemplateEditor
 
         Prg.UI.AddSplitContainerHandler(Me)
 
-        General.FillListBoxWithList(Prg.DB.Business.Tongues.GetPropertyValuesFromObject("Name"), comboLanguage, True)
+        General.FillListBoxWithList(General.GetPropertyValuesFromObject(Prg.DB.Business.Tongues, "Name"), comboLanguage, True)
 
         tName.Text = ItemToEdit.Name
         tMarginTop.Text = ItemToEdit.PageSetup.MarginTop.ToString

@@ -70,7 +70,7 @@ Public Class conInvoicesTabs
                 TempPrintText = Prg.DB.Business.FillData(TempPrintText)
                 TempPrintText = CurrentStore.FillData(TempPrintText)
 
-                SimplePrint.GetPrintout(TempPrintText, Nothing, True)
+                SimplePrint.GetPrintout(TempPrintText, , True)
             Else
                 Prg.ErrorManager.AddError("conInvoicesTabs->PrintInvoiceHandler: Could not find template: " + comboTemplates.SelectedItem)
             End If

@@ -31,7 +31,7 @@ Public Class conLocationEditor
 
 #Region " Control Event Handlers "
     Public Event EditCanceled(ByVal TempWorkUID)
-    Public Event EditOK(ByVal TempWorkUID As Long, ByVal TempList)
+    Public Event EditOK(ByVal TempWorkUID As Long, ByVal TempList As Object)
 
     Private Sub bOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOK.Click
 

@@ -454,7 +454,7 @@ Partial Public Class conManagementStores
                     TempString = Prg.DB.Business.FillData(TempString)
                     TempString = CurrentStore.FillData(TempString)
 
-                    TempSimplePrint.GetPrintout(TempString, Nothing, True)
+                    TempSimplePrint.GetPrintout(TempString, , True)
                 End If
 
 

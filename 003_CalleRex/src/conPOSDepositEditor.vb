@@ -1,7 +1,7 @@
 Public Class conPOSDepositEditor
     Dim ItemToEdit As Collection = Nothing
     Public Event EditCanceled(ByVal TempWorkUID)
-    Public Event EditOK(ByVal TempWorkUID As Long, ByVal TempList)
+    Public Event EditOK(ByVal TempWorkUID As Long, ByVal TempList As Object)
     Dim Deposit As DBClasses.DepositClass = Nothing
 
     Public Sub New(Optional ByRef TempItemToEdit As Object = Nothing)

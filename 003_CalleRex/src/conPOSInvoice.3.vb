@@ -25,7 +25,7 @@ Partial Public Class conPOSInvoice
 
         comboLanguage.SetObjectToMonitor(Prg.DB.Business.WorkUID, "Tongues", "Name")
 
-        AddHandler DateTimeUpdaterTimer.Tick, AddressOf DateTimeUpdaterCallBack
+        AddHandler DateTimeUpdaterTimer.Tick, AddressOf UpdateDateTime
         DateTimeUpdaterTimer.Enabled = True
 
         ShowTotals()

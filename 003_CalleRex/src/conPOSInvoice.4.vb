@@ -168,7 +168,7 @@ Partial Public Class conPOSInvoice
                     TempResult = Prg.DB.Business.FillData(TempResult)
                     TempResult = CurrentStore.FillData(TempResult)
 
-                    TempPrint.GetPrintout(TempResult, Nothing, False)
+                    TempPrint.GetPrintout(TempResult, , False)
                 Else
                     Prg.ErrorManager.AddError("conInvoicesTabs->PrintInvoiceHandler: Could not find template: " + comboTemplates.SelectedItem)
                 End If
@@ -594,7 +594,7 @@ Partial Public Class conPOSInvoice
 
         If flowInvoiceItems.Controls.Count > 0 Then
             For Each TempItem As InvoiceItemControl In flowInvoiceItems.Controls
-                If TempItem.ItemType <> InvoiceItemType.Coupon Then
+                If TempItem.ItemType <> InvoiceItemControl.eItemType.Coupon Then
                     TempItemsTotal += TempItem.GetItemTotalBeforeTaxes
                 End If
             Next

@@ -62,7 +62,7 @@ Public Class conPeople
         MyFlowMenu.SelectButton("Person")
 
         ' "Person" must match the name given to AddButton for the conPeoplePerson control.
-        Dim _MyControl As conPeoplePerson = MyFlowMenu.ButtonControl("Person")
+        Dim _MyControl As conPeoplePerson = MyFlowMenu("Person")
         _MyControl.ShowPerson(TempData, TempShowTab)
     End Sub
     Public Sub ShowSection(ByVal TempSectionNames As List(Of String))

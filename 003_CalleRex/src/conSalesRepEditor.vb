@@ -25,7 +25,7 @@ Public Class conSalesRepEditor
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        SetCulture()
+        Prg.SetCulture()
 
         ' This object is only read here; edits go back through EditOK and are never written to it.
         ItemToEdit = TempItemToEdit
@@ -100,7 +100,7 @@ Public Class conSalesRepEditor
             ' The whole current list is sent, not just the difference, so the caller gets the full
             ' access set. Since listAccess is sorted, it goes out in sorted order.
             TempList.Add("=" & TempShortProperties("Access").ToString())
-            TempList.Add(EncodeMessage(TempCommitList))
+            TempList.Add(General.EncodeMessage(TempCommitList))
         End If
 
         ' Raised even when nothing changed; TempList is then empty.

@@ -40,7 +40,7 @@ Public Class conShippingServicesEditor
         Dim Msg As Collection = Nothing
 
 
-        Msg = ItemToEdit.GetShortProperties
+        Msg = GetShortProperties(ItemToEdit)
         Dim TempValue = tabTongues.GetValues("tName", "Text")
         tmp = General.EncodeMessage(TempValue)
 

@@ -860,10 +860,10 @@ Public Class fMain
     Private Sub StatusUpdatedDelegate()
 
         Select Case Communications.ConnectionStatus
-            Case eConnectionStatus.Connected
+            Case CommunicationsClass.eConnectionStatus.Connected
                 InitialiseUIConnected()
 
-            Case eConnectionStatus.EditInitializationDB
+            Case CommunicationsClass.eConnectionStatus.EditInitializationDB
                 ' During database initialisation the wait panel covers the form, and the connect
                 ' and login overlays are hidden.
                 panelWait.Visible = True
@@ -871,13 +871,13 @@ Public Class fMain
                 MyConnect.Visible = False
                 MyDBLogin.Visible = False
 
-            Case eConnectionStatus.Connecting
+            Case CommunicationsClass.eConnectionStatus.Connecting
                 lStatus.Text = Prg.Language.Translate("Connecting")
 
-            Case eConnectionStatus.NeedLogin
+            Case CommunicationsClass.eConnectionStatus.NeedLogin
                 InitialiseUINotConnected()
 
-            Case eConnectionStatus.NotConnected
+            Case CommunicationsClass.eConnectionStatus.NotConnected
                 InitialiseUINotConnected()
         End Select
     End Sub

@@ -32,7 +32,7 @@ Public Class tabPageWebStatsAgents
             CurrentWebSite = Prg.DB.ProcessDataRequestGetWebSite(CurrentWebSite.WorkUID)
 
             GetAgents()
-            AddModifiedEventMonitor(Me, ObjDelegate_ModifiedObjectDelegate, CurrentWebSite.WorkUID, "CurrentWebSite", True)
+            EventMonitorClass.AddModifiedEventMonitor(Me, ObjDelegate_ModifiedObjectDelegate, CurrentWebSite.WorkUID, "CurrentWebSite", True)
         End If
     End Sub
     Private Sub SetAccessUI(ByRef TempAccess As List(Of String)) Handles DB.UpdateAccess
@@ -41,7 +41,7 @@ Public Class tabPageWebStatsAgents
         'Check whether our tab is being closed
         If TempTabTag = CurrentDate Then
             'Remove monitors
-            RemoveMonitors(Me)
+            EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
 
             'Save then screen's splitter positions
@@ -171,7 +171,7 @@ Public Class tabPageWebStatsAgents
 
             Dim EditLines As New List(Of String)
             Dim Properties As Collection = Nothing
-            Properties = DBClasses.GetShortProperties(CurrentWebSite)
+            Properties = DBClasses.DBClasses.GetShortProperties(CurrentWebSite)
 
             'Update Excluded
             Dim NewExcludedAgents As New List(Of String)
