@@ -137,7 +137,7 @@ Public Class ProgramClass
         ' The folder of the executable plus "Resources\". For example, ...\POS\POS.exe gives
         ' ...\POS\Resources\.
         Prg.ResourcePath = Application.ExecutablePath
-        Prg.ResourcePath = Prg.ResourcePath.Substring(0, Prg.ResourcePath.LastIndexOf("\")) + "\Resources\"
+        Prg.ResourcePath = Prg.ResourcePath.Substring(0, Prg.ResourcePath.LastIndexOfAny("\/")) + "\Resources\"
 
         Prg.ProgramPath = Application.LocalUserAppDataPath
         If Not Prg.ProgramPath.EndsWith("\") Then
