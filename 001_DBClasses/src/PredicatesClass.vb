@@ -12,7 +12,7 @@ Public Class PredicatesClass
         End Set
     End Property
 
-    Public Function DBUserClassFindByName(ByVal TempDBUser As DBUserClass) As Boolean
+    Public Function DBUserClassFindByName(ByVal TempDBUser As Object) As Boolean
         ' Lowercases both sides, so the match ignores case.
         Return TempDBUser.Name.ToLower() = Me._PredicateFindString.ToLower()
     End Function
