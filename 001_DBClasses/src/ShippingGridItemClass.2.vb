@@ -94,7 +94,7 @@ Public Class ShippingGridItemClass
                 Next
 
             Case Else
-                ModGeneral.Prg.ErrorManager.AddError("ShippingGridItemClass->LoadFromList: Unknown ShippingGridData list version: " & TempVersion)
+                MsgBox("ShippingGridItemClass->LoadFromList: Unknown ShippingGridData list version: " & TempVersion)
         End Select
     End Sub
 
