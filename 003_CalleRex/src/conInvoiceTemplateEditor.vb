@@ -226,7 +226,7 @@ Public Class conInvoiceTemplateEditor
     Private Sub comboPrinters_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles comboPrinters.SelectedIndexChanged
         Dim TempMsg As String
         Dim ls As List(Of String)
-        Dim TempPrinterInfo As GeneralClass.PRINTER_INFO_2
+        Dim TempPrinterInfo As ClientServerGeneralClass.PRINTER_INFO_2
         Dim TempPrinterSettings As Printing.PrinterSettings
         Dim TempPageSettings As System.Drawing.Printing.PageSettings
 
