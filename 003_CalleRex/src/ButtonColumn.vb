@@ -95,7 +95,7 @@ Public Class ButtonCell
 
     Public Overrides ReadOnly Property EditType() As System.Type
         Get
-            Return GetType(String)
+            Return Nothing
         End Get
     End Property
 

@@ -33,6 +33,19 @@ Public Class DBGrid
 #End Region
 
     ''' <summary>
+    ''' Mono's cell collection inserts a cell set here without removing the one it replaces, so
+    ''' that one is removed and the row keeps one cell per column.
+    ''' </summary>
+    Default Public Overloads Property Item(ByVal TempColIndex As Integer, ByVal TempRowIndex As Integer) As DataGridViewCell
+        Get
+            Return MyBase.Item(TempColIndex, TempRowIndex)
+        End Get
+        Set(ByVal value As DataGridViewCell)
+            MyBase.Item(TempColIndex, TempRowIndex) = value
+            If Rows(TempRowIndex).Cells.Count > ColumnCount Then Rows(TempRowIndex).Cells.RemoveAt(TempColIndex + 1)
+        End Set
+    End Property
+    ''' <summary>
     ''' Indexes past the stored range return -1 instead of throwing.
     ''' </summary>
     Public Property ComboSelectedIndex(ByVal TempIndex As Integer)

@@ -49,7 +49,7 @@ Public Class conInvoiceTemplateEditor
     Public Delegate Sub Delegate_GotPrinterNamesDelegate(ByVal TempPrinterNames As List(Of String))
     Private ObjDelegate_GotPrinterNamesDelegate As New Delegate_GotPrinterNamesDelegate(AddressOf GotPrinterNamesDelegate)
     Private Sub GotPrinterNamesDelegate(ByVal TempPrinterNames As List(Of String))
-        General.FillListBoxWithList(TempPrinterNames, comboPrinters, True)
+        General.FillListBoxWithList(TempPrinterNames, comboPrinters, False)
 
         ' The flag is set before the default printer is selected. That selection then runs
         ' comboPrinters_SelectedIndexChanged and loads the formats, resolutions and sources.
