@@ -38,6 +38,8 @@ Public Class conManagementSalesReps
 
     Private Sub EditModeChanged(ByVal TempEnabled As Boolean) Handles UI.EditModeChanged
         bSalesRepEdit.Visible = TempEnabled
+        bAddSalesRep.Visible = TempEnabled
+        bAddStoreToSalesRep.Visible = TempEnabled
     End Sub
 
 
