@@ -57,7 +57,7 @@ Public Class tabReportsTaxesYear
         WaitPanel.BringToFront()
     End Sub
 
-    Private Sub HideWaitPanel()
+    Protected Sub HideWaitPanel()
         Dim WaitPanel As conWaitPanel = Nothing
         WaitPanel = General.GetControlByName(Me, "WaitPanel")
         WaitPanel.Hide()
@@ -82,7 +82,7 @@ Public Class tabReportsTaxesYear
     ' of the asynchronous nature of the calls, so different results may come out of
     ' order that they were called
     Delegate Sub Delegate_GotSearchInvoicesYearResultDelegate(ByRef TempData As Collection)
-    Private Sub GotSearchInvoicesYearResultDelegate(ByRef TempData As Object)
+    Protected Overridable Sub GotSearchInvoicesYearResultDelegate(ByRef TempData As Object)
         ' Sales grids take their tax columns from TaxNames, and purchase grids from
         ' PurchasesTaxNames.
         FillGrid(gridSales, TempData("Data")("SalesReport"), TempData("Data")("TaxNames"), False)
@@ -109,7 +109,7 @@ Public Class tabReportsTaxesYear
         HideWaitPanel()
     End Sub
 
-    Private Sub FillGrid(ByRef TempGrid As DBGrid, ByRef TempData As Dictionary(Of Integer, Dictionary(Of String, Decimal)), ByVal TempTaxNames As List(Of String), ByVal TempQuarterReport As Boolean)
+    Protected Sub FillGrid(ByRef TempGrid As DBGrid, ByRef TempData As Dictionary(Of Integer, Dictionary(Of String, Decimal)), ByVal TempTaxNames As List(Of String), ByVal TempQuarterReport As Boolean)
         Dim XX As Integer
         Dim TempDictionary As New Dictionary(Of Integer, Dictionary(Of String, Decimal))
         TempDictionary = TempData
