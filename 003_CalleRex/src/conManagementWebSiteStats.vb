@@ -489,7 +489,15 @@ Public Class conManagementWebSiteStats
 
         If IsNothing(TabPage) Then
 
-            AddTabStatsVisits(CurrentYear, CurrentMonth, True)
+            ' Mono's chart control (DataVisualization) throws in the tab's InitializeComponent; the
+            ' other statistics tabs go on working.
+            Try
+                AddTabStatsVisits(CurrentYear, CurrentMonth, True)
+            Catch ex As Exception
+                Cursor = Cursors.Default
+                Prg.ErrorManager.AddError("conManagementWebSiteStats->bShowVisits_Click: " & ex.Message)
+                Exit Sub
+            End Try
 
             '| New Tab As Been Added, so Find Tab and Show It |'
             TabPage = General.FindTabByTag(tabcontrolStats, TabName)
