@@ -38,8 +38,9 @@ Public Class conWebSiteTemplateShowLanguage
             ' Recorded right after writing, so the timer only reacts to saves made by the editor.
             Me.FileLastModified = IO.File.GetLastWriteTime(Me.FileNameTemp)
 
-            ' Quoted so a path containing spaces reaches the editor as one argument.
-            Dim OpenPDF As Process = System.Diagnostics.Process.Start(Prg.POSSettings.HtmlEditorProgram, """" & Me.FileNameTemp & """")
+            ' Quoted so a path containing spaces reaches the editor as one argument, with this system's
+            ' separators (the web files path may hold backslashes).
+            Dim OpenPDF As Process = System.Diagnostics.Process.Start(Prg.POSSettings.HtmlEditorProgram, """" & Me.FileNameTemp.Replace("\", IO.Path.DirectorySeparatorChar) & """")
 
             Me.tMonitorFile.Enabled = True
             ' Every click creates a new file. All of them are deleted on Disposed, but only the
