@@ -324,7 +324,7 @@ Public Class DBClass
     Sub LoadTemplatePack(ByVal TempFileName As String, ByVal FillHTMLFilesData As Boolean)
 
         Dim TempFileData As String = ""
-        TempFileData = General.LoadBinaryFile(Prg.ResourcePath & "Initial Data\BasicTemplate.ttp")
+        TempFileData = General.LoadBinaryFile(TempFileName)
 
         Dim TempTemplatePack As Dictionary(Of String, Object) = General.DeSerialize(TempFileData, True)
 

@@ -9,6 +9,10 @@ Public Class DBCommandRecordClass
         RemoveObjectFromObject = 2
         AddMultipleObjectsToObject = 3
         RemoveMultipleObjectsFromObject = 4
+        AddObject = 1
+        Assign = 1
+        AssignList = 3
+        RemoveObjectsFromObject = 4
     End Enum
 
     ''' <summary>

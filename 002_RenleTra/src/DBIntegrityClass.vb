@@ -31,7 +31,7 @@ Public Class DBIntegrityClass
         Dim CurrentObject As Object
 
         NothingCount = 0
-        AllObjects = TempMainObject.GetAllReferencedObjects(Nothing)
+        AllObjects = TempMainObject.GetAllReferencedObjects()
 
         For Each CurrentObject In AllObjects
             If IsNothing(CurrentObject) Then

@@ -1233,7 +1233,7 @@ Public Class PrivaVanClass
 
             Dim TempBinaryFile As String = ""
             TempBinaryFile = General.LoadBinaryFile(TempFileFullPath)
-            Prg.DB.AddFileToObject(TempWorkUID, "Pictures", TempBinaryFile, "jpg")
+            Prg.DB.AddFileToObject(TempWorkUID, "Pictures", TempBinaryFile, "jpg", "")
 
             I = I + 1
 

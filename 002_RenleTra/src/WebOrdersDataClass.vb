@@ -1,5 +1,3 @@
-Imports ModGeneral.Prg
-Imports ModGeneral.General
 Imports DBClasses
 
 ''' <summary>
@@ -18,7 +16,7 @@ Public Class WebOrdersDataClass
         Dim ReturnMessage As Object = Nothing
 
         'get command
-        MessageData = DecodeMessage(TempSearch.CustomSearchParameter)
+        MessageData = General.DecodeMessage(TempSearch.CustomSearchParameter)
 
         ' MessageData(0) is the command, and the order commands read the order number from
         ' MessageData(1). An unrecognised command returns Nothing.
@@ -50,7 +48,7 @@ Public Class WebOrdersDataClass
             TempWebOrders = New Dictionary(Of String, WebOrderClass)
 
             'download file
-            TempData = PHPFileAccess.DownloadFile("TempFiles/SoldItems.txt")
+            TempData = Prg.PHPFileAccess.DownloadFile("TempFiles/SoldItems.txt")
 
             Dim TempLatestWebOrders As Dictionary(Of String, WebOrderClass)
             TempLatestWebOrders = New Dictionary(Of String, WebOrderClass)
@@ -278,7 +276,7 @@ Public Class WebOrdersDataClass
                                     If Not IsNothing(TempProduct) Then
                                         TempWebOrderQuantity.BundleName = TempProduct.GetBundleNameFromQuantity(TempBundleQuantity)(0)
                                     Else
-                                        ErrorManager.AddError("WebOrderDataClass->GetWebOrdersFromData: Product is nothing")
+                                        Prg.ErrorManager.AddError("WebOrderDataClass->GetWebOrdersFromData: Product is nothing")
                                     End If
 
                                     TempWebOrderProduct.Quantities.Add(TempWebOrderQuantity)
@@ -289,7 +287,7 @@ Public Class WebOrdersDataClass
 
                             TempWebOrder.Products.Add(TempWebOrderProduct)
                         Else
-                            ErrorManager.AddError("WebOrdersDataClass->GetWebOrdersFromData: Quantity, bundle and prices count do not match in order :" & TempWebOrder.OrderNumber)
+                            Prg.ErrorManager.AddError("WebOrdersDataClass->GetWebOrdersFromData: Quantity, bundle and prices count do not match in order :" & TempWebOrder.OrderNumber)
                             HasError = True
                         End If
 
@@ -298,7 +296,7 @@ Public Class WebOrdersDataClass
                         TempOrders.Add(TempWebOrder.OrderNumber, TempWebOrder)
                     Case Else
                         ' An unknown tag also stops parsing at once.
-                        ErrorManager.AddError("WebOrdersDataClass->GetWebOrdersFromData: Unknown command: " & TempTextLine)
+                        Prg.ErrorManager.AddError("WebOrdersDataClass->GetWebOrdersFromData: Unknown command: " & TempTextLine)
                         HasError = True
                 End Select
 
@@ -331,7 +329,7 @@ Public Class WebOrdersDataClass
                 If LatestWebOrders.ContainsKey(TempOrderNumber) Then
                     TempWebOrder = LatestWebOrders(TempOrderNumber)
                 Else
-                    ErrorManager.AddError("WebOrdersDataClass->GetWebOrder: Could not find web order number: " & TempOrderNumber)
+                    Prg.ErrorManager.AddError("WebOrdersDataClass->GetWebOrder: Could not find web order number: " & TempOrderNumber)
                     TempWebOrder = Nothing
                 End If
             End If
@@ -397,7 +395,7 @@ Public Class WebOrdersDataClass
 
         Dim ErrorMessage As String = ""
 
-        ErrorMessage = PHPFileAccess.MarkOrderAsProcessed(TempOrderNumber)
+        ErrorMessage = Prg.PHPFileAccess.MarkOrderAsProcessed(TempOrderNumber)
         ' The cache changes only when the site replies "OK". Any other reply is passed back to the
         ' caller as the error text.
         If ErrorMessage = "OK" Then
@@ -414,7 +412,7 @@ Public Class WebOrdersDataClass
         SyncLock LatestWebOrders
             Dim ErrorMessage As String = ""
 
-            ErrorMessage = PHPFileAccess.MarkOrderAsUnProcessed(TempOrderNumber)
+            ErrorMessage = Prg.PHPFileAccess.MarkOrderAsUnProcessed(TempOrderNumber)
             If ErrorMessage = "OK" Then
                 If LatestWebOrders.ContainsKey(TempOrderNumber) Then
                     LatestWebOrders(TempOrderNumber).QuantitiesHaveBeenProcessed = False
@@ -429,7 +427,7 @@ Public Class WebOrdersDataClass
         SyncLock LatestWebOrders
             Dim ErrorMessage As String = ""
 
-            ErrorMessage = PHPFileAccess.RemoveWebOrder(TempOrderNumber)
+            ErrorMessage = Prg.PHPFileAccess.RemoveWebOrder(TempOrderNumber)
             If ErrorMessage = "OK" Then
                 If LatestWebOrders.ContainsKey(TempOrderNumber) Then
                     ' The order stays in the cache unless the site confirmed the removal.

@@ -407,7 +407,7 @@ Public Class WebUpdaterClass
                 For Each TempBundle In TempProduct.Bundles
                     TempBundleList.Add(TempBundle)
                 Next
-                SortedList = General.GetSortedObjects(TempBundleList, "Quantity")
+                SortedList = General.GetSortedObjects(TempBundleList, "Quantity", False, 0)
 
                 For Each TempBundle As BundleClass In SortedList
                     Dim TempStringBundleProductList As New List(Of String)
@@ -1156,7 +1156,7 @@ Public Class WebUpdaterClass
         For Each TempSource In TempShippingRates
             TempSourceList.Add(TempSource)
         Next
-        FinalList = General.GetSortedObjects(TempSourceList, "ShippingService.MaxWeight")
+        FinalList = General.GetSortedObjects(TempSourceList, "ShippingService.MaxWeight", False, 0)
 
         TempStringList = New List(Of String)
 

@@ -355,7 +355,7 @@ Partial Public Class fMain
 
     Private Sub InitialisePaths()
         Prg.ResourcePath = Application.ExecutablePath
-        Prg.ResourcePath = Prg.ResourcePath.Substring(0, Prg.ResourcePath.LastIndexOf("\")) & "\Resources\"
+        Prg.ResourcePath = Prg.ResourcePath.Substring(0, Prg.ResourcePath.LastIndexOfAny("\/")) & "\Resources\"
         Prg.ProgramPath = Application.LocalUserAppDataPath
         If Prg.ProgramPath.EndsWith("\") = False Then Prg.ProgramPath &= "\"
 

@@ -146,15 +146,15 @@ Partial Public Class fMain
     End Sub
 
     Private Sub ServerEventDisconnected() Handles ClientEvent.Disconnected
-        General.Delegates.ObjDelegate_UpdateObject(lStatus, 1, Prg.Language.Translate("Disconnected"))
+        General.Delegates.ObjDelegate_UpdateObject(lStatus, "Text", Prg.Language.Translate("Disconnected"))
         Prg.Client.LoggedIn = False
         ProcessEventDisconnect()
         Me.Invoke(ObjDelegate_ReConnect)
     End Sub
 
     Private Sub ProcessEventConnected(ByRef TempList As List(Of String))
-        General.Delegates.ObjDelegate_UpdateObject(lStatus, 1, Prg.Language.Translate("Connected"))
-        General.Delegates.ObjDelegate_UpdateObject(mConnect, 1, Prg.Language.Translate("&Disconnect"))
+        General.Delegates.ObjDelegate_UpdateObject(lStatus, "Text", Prg.Language.Translate("Connected"))
+        General.Delegates.ObjDelegate_UpdateObject(mConnect, "Text", Prg.Language.Translate("&Disconnect"))
         Prg.Client.RandomKey = General.Decrypt(Prg.Client.ConnectionPassword, TempList(0))
         Prg.Client.LoggedIn = True
     End Sub
@@ -167,9 +167,9 @@ Partial Public Class fMain
 
     Private Sub ProcessEventDisconnect()
         Prg.Client.Disconnect()
-        General.Delegates.ObjDelegate_UpdateObject(lStatus, 1, Prg.Language.Translate("Disconnected"))
-        General.Delegates.ObjDelegate_UpdateObject(mConnect, 1, Prg.Language.Translate("&Connect"))
-        General.Delegates.ObjDelegate_UpdateObject(mConfigure, 2, True)
+        General.Delegates.ObjDelegate_UpdateObject(lStatus, "Text", Prg.Language.Translate("Disconnected"))
+        General.Delegates.ObjDelegate_UpdateObject(mConnect, "Text", Prg.Language.Translate("&Connect"))
+        General.Delegates.ObjDelegate_UpdateObject(mConfigure, "Enabled", True)
         Me.Invoke(ObjDelegate_Initialise)
     End Sub
 
@@ -321,7 +321,14 @@ Partial Public Class fMain
     End Sub
 
     Private Sub ProcessEventSalesRepPassword(ByRef TempList As List(Of String))
-        Me.Invoke(ObjDelegate_VerifyDBUserPasswordDelegate, TempList(0), TempList(1))
+        Dim TempDBUser As DBUserClass = Prg.DB.FindDBUserByName(TempList(0))
+        If IsNothing(TempDBUser) = False Then
+            If Me.Invoke(ObjDelegate_VerifyDBUserPasswordDelegate, TempList(0), TempList(1)) Then
+                Prg.DB.Comm.SendLoggedInOK(TempDBUser)
+            Else
+                Prg.DB.Comm.SendPasswordError(TempDBUser)
+            End If
+        End If
     End Sub
 
     Private Sub ProcessEventInitDBData(ByRef TempList As List(Of String))
@@ -331,7 +338,7 @@ Partial Public Class fMain
         If IsNothing(Prg.DB.Business) Then
             Prg.DB.Business = General.DeSerialize(TempList(0), True)
             Dim UIDS As New List(Of Object)
-            UIDS = Prg.DB.Business.GetAllReferencedObjects(Nothing)
+            UIDS = Prg.DB.Business.GetAllReferencedObjects()
             For Each Obj In UIDS
                 DBFileClass.AddModifiedObject(Obj)
                 Obj.Modified = True

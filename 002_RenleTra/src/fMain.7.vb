@@ -18,7 +18,7 @@ Partial Public Class fMain
     Public Delegate Sub Delegate_ProcessDBUnLockRequestDelegate(ByVal TempReplyTo As String, ByVal TempItemToUnLock As String)
     Public Delegate Sub Delegate_AddTrace(ByVal TempString As String)
     Public Delegate Sub Delegate_ShowPreloadingLabel(ByVal TempVisible As Boolean, ByVal TempText As String)
-    Public Delegate Sub Delegate_VerifyDBUserPasswordDelegate(ByVal TempUserName As String, ByVal TempPassword As String)
+    Public Delegate Function Delegate_VerifyDBUserPasswordDelegate(ByVal TempUserName As String, ByVal TempPassword As String) As Boolean
     Public Delegate Sub Delegate_RemoveDBUserDelegate(ByVal TempUserName As String)
     Public Delegate Sub Delegate_ProcessDBModifyDelegate(ByVal TempReplyTo As String, ByVal TempParameters As String)
     Public Delegate Sub Delegate_ProcessDBCreateCouponsDelegate(ByVal TempReplyTo As String, ByVal TempParameters As String)
@@ -300,8 +300,6 @@ Partial Public Class fMain
 
         End If
     End Sub
-
-    Private Property PrivaVan As PrivaVanClass
 
     Private Sub mImportOldClients_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mImportOldClients.Click
         Dim TempAnswer As MsgBoxResult = MsgBox("Overwrite Persons Data with old clients?", MsgBoxStyle.YesNo)

@@ -63,19 +63,13 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Looks up a localized string similar to AB|Alberta
-        '''BC|British Columbia
-        '''MB|Manitoba
-        '''NB|New Brunswick
-        '''NL|Newfoundland and Labrador
-        '''NT|Northwest Territories
-        '''NS|Nova Scotia
-        '''NU|Nunavut
-        '''ON|Ontario
-        '''PE|Prince Edward Island
-        '''QC|Québec
-        '''SK|Saskatchewan
-        '''YT|Yukon.
+        '''  Looks up a localized string similar to Alberta
+        '''British Columbia
+        '''Manitoba
+        '''...
+        '''Quebec
+        '''Saskatchewan
+        '''Yukon.
         '''</summary>
         Friend ReadOnly Property CanadaProvinces() As String
             Get
