@@ -500,7 +500,7 @@ ErrLabel:
         Dim TempPath As String = ""
         ' Without a backslash LastIndexOf gives -1, so the whole string is returned. Example:
         ' "C:\a\b.txt" gives "b.txt".
-        TempPath = TempFile.Substring(TempFile.LastIndexOf("\") + 1)
+        TempPath = TempFile.Substring(TempFile.LastIndexOfAny("\/") + 1)
         Return TempPath
     End Function
 

@@ -399,6 +399,7 @@ Partial Public Class fMain
             ' It is set before Application.Restart, which closes this instance's forms.
             ForceRestart = True                             'A restart is required
             Application.Restart()                       'Restarting the program
+            End                                         'Mono leaves this form disposed in its Load, so this instance ends here
         Else
             ' The End that follows stops the process, so Return is not reached with False.
             MsgBox(Prg.Language.Translate("Initialisation canceled."))
