@@ -32,12 +32,12 @@ Public Class DBCommunicationsClass
         Dim TempSalesRep As New DBClasses.SalesRepClass
         Dim TempPerson As New DBClasses.PersonClass
 
-        TempDBUser.SalesRep.SaveToList(TempList)
+        TempDBUser.SalesRep.SaveToList(TempList, True)
         TempSalesRep.LoadFromList(TempList)
 
         TempList.Clear()
 
-        TempDBUser.SalesRep.Person.SaveToList(TempList)
+        TempDBUser.SalesRep.Person.SaveToList(TempList, True)
         TempPerson.LoadFromList(TempList)
         TempSalesRep.Person = TempPerson
 
@@ -56,7 +56,7 @@ Public Class DBCommunicationsClass
             Dim TempStore As New DBClasses.StoreClass
             Dim TempList As New List(Of String)
 
-            TempDBUser.SalesRep.Stores(0).SaveToList(TempList)
+            TempDBUser.SalesRep.Stores(0).SaveToList(TempList, True)
             TempStore.LoadFromList(TempList)
 
             Client.SendValueTo(TempDBUser.Name, "[SetStore]", General.Serialize(TempStore))
@@ -308,7 +308,7 @@ Public Class DBCommunicationsClass
         TempMessage.Add("[DBData]")
         TempMessage.Add("Business")
         Dim TempBusiness As New DBClasses.BusinessClass
-        DB.Business.SaveToList(TempList)
+        DB.Business.SaveToList(TempList, True)
         TempBusiness.LoadFromList(TempList)
 
         TempMessage.Add(General.Serialize(TempBusiness))
@@ -325,7 +325,7 @@ Public Class DBCommunicationsClass
         TempMessage.Add("[DBData]")
         TempMessage.Add("Business")
         Dim TempBusiness As New DBClasses.BusinessClass
-        DB.Business.SaveToList(TempList)
+        DB.Business.SaveToList(TempList, True)
         TempBusiness.LoadFromList(TempList)
 
         TempList.Clear()
@@ -362,7 +362,7 @@ Public Class DBCommunicationsClass
 
             Dim TempShippingGrid As New DBClasses.ShippingGridClass()
             TempList.Clear()
-            DB.Business.ShippingGrid.SaveToList(TempList)
+            DB.Business.ShippingGrid.SaveToList(TempList, True)
             TempShippingGrid.LoadFromList(TempList)
             TempBusiness.ShippingGrid = TempShippingGrid
 
@@ -370,7 +370,7 @@ Public Class DBCommunicationsClass
 
         Dim TempWebSite As New DBClasses.WebSiteClass()
         TempList.Clear()
-        DB.Business.WebSite.SaveToList(TempList)
+        DB.Business.WebSite.SaveToList(TempList, True)
         TempWebSite.LoadFromList(TempList)
         TempBusiness.WebSite = TempWebSite
 
@@ -390,7 +390,7 @@ Public Class DBCommunicationsClass
         Dim TempBusinessHours As New DBClasses.BusinessHoursClass
         Dim TempBusinessHoursToSend As DBClasses.BusinessHoursClass = Nothing
         TempBusinessHoursToSend = DBFileClass.AllObjects(TempWorkUID.ToString)
-        TempBusinessHoursToSend.SaveToList(TempList)
+        TempBusinessHoursToSend.SaveToList(TempList, True)
         TempBusinessHours.LoadFromList(TempList)
         TempMessage.Add(General.Serialize(TempBusinessHours))
         Client.SendListTo(TempDBUser.Name, TempMessage)
@@ -408,7 +408,7 @@ Public Class DBCommunicationsClass
         Dim TempStore As New DBClasses.StoreClass
         Dim TempStoreToSend As DBClasses.StoreClass = Nothing
         TempStoreToSend = DBFileClass.AllObjects(TempWorkUID.ToString)
-        TempStoreToSend.SaveToList(TempList)
+        TempStoreToSend.SaveToList(TempList, True)
         TempStore.LoadFromList(TempList)
         TempMessage.Add(General.Serialize(TempStore))
         Client.SendListTo(TempDBUser.Name, TempMessage)
