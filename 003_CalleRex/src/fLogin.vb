@@ -18,7 +18,7 @@ Public Class fLogin
 
     Private Sub bOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOK.Click
         ClickedOK = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub bCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bCancel.Click
