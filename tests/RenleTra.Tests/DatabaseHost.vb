@@ -24,9 +24,10 @@ Public Class DatabaseHost
 
     ''' <summary>
     ''' fMain.InitialiseDatabase with the data the four wizard pages give (a Canadian store in
-    ''' Quebec, English and French), in DataPath; the web files go to WebPath.
+    ''' Quebec, English and French), in DataPath; the web files go to WebPath. The settings it saves
+    ''' connect to VelsaTor on ServerPort as "DB".
     ''' </summary>
-    Public Sub InitialiseDatabase(ByVal DataPath As String, ByVal WebPath As String, ByVal BusinessName As String)
+    Public Sub InitialiseDatabase(ByVal DataPath As String, ByVal WebPath As String, ByVal BusinessName As String, Optional ByVal ServerPort As Integer = 5001)
         Dim TempPrg As Object = Prg()
         TempPrg.ResourcePath = ExeFolder() & "Resources/"
         TempPrg.Settings.DataPath = DataPath
@@ -34,6 +35,7 @@ Public Class DatabaseHost
         TempPrg.Language.Load(TempPrg.ResourcePath & "Language.txt")
         File.Copy(TempPrg.ResourcePath & "Initial Data/DataBase Data.txt", DataPath & "DataBase Data.txt", True)
         TempPrg.Settings.Load(TempPrg.SettingObjects, "")
+        TempPrg.Client.PortNo = ServerPort
 
         Dim TempBasicInfos As New Dictionary(Of String, Object) From {{"OwnerName", "Ann Roy"}, {"UserID", "Ann"}, {"UserPassword", "secret"},
             {"BusinessName", BusinessName}, {"UseMetric", True}, {"Languages", New List(Of String)({"English", "Français"})}}

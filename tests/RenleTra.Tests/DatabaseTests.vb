@@ -1,6 +1,7 @@
 Imports System.IO
 Imports Xunit
 
+<Collection("Sessions")>
 Public Class DatabaseTests
 
     <Fact>

@@ -1,0 +1,83 @@
+Imports DBClasses
+Imports Xunit
+
+''' <summary>
+''' A point of sale's session with RenleTra through VelsaTor (jobs R2-R4).
+''' </summary>
+<Collection("Sessions")>
+Public Class SessionTests
+    Implements IClassFixture(Of SessionFixture)
+
+    Private ReadOnly Fixture As SessionFixture
+
+    Public Sub New(ByVal TempFixture As SessionFixture)
+        Fixture = TempFixture
+    End Sub
+
+    Public Shared Function LogIn(ByVal Fixture As SessionFixture, ByVal TempName As String, Optional ByVal TempMonitor As Boolean = False) As PosClient
+        Dim TempPos As New PosClient(Fixture.Port, TempName, TempMonitor)
+        Assert.Equal("[OK]", TempPos.Request("[SalesRepPassword]", "Ann" & vbNullChar & "secret", "SalesRepPassword"))
+        Return TempPos
+    End Function
+
+    <Fact>
+    Public Sub SalesRepPassword_WrongThenRight_GivesSalesRepAndStore()
+        Using TempPos As New PosClient(Fixture.Port, "Pos1")
+            Assert.Equal("[Wrong]", TempPos.Request("[SalesRepPassword]", "Ann" & vbNullChar & "wrong", "SalesRepPassword"))
+            Assert.Equal("[OK]", TempPos.Request("[SalesRepPassword]", "Ann" & vbNullChar & "secret", "SalesRepPassword"))
+            PosClient.WaitFor("[DBReady]")
+            Dim TempSalesRep As SalesRepClass = PosClient.General.DeSerialize(PosClient.WaitFor("[SetSalesRep]")(1), True)
+            Assert.Equal("Ann Roy", TempSalesRep.Person.Name)
+            Dim TempStore As StoreClass = PosClient.General.DeSerialize(PosClient.WaitFor("[SetStore]")(1), True)
+            Assert.Equal("Canada Post", TempStore.DefaultShippingService)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DataRequests_GiveTheBusinessAndAnObject()
+        Using TempPos As PosClient = LogIn(Fixture, "Pos1")
+            Dim TempSalesRep As SalesRepClass = PosClient.General.DeSerialize(PosClient.WaitFor("[SetSalesRep]")(1), True)
+            Dim TempBusiness As BusinessClass = TempPos.RequestData("Business")
+            Assert.Equal("Test Shop", TempBusiness.Name)
+            Dim TempObject As SalesRepClass = TempPos.RequestData("ObjectFromWorkUID", TempSalesRep.WorkUID.ToString)
+            Assert.Equal("Ann", TempObject.ID)
+        End Using
+    End Sub
+
+End Class
+
+''' <summary>
+''' A modification by one point of sale, with its own database since it changes it.
+''' </summary>
+<Collection("Sessions")>
+Public Class ModifyTests
+    Implements IClassFixture(Of SessionFixture)
+
+    Private ReadOnly Fixture As SessionFixture
+
+    Public Sub New(ByVal TempFixture As SessionFixture)
+        Fixture = TempFixture
+    End Sub
+
+    <Fact>
+    Public Sub Modify_LockedObject_IsSentToMonitorsAndKeptAfterRestart()
+        Dim TempWorkUID As String
+        Using TempWatcher As PosClient = SessionTests.LogIn(Fixture, "Pos2", True), TempPos As PosClient = SessionTests.LogIn(Fixture, "Pos1")
+            TempWorkUID = CType(TempPos.RequestData("Business"), BusinessClass).WorkUID.ToString
+            Assert.Equal("[DBLockOK]", TempPos.Request("[Lock]", TempWorkUID, "LockResult"))
+            Assert.Equal("[NoLock]", TempWatcher.Request("[Lock]", TempWorkUID, "LockResult"))
+
+            ' As CalleRex's DBClass.ModifyObject sends one property.
+            Dim TempName As String = "=" & DBClasses.DBClasses.GetShortProperties(New BusinessClass)("Name").ToString
+            TempPos.Client.SendValue("[DBModify]", PosClient.General.EncodeMessage(New List(Of String)({"List", TempWorkUID, TempWorkUID, TempName, "Renamed Shop", "[-]"})))
+            PosClient.WaitFor("[DBObjectModified]", "DBClasses.BusinessClass:" & TempWorkUID)
+        End Using
+
+        Fixture.StopDatabase()
+        Fixture.StartDatabase()
+        Using TempPos As PosClient = SessionTests.LogIn(Fixture, "Pos1")
+            Assert.Equal("Renamed Shop", CType(TempPos.RequestData("Business"), BusinessClass).Name)
+        End Using
+    End Sub
+
+End Class
