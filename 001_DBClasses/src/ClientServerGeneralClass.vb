@@ -21,7 +21,7 @@ Partial Public Class ClientServerGeneralClass
     Private Declare Auto Function GetPrinter Lib "winspool.drv" Alias "GetPrinterW" (hPrinter As IntPtr, dwLevel As Integer, pPrinter As IntPtr, cbBuf As Integer, ByRef pcbNeeded As Integer) As Boolean
 
     Private Sub ShowError(TempText As String)
-        MsgBox(TempText)
+        If IsNothing(ErrorManager) Then MsgBox(TempText) Else ErrorManager.AddError(TempText)
     End Sub
 
 

@@ -1,5 +1,11 @@
 Partial Public Class ClientServerGeneralClass
 
+    ''' <summary>
+    ''' The program's error manager (an object with AddError(String)); ShowError reports through it
+    ''' when it is set, else with a MsgBox.
+    ''' </summary>
+    Public ErrorManager As Object = Nothing
+
 #Region "Monitor"
     ''' <summary>
     ''' Monitor holds the server's subscriptions (objects with User and EventName). Returns the

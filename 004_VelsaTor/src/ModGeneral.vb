@@ -6,5 +6,5 @@ Module ModGeneral
     ''' ModServer's listener reads its port from Prg during that module's initialization.
     ''' </summary>
     Public Prg As New ProgramClass
-    Public General As New ClientServerGeneralClass
+    Public General As New ClientServerGeneralClass With {.ErrorManager = Prg.ErrorManager}
 End Module

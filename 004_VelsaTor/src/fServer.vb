@@ -821,7 +821,9 @@ Public Class fServer
                         Return Prg.Language.Translate("Could not connect.")
                     End If
                 Else
-                    Return Prg.Language.Translate("Got empty document.")
+                    'Mono's WebBrowser loads no document: the page is read over HTTP.
+                    TempDocumentText = General.DownloadWebFile(TempWebAddress & "?password=" & TempPassword & "&port=" & TempPort)
+                    Return If(TempDocumentText = "", Prg.Language.Translate("Could not connect."), If(Len(TempDocumentText) <= 20, TempDocumentText, Prg.Language.Translate("Error on web page.")))
                 End If
             Else
                 Return Prg.Language.Translate("Web browser is not ready.")
@@ -852,7 +854,11 @@ Public Class fServer
         Prg.ErrorManager.BalloonTitle = "VelsaTor"
         Prg.ErrorManager.BalloonText = "An error occured."
 
+        Try
         Prg.EncryptionKey = General.Decrypt(General.StringToHex("KEY_PASSWORD_PLACEHOLDER"), General.HexToString("ENCRYPTED_KEY_HEX_PLACEHOLDER"))
+        Catch ex As Exception
+            Prg.ErrorManager.AddError("fServer->Load: EncryptionKey: " & ex.Message)
+        End Try
         ClientsTotalObject = GroupBox1
 
         lLocalAddress.Text = ""
@@ -862,7 +868,7 @@ Public Class fServer
 
         'Set system information for resources, programs, etc...
         Prg.ResourcePath = Application.ExecutablePath
-        Prg.ResourcePath = Prg.ResourcePath.Substring(0, Prg.ResourcePath.LastIndexOf("\")) & "\Resources\"
+        Prg.ResourcePath = Prg.ResourcePath.Substring(0, Prg.ResourcePath.LastIndexOfAny("\/")) & "\Resources\"
         Prg.ProgramPath = Application.LocalUserAppDataPath
         If Not Prg.ProgramPath.EndsWith("\") Then
             Prg.ProgramPath = Prg.ProgramPath & "\"
