@@ -114,6 +114,7 @@ Public Class fServer
 
     Private Sub ServerEventRemovedClient(ByVal TempClientIP As String) Handles ServerEvent.RemovedClient
         Dim TempUser As UserClass = Nothing
+        If Me.InvokeRequired Then Me.BeginInvoke(New ChatServerClass.RemovedClientEventHandler(AddressOf ServerEventRemovedClient), TempClientIP) : Return
 
         'Find user by IP:
         TempUser = Prg.FindUser("", TempClientIP)
