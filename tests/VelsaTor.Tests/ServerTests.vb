@@ -139,7 +139,7 @@ Public Class ServerTests
         TempSaved.ChatServer.BufferSize = 20000
         TempSaved.Server.Name = "Shop"
         TempSaved.Server.RemoteEnabled = True
-        TempSaved.Server.RemoteWebAddress = "http://127.0.0.1:8080/RemoteWebAddress"
+        TempSaved.Server.RemoteWebAddress = "http://127.0.0.1:8080/RemoteAddress.php"
         TempSaved.Server.AdminUser.Name = "Boss"
         TempSaved.Server.RequirePasswordForConfiguration = True
         TempSaved.Settings.Save(TempSaved.SettingObjects, TempSaved.EncryptionKey)
