@@ -79,7 +79,7 @@ Public Class conInvoiceTemplateEditor
 
         Prg.UI.AddSplitContainerHandler(Me)
 
-        General.FillListBoxWithList(Prg.DB.Business.Tongues.GetPropertyValuesFromObject("Name"), comboLanguage, True)
+        General.FillListBoxWithList(General.GetPropertyValuesFromObject(Prg.DB.Business.Tongues, "Name"), comboLanguage, True)
 
         tName.Text = ItemToEdit.Name
         tMarginTop.Text = ItemToEdit.PageSetup.MarginTop.ToString
@@ -226,7 +226,7 @@ Public Class conInvoiceTemplateEditor
     Private Sub comboPrinters_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles comboPrinters.SelectedIndexChanged
         Dim TempMsg As String
         Dim ls As List(Of String)
-        Dim TempPrinterInfo As GeneralClass.PRINTER_INFO_2
+        Dim TempPrinterInfo As ClientServerGeneralClass.PRINTER_INFO_2
         Dim TempPrinterSettings As Printing.PrinterSettings
         Dim TempPageSettings As System.Drawing.Printing.PageSettings
 
