@@ -1,20 +1,31 @@
+Imports DBClasses
 ''' <summary>
-''' The Add Purchase page of conPurchases. ClearData empties it for a new purchase each time its
-''' flow button is clicked. Only the members its callers use are here.
+''' The Add Purchase page of conPurchases: the purchase editor on a new purchase. OK sends it to
+''' the database, which gives it its ID; the page then starts again on a new purchase, as it does
+''' each time its flow button is clicked (ClearData).
 ''' </summary>
 Public Class conAddPurchase
     Inherits UserControl
-    Private lAddPurchase As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter}
-
-    Public Sub New()
-        Controls.Add(lAddPurchase)
-    End Sub
+    Private WithEvents PurchaseEditor As conPurchaseEditor = Nothing
 
     Public Sub Initialise()
-        lAddPurchase.Text = Prg.Language.Translate("Add Purchase")
+        If IsNothing(PurchaseEditor) Then ClearData()
     End Sub
 
     Public Sub ClearData()
-        Initialise()
+        If Not IsNothing(PurchaseEditor) Then PurchaseEditor.Dispose()
+        PurchaseEditor = New conPurchaseEditor(New PurchaseClass With {.InvoiceDate = Today})
+        PurchaseEditor.Dock = DockStyle.Fill
+        Prg.Language.TranslateControls(PurchaseEditor)
+        Controls.Add(PurchaseEditor)
+    End Sub
+
+    Private Sub PurchaseEditor_EditOK(ByVal TempWorkUID As Long, ByVal TempPurchase As Object) Handles PurchaseEditor.EditOK
+        Prg.DB.ModifyObject(0, TempPurchase, "Purchases")
+        ClearData()
+    End Sub
+
+    Private Sub PurchaseEditor_EditCanceled(ByVal TempWorkUID As Object) Handles PurchaseEditor.EditCanceled
+        ClearData()
     End Sub
 End Class

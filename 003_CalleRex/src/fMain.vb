@@ -1046,6 +1046,14 @@ Public Class fMain
         TempPOS.ShowWebOrder(CStr(TempData), TempShowTab)
     End Sub
 
+    ''' <summary>
+    ''' A picker (e.g. add a sales rep from the basket) shows the basket with its own action buttons.
+    ''' </summary>
+    Private Sub ShowBasketHandler(ByRef CallerControl As System.Windows.Forms.Control, ByRef TempActionButtons As List(Of DataButton), ByRef TempFilterBasketItemTypes As List(Of String), ByRef TempExcludeWorkUIDs As List(Of Long)) Handles UI.ShowBasket
+        MyFlowMenu.SelectButton("Basket")
+        CType(MyFlowMenu.Item("Basket"), conBasket).Initialise(TempActionButtons, TempFilterBasketItemTypes, TempExcludeWorkUIDs)
+    End Sub
+
     Private Sub BasketActionDone_Click()
 
 
