@@ -20,8 +20,13 @@ Public Class conAddPurchase
         Controls.Add(PurchaseEditor)
     End Sub
 
+    ''' <summary>
+    ''' The new purchase gets a WorkUID of its own, so that the event telling of it reaches no
+    ''' monitor of another object.
+    ''' </summary>
     Private Sub PurchaseEditor_EditOK(ByVal TempWorkUID As Long, ByVal TempPurchase As Object) Handles PurchaseEditor.EditOK
-        Prg.DB.ModifyObject(0, TempPurchase, "Purchases")
+        TempPurchase.WorkUID = Prg.DB.RequestNewWorkUIDs(1)
+        Prg.DB.ModifyObject(TempPurchase.WorkUID, TempPurchase, "Purchases")
         ClearData()
     End Sub
 
