@@ -507,9 +507,9 @@ ErrLabel:
     'Return only the path part from a file
     Public Function GetFilePath(TempFile As String) As String
         Dim TempPath As String = ""
-        If TempFile.Contains("\") = True Then
+        If TempFile.IndexOfAny("\/") >= 0 Then
             ' Example: "C:\a\b.txt" gives "C:\a\"; a name with no backslash gives "".
-            TempPath = TempFile.Substring(0, TempFile.LastIndexOf("\"))
+            TempPath = TempFile.Substring(0, TempFile.LastIndexOfAny("\/"))
             If TempPath.EndsWith("\") = False Then
                 TempPath += "\"
             End If

@@ -25,9 +25,9 @@ Public Class DatabaseHost
     ''' <summary>
     ''' fMain.InitialiseDatabase with the data the four wizard pages give (a Canadian store in
     ''' Quebec, English and French), in DataPath; the web files go to WebPath. The settings it saves
-    ''' connect to VelsaTor on ServerPort as "DB".
+    ''' connect to VelsaTor on ServerPort as "DB". BaseAddress is the web site's, without "HTTP://".
     ''' </summary>
-    Public Sub InitialiseDatabase(ByVal DataPath As String, ByVal WebPath As String, ByVal BusinessName As String, Optional ByVal ServerPort As Integer = 5001)
+    Public Sub InitialiseDatabase(ByVal DataPath As String, ByVal WebPath As String, ByVal BusinessName As String, Optional ByVal ServerPort As Integer = 5001, Optional ByVal BaseAddress As String = "shop.example/")
         Dim TempPrg As Object = Prg()
         TempPrg.ResourcePath = ExeFolder() & "Resources/"
         TempPrg.Settings.DataPath = DataPath
@@ -40,7 +40,7 @@ Public Class DatabaseHost
         Dim TempBasicInfos As New Dictionary(Of String, Object) From {{"OwnerName", "Ann Roy"}, {"UserID", "Ann"}, {"UserPassword", "secret"},
             {"BusinessName", BusinessName}, {"UseMetric", True}, {"Languages", New List(Of String)({"English", "Français"})}}
         Dim TempLocation As New Dictionary(Of String, Object) From {{"Country", "Canada"}, {"State", "Quebec"}}
-        Dim TempWebInfos As New Dictionary(Of String, Object) From {{"BaseAddress", "shop.example/"}, {"WebFilesLocalPath", WebPath},
+        Dim TempWebInfos As New Dictionary(Of String, Object) From {{"BaseAddress", BaseAddress}, {"WebFilesLocalPath", WebPath},
             {"InfosRequestsEmail", "info@shop.example"}, {"OrdersEmail", "orders@shop.example"}, {"TraskcingRequiredAmount", 100D},
             {"PaypalEmail", ""}, {"MemberLoginActivated", False}}
         Dim TempData As New Collection
