@@ -473,7 +473,7 @@ ErrLabel:
         ' JPEG quality setting requires.
         encoderParams.Param(0) = New System.Drawing.Imaging.EncoderParameter(System.Drawing.Imaging.Encoder.Quality, TempQuality)
         Dim jpgEncoder As System.Drawing.Imaging.ImageCodecInfo = GetEncoderInfo("image/jpeg")
-        TempImage.Save(TempFileName, jpgEncoder, encoderParams)
+        TempImage.Save(IO.Path.GetFullPath(TempFileName), jpgEncoder, encoderParams)
 
     End Sub
     Private Function GetEncoderInfo(ByVal mimeType As String) As System.Drawing.Imaging.ImageCodecInfo

@@ -1897,7 +1897,7 @@ Public Class DBClass
         General.SaveBinaryFile(Prg.Settings.DataPath & "Files\" & TempFileName, TempFileData, False)
 
         If TempExtension.ToLower = "jpg" Then
-            Dim TempImage As Image = New Bitmap(Prg.Settings.DataPath & "Files\" & TempFileName)
+            Dim TempImage As Image = New Bitmap(IO.Path.GetFullPath(Prg.Settings.DataPath & "Files\" & TempFileName))
             Dim TempThumbnail As Image = General.GetThumbnail(TempImage, 300, 300)
             Dim TempFileNameNoExtension As String = TempFileName.Substring(0, TempFileName.LastIndexOf("."))
             General.SaveJPG(TempThumbnail, Prg.Settings.DataPath & "Files\" & TempFileNameNoExtension & "-thumb." & TempExtension, 95)
@@ -1959,7 +1959,7 @@ Public Class DBClass
         TempExtension = General.GetFileExtension(TempFilePath)
 
         If TempExtension.ToLower = "jpg" Then
-            Dim TempImage As Image = New Bitmap(TempFilePath)
+            Dim TempImage As Image = New Bitmap(IO.Path.GetFullPath(TempFilePath))
             Dim TempThumbnail As Image = General.GetThumbnail(TempImage, 300, 300)
 
             Dim TempFileNameNoExtension As String = TempFilePath.Substring(0, TempFilePath.LastIndexOf("."))

@@ -184,7 +184,7 @@ Public Class WebUpdaterClass
                             End If
 
                             If IO.File.Exists(DestinationThumbnailFileName) Then
-                                ThumbnailBitmap = New Drawing.Bitmap(DestinationThumbnailFileName)
+                                ThumbnailBitmap = New Drawing.Bitmap(IO.Path.GetFullPath(DestinationThumbnailFileName))
                                 SourceBitmap = New Drawing.Bitmap(ThumbnailBitmap)
                                 ThumbnailBitmap.Dispose()
                                 PictureModified = True
@@ -212,7 +212,7 @@ Public Class WebUpdaterClass
                         If ProductModified Then
                             IO.File.Copy(SourceFileName & TempPicture.FileName, DestinationMainPicturesPath & TempPicture.FileName, True)
                             If Not Prg.DB.Business.WebSite.PicturesCopyright = "" Then
-                                CopyrightBitmap = New Drawing.Bitmap(DestinationMainPicturesPath & TempPicture.FileName)
+                                CopyrightBitmap = New Drawing.Bitmap(IO.Path.GetFullPath(DestinationMainPicturesPath & TempPicture.FileName))
                                 DestinationFileCopyRightPicture = New Drawing.Bitmap(CopyrightBitmap)
 
                                 CopyrightBitmap.Dispose()
@@ -234,7 +234,7 @@ Public Class WebUpdaterClass
 
 
                         If PictureModified Then
-                            General.SaveThumbnailJpg(New Drawing.Bitmap(SourceFileName & TempPicture.FileName), New Drawing.Size With {.Width = Prg.DB.Business.WebSite.ThumbnailMaxWidth, .Height = Prg.DB.Business.WebSite.ThumbnailMaxHeight}, DestinationThumbnailFileName, 95)
+                            General.SaveThumbnailJpg(New Drawing.Bitmap(IO.Path.GetFullPath(SourceFileName & TempPicture.FileName)), New Drawing.Size With {.Width = Prg.DB.Business.WebSite.ThumbnailMaxWidth, .Height = Prg.DB.Business.WebSite.ThumbnailMaxHeight}, DestinationThumbnailFileName, 95)
                             IO.File.SetLastWriteTime(DestinationThumbnailFileName, SourceLastWriteTime)
                             AddedFilesCount = AddedFilesCount + 1
                         End If

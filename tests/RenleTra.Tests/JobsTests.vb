@@ -101,7 +101,14 @@ Public Class JobsTests
 
     <Fact>
     Public Sub UpdateWebSite_WritesTheWebFiles_ThatSynchronizeSends()
-        Using TempPos As PosClient = SessionTests.LogIn(Fixture, "Pos1")
+        Using TempPos As PosClient = SessionTests.LogIn(Fixture, "Pos1", True)
+            ' tabPageProduct's picture import: a jpg, which gets its thumbnail in Files.
+            Dim TempProduct As ProductClass = AddProduct(TempPos)
+            Dim TempJpg As New MemoryStream
+            Using TempBitmap As New Drawing.Bitmap(40, 30)
+                TempBitmap.Save(TempJpg, Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
+            TempPos.Client.SendList(New List(Of String)({"[DBFiles]", "AddFileToObject", TempProduct.WorkUID.ToString, "Pictures", Text.Encoding.GetEncoding(1252).GetString(TempJpg.ToArray), "jpg", ""}))
             Dim TempWeb As String = Fixture.Folder & "db/web/"
             Directory.Delete(TempWeb, True)
             ' conManagementWebSiteUpdater: the update, then its status until it is finished.
@@ -116,6 +123,8 @@ Public Class JobsTests
                 Assert.True(Directory.Exists(TempWeb & TempFolder), TempFolder)
             Next
             Assert.NotEmpty(Directory.GetFiles(TempWeb & "Data", "*.php"))
+            Assert.Single(Directory.GetFiles(Fixture.Folder & "db/data/Files", "*-thumb.jpg", SearchOption.AllDirectories))
+            Assert.Single(Directory.GetFiles(TempWeb & "Pictures", "*-thumb.jpg", SearchOption.AllDirectories))
             Assert.True(File.Exists(TempWeb & "PHPFileAccess.php"))
 
             ' Synchronize preview, then synchronize: the web files go to the site, its stats come back.
