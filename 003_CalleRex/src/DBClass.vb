@@ -409,7 +409,7 @@ Partial Public Class DBClass
                     ' request value.
                     TempAnswer = RequestClass.GetRequest("[SalesRepPassword]", TempList(0) & vbNullChar & TempList(1), Answered)
                     If Answered Then
-                        If TempAnswer = "[SalesRepAlreadyLoggedIn]" Then
+                        If TempAnswer = "[AlreadyLoggedIn]" Then
                             MsgBox(Prg.Language.Translate("Sales Rep. already logged in."))
                         ElseIf TempAnswer = "[Wrong]" Then
                             If MsgBox(Prg.Language.Translate("Incorrect username or password, try again?"), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
