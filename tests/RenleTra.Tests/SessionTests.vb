@@ -21,7 +21,7 @@ Public Class SessionTests
     End Function
 
     <Fact>
-    Public Sub SalesRepPassword_WrongThenRight_GivesSalesRepAndStore()
+    Public Sub SalesRepPassword_WrongRightAgain_GivesSalesRepStoreThenAlreadyLoggedIn()
         Using TempPos As New PosClient(Fixture.Port, "Pos1")
             Assert.Equal("[Wrong]", TempPos.Request("[SalesRepPassword]", "Ann" & vbNullChar & "wrong", "SalesRepPassword"))
             Assert.Equal("[OK]", TempPos.Request("[SalesRepPassword]", "Ann" & vbNullChar & "secret", "SalesRepPassword"))
@@ -30,6 +30,7 @@ Public Class SessionTests
             Assert.Equal("Ann Roy", TempSalesRep.Person.Name)
             Dim TempStore As StoreClass = PosClient.General.DeSerialize(PosClient.WaitFor("[SetStore]")(1), True)
             Assert.Equal("Canada Post", TempStore.DefaultShippingService)
+            Assert.Equal("[AlreadyLoggedIn]", TempPos.Request("[SalesRepPassword]", "Ann" & vbNullChar & "secret", "SalesRepPassword"))
         End Using
     End Sub
 
