@@ -79,4 +79,24 @@ Public Class DatabaseHost
         Return New String() {TempBusiness.Name, TempBusiness.Stores.Count.ToString, TempBusiness.Stores(0).Address.DefaultShippingLocation.Name(0),
                              TempBusiness.SalesReps(0).ID, TempBusiness.WebSite.Templates.Count.ToString}
     End Function
+
+    ''' <summary>
+    ''' Opens the database, renames the business as a modification does (a record appended), then
+    ''' cleans it as File > Clean Database does. Returns the objects' count and the file's length
+    ''' before, and the file's length after.
+    ''' </summary>
+    Public Function CleanDatabase(ByVal DataPath As String, ByVal NewName As String) As Long()
+        Dim TempPrg As Object = Prg()
+        OpenDatabase(DataPath)
+        TempPrg.DB.Business.Name = NewName
+        TempPrg.DB.ModifyObjectDirect(TempPrg.DB.Business)
+        Dim TempCount As Long = RenleTra.DBFileClass.AllObjects.Count
+        Dim TempLength As Long = New FileInfo(DataPath & "POS Database.txt").Length
+        TempPrg.DB.CleanDB()
+        Return New Long() {TempCount, TempLength, New FileInfo(DataPath & "POS Database.txt").Length}
+    End Function
+
+    Public Function CountObjects() As Long
+        Return RenleTra.DBFileClass.AllObjects.Count
+    End Function
 End Class
