@@ -251,7 +251,7 @@ ErrLabel:
         For i = 0 To TempList.Count - 1
             ' GetFiles returns paths prefixed with the searched path, so cutting TempPath.Length
             ' leaves a path relative to TempPath.
-            TempList.Item(i) = TempList.Item(i).Substring(TempPath.Length)
+            TempList.Item(i) = IO.Path.GetFullPath(TempList.Item(i)).Substring(IO.Path.GetFullPath(TempPath).Length).Replace(IO.Path.DirectorySeparatorChar, "\")
         Next
 
         'Option to replace backslashes \ by forward slashes / so a file in a Windows machine can be found in a Linux one

@@ -96,6 +96,77 @@ Public Class DatabaseHost
         Return New Long() {TempCount, TempLength, New FileInfo(DataPath & "POS Database.txt").Length}
     End Function
 
+    ''' <summary>
+    ''' The two forms of the File menu's template packs on the database of DataPath: fTemplatePacker
+    ''' packs WebPath's files with Preview as its picture into PackFile; then the web site's
+    ''' index.html is removed, fTemplateImporter imports PackFile and the database is cleaned, as
+    ''' the menu does. Their dialogs are answered as a user would. Returns the names of the pack's
+    ''' files, and whether index.html is back.
+    ''' </summary>
+    Public Function PackAndImportTemplates(ByVal DataPath As String, ByVal WebPath As String, ByVal Preview As String, ByVal PackFile As String) As String()
+        Dim TempPrg As Object = Prg()
+        TempPrg.ResourcePath = ExeFolder() & "Resources/"
+        TempPrg.Settings.DataPath = DataPath
+        TempPrg.Settings.SettingsDataFile = "DataBase Data.txt"
+        TempPrg.Language.Load(TempPrg.ResourcePath & "Language.txt")
+        TempPrg.Settings.Load(TempPrg.SettingObjects, "")
+        OpenDatabase(DataPath)
+
+        Dim TempAnswers As New Queue(Of String)({WebPath.TrimEnd("/"c), Preview, PackFile, PackFile})
+        Dim TempAnswered As New List(Of Windows.Forms.Form)
+        Dim TempTimer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+        AddHandler TempTimer.Tick, Sub() AnswerDialogs(TempAnswers, TempAnswered)
+        Dim TempPacker As New RenleTra.fTemplatePacker
+        TempPacker.Show()
+        For Each TempButton As String In {"bBrowseBaseDirectory", "bSelectTemplatePreview", "bPackFiles"}
+            Click(TempPacker, TempButton)
+        Next
+        TempPacker.Close()
+        Dim TempPack As Dictionary(Of String, Object) = New DBClasses.ClientServerGeneralClass().DeSerialize(File.ReadAllText(PackFile, Text.Encoding.GetEncoding(1252)), True)
+
+        File.Delete(WebPath & "index.html")
+        Dim TempImporter As New RenleTra.fTemplateImporter
+        TempImporter.Show()
+        TempImporter.Reset()
+        For Each TempButton As String In {"bBrowseFile", "bImportTemplate"}
+            Click(TempImporter, TempButton)
+        Next
+        If TempImporter.Imported Then TempPrg.DB.CleanDB()
+        TempTimer.Dispose()
+
+        Dim TempResult As New List(Of String)(CType(TempPack("Files"), Dictionary(Of String, String)).Keys)
+        TempResult.Add(File.Exists(WebPath & "index.html").ToString)
+        Return TempResult.ToArray
+    End Function
+
+    Private Shared Sub Click(ByVal TempForm As Windows.Forms.Form, ByVal TempButton As String)
+        TempForm.GetType.GetMethod(TempButton & "_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(TempForm, New Object() {Nothing, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Message boxes: Yes, else closed. Folder and file dialogs: the next answer, then OK.
+    ''' </summary>
+    Private Shared Sub AnswerDialogs(ByVal TempAnswers As Queue(Of String), ByVal TempAnswered As List(Of Windows.Forms.Form))
+        For Each TempForm As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+            Dim TempButtons As List(Of Windows.Forms.Button) = TempForm.Controls.OfType(Of Windows.Forms.Button).ToList()
+            If TempForm.GetType.Name.Contains("MessageBox") Then
+                Dim TempYes As Windows.Forms.Button = TempButtons.FirstOrDefault(Function(TempItem) TempItem.Text.Replace("&", "") = "Yes")
+                If TempYes Is Nothing Then TempForm.Close() Else TempYes.PerformClick()
+            ElseIf TempForm.GetType.Name = "DialogForm" AndAlso Not TempAnswered.Contains(TempForm) Then
+                TempAnswered.Add(TempForm)
+                Dim TempPath As String = TempAnswers.Dequeue()
+                For Each TempControl As Windows.Forms.Control In TempForm.Controls
+                    If TempControl.GetType.Name = "FolderBrowserTreeView" Then
+                        CType(TempControl.GetType.GetField("parentDialog", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(TempControl), Windows.Forms.FolderBrowserDialog).SelectedPath = TempPath
+                    ElseIf TypeOf TempControl Is Windows.Forms.ComboBox AndAlso CType(TempControl, Windows.Forms.ComboBox).DropDownStyle = Windows.Forms.ComboBoxStyle.DropDown Then
+                        TempControl.Text = TempPath
+                    End If
+                Next
+                TempButtons.First(Function(TempItem) {"OK", "Open", "Save"}.Contains(TempItem.Text.Replace("&", ""))).PerformClick()
+            End If
+        Next
+    End Sub
+
     Public Function CountObjects() As Long
         Return RenleTra.DBFileClass.AllObjects.Count
     End Function

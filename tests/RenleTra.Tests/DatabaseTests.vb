@@ -37,4 +37,26 @@ Public Class DatabaseTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TemplatePack_PacksTheSitesOwnFiles_AndImportsThem()
+        Dim TempFolder As String = Path.Combine(Path.GetTempPath(), "RenleTraTests" & Guid.NewGuid.ToString("N")) & "/"
+        Directory.CreateDirectory(TempFolder & "data")
+        Try
+            DatabaseHost.Create().InitialiseDatabase(TempFolder & "data/", TempFolder & "web\", "Test Shop")
+            Directory.CreateDirectory(TempFolder & "web/Data")
+            File.WriteAllText(TempFolder & "web/Data/Settings.php", "")
+            Using TempBitmap As New Drawing.Bitmap(20, 10)
+                TempBitmap.Save(TempFolder & "preview.jpg", Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
+
+            Dim TempResult As String() = DatabaseHost.Create().PackAndImportTemplates(TempFolder & "data/", TempFolder & "web/", TempFolder & "preview.jpg", TempFolder & "pack.ttp")
+            Assert.Contains("index.html", TempResult)
+            Assert.DoesNotContain(TempResult, Function(TempName) TempName.StartsWith("Data"))
+            Assert.Equal("True", TempResult.Last())
+            Assert.Equal("1", DatabaseHost.Create().OpenDatabase(TempFolder & "data/")(4))
+        Finally
+            Directory.Delete(TempFolder, True)
+        End Try
+    End Sub
+
 End Class
