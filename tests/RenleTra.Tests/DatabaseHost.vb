@@ -18,6 +18,18 @@ Public Class DatabaseHost
         Return Path.GetDirectoryName(New Uri(GetType(DatabaseHost).Assembly.CodeBase).LocalPath) & "/"
     End Function
 
+    ''' <summary>
+    ''' RenleTra runs from its own build folder, beside its own Resources; a test project that
+    ''' doesn't copy RenleTra.exe (CalleRex.Tests, whose Resources are CalleRex's) loads it from there.
+    ''' </summary>
+    Public Shared Function ProgramFolder() As String
+        Return ExeFolder() & "../../../../002_RenleTra/src/bin/Debug/"
+    End Function
+
+    Public Sub New()
+        AddHandler AppDomain.CurrentDomain.AssemblyResolve, Function(TempSender, TempArgs) If(TempArgs.Name.StartsWith("RenleTra,"), Assembly.LoadFrom(ProgramFolder() & "RenleTra.exe"), Nothing)
+    End Sub
+
     Private Function Prg() As Object
         Return GetType(RenleTra.fMain).Assembly.GetType("RenleTra.ModGeneral").GetField("Prg").GetValue(Nothing)
     End Function
@@ -29,7 +41,7 @@ Public Class DatabaseHost
     ''' </summary>
     Public Sub InitialiseDatabase(ByVal DataPath As String, ByVal WebPath As String, ByVal BusinessName As String, Optional ByVal ServerPort As Integer = 5001)
         Dim TempPrg As Object = Prg()
-        TempPrg.ResourcePath = ExeFolder() & "Resources/"
+        TempPrg.ResourcePath = ProgramFolder() & "Resources/"
         TempPrg.Settings.DataPath = DataPath
         TempPrg.Settings.SettingsDataFile = "DataBase Data.txt"
         TempPrg.Language.Load(TempPrg.ResourcePath & "Language.txt")
@@ -70,13 +82,22 @@ Public Class DatabaseHost
     ''' stores' count, the first store's default shipping location and the taxes of Quebec.
     ''' </summary>
     Public Function OpenDatabase(ByVal DataPath As String) As String()
+        Dim TempBusiness As Object = LoadBusiness(DataPath)
+        Return New String() {TempBusiness.Name, TempBusiness.Stores.Count.ToString, TempBusiness.Stores(0).Address.DefaultShippingLocation.Name(0),
+                             TempBusiness.SalesReps(0).ID, TempBusiness.WebSite.Templates.Count.ToString}
+    End Function
+
+    ''' <summary>
+    ''' The Business as fMain.OpenDatabase loads it from the database file. An Object: where
+    ''' RenleTra is loaded from its own folder it brings its own copy of DBClasses; the caller's
+    ''' AppDomain receives it by value as its own DBClasses.BusinessClass.
+    ''' </summary>
+    Public Function LoadBusiness(ByVal DataPath As String) As Object
         Dim TempPrg As Object = Prg()
         TempPrg.DB.DBFile = New RenleTra.DBFileClass
         TempPrg.DB.DBFile.FileName = DataPath & "POS Database.txt"
         TempPrg.DB.Business = New DBClasses.BusinessClass
         TempPrg.DB.LoadDB(Nothing)
-        Dim TempBusiness As DBClasses.BusinessClass = TempPrg.DB.Business
-        Return New String() {TempBusiness.Name, TempBusiness.Stores.Count.ToString, TempBusiness.Stores(0).Address.DefaultShippingLocation.Name(0),
-                             TempBusiness.SalesReps(0).ID, TempBusiness.WebSite.Templates.Count.ToString}
+        Return TempPrg.DB.Business
     End Function
 End Class

@@ -41,7 +41,7 @@ Public Class SessionFixture
         StartDatabase()
     End Sub
 
-    Private Shared Sub SetDataPath(ByVal TempHome As String, ByVal TempProgram As String, ByVal TempDataPath As String)
+    Public Shared Sub SetDataPath(ByVal TempHome As String, ByVal TempProgram As String, ByVal TempDataPath As String)
         Dim TempKey As String = TempHome & ".mono/registry/CurrentUser/software/peltavo/" & TempProgram & "/"
         Directory.CreateDirectory(TempKey)
         File.WriteAllText(TempKey & "values.xml", "<values><value name=""DataPath"" type=""string"">" & TempDataPath & "</value></values>")
@@ -65,7 +65,7 @@ Public Class SessionFixture
     ''' RenleTra's start: opens the database and connects to VelsaTor (AutoConnect).
     ''' </summary>
     Public Sub StartDatabase()
-        Database = Start(Folder & "db/", DatabaseHost.ExeFolder() & "RenleTra.exe")
+        Database = Start(Folder & "db/", DatabaseHost.ProgramFolder() & "RenleTra.exe")
     End Sub
 
     Public Sub StopDatabase()
