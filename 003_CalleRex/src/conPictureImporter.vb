@@ -21,7 +21,7 @@ Public Class conPictureImporter
 
 
     Private Sub bClipboardPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bClipboardPaste.Click
-        If Clipboard.ContainsImage Then
+        If Clipboard.GetImage IsNot Nothing Then
 
             Dim tempFile As String = ""
             tempFile = General.GetTempFileName()
@@ -146,7 +146,7 @@ Public Class conPictureImporter
             ' "png". A name with no dot yields the whole name.
             ImageExtension = tempFile.Substring(tempFile.LastIndexOf(".") + 1)
 
-            lSize.Text = picPicture.Width.ToString & " x " & picPicture.Height.ToString
+            lSize.Text = picPicture.Image.Width.ToString & " x " & picPicture.Image.Height.ToString
 
             picPicture.Visible = True
 
