@@ -54,3 +54,211 @@ Public Class PeopleProductsTests
     End Sub
 
 End Class
+
+''' <summary>
+''' C6-C9, C11 from CalleRex's flow menu, as a user clicks them in edit mode, with RenleTra
+''' answering through VelsaTor. Each test closes what it opened and leaves the section it found.
+''' </summary>
+<Collection(CalleRexSession.Name)>
+Public Class PeopleProductsSessionTests
+    Implements IDisposable
+
+    Private ReadOnly Session As CalleRexSession
+    Private ReadOnly SectionBefore As String
+    Private ReadOnly EditModeBefore As Boolean
+
+    Public Sub New(ByVal TempSession As CalleRexSession)
+        Session = TempSession
+        SectionBefore = Session.Invoke(Function() Session.FlowMenu.flowBig.Controls.OfType(Of BackButton).First(Function(b) b.Selected).Name.Replace("Big", ""))
+        EditModeBefore = Session.Prg.EditMode
+        If Not EditModeBefore Then Session.Invoke(Sub() Session.FlowMenu.bEditMode.PerformClick())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not EditModeBefore Then Session.Invoke(Sub() Session.FlowMenu.bEditMode.PerformClick())
+        Click(Session.FlowMenu, SectionBefore)
+    End Sub
+
+    Private Shared Function All(ByVal TempRoot As Control) As IEnumerable(Of Control)
+        Return TempRoot.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(All(c)))
+    End Function
+
+    Private Shared Function Find(Of T As Control)(ByVal TempRoot As Control) As T
+        Return All(TempRoot).OfType(Of T).FirstOrDefault(Function(c) c.Visible)
+    End Function
+
+    Private Function Menu(ByVal TempSection As String) As conFlowMenu
+        Return Session.Invoke(Function() Find(Of conFlowMenu)(Session.FlowMenu(TempSection)))
+    End Function
+
+    ''' <summary>
+    ''' A flow button as a user clicks it (the big one or the small one, whichever the style shows);
+    ''' with an answer, the message box it opens is answered. A button takes clicks once it shows.
+    ''' </summary>
+    Private Sub Click(ByVal TempMenu As conFlowMenu, ByVal TempName As String, Optional ByVal TempAnswer As String = Nothing)
+        Click(Function() If(TempMenu.flowBig.Visible, TempMenu.flowBig.Controls(TempName & "Big"), TempMenu.flowMini.Controls(TempName & "Mini")), TempAnswer)
+    End Sub
+
+    Private Sub Click(ByVal TempButton As Func(Of Button), Optional ByVal TempAnswer As String = Nothing)
+        Session.WaitUntil(Function() Session.Invoke(Function() TempButton().CanSelect), "a button to click")
+        If TempAnswer Is Nothing Then
+            Session.Invoke(Sub() TempButton().PerformClick())
+        Else
+            Session.Main.BeginInvoke(New Action(Sub() TempButton().PerformClick()))
+            Session.AnswerMessageBox(TempAnswer)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The section's Add, answered Yes: the page of the new object, in the tab it opens, once
+    ''' loaded (the person's and product's pages end their Load with their flow menu; their Load
+    ''' asks the database, and CalleRex runs other messages while it waits).
+    ''' </summary>
+    Private Function Add(Of T As Control)(ByVal TempSection As String) As T
+        Click(Session.FlowMenu, TempSection)
+        Dim TempTabs As Func(Of IEnumerable(Of TabPage)) = Function() All(Session.FlowMenu(TempSection)).OfType(Of TabPage)
+        Dim TempBefore As List(Of Object) = Session.Invoke(Function() TempTabs().Select(Function(p) p.Tag).ToList())
+        Click(Menu(TempSection), "Add", "Yes")
+        Dim TempPage As T = Nothing
+        Session.WaitUntil(Function()
+                              TempPage = Session.Invoke(Function() TempTabs().Where(Function(p) Not TempBefore.Contains(p.Tag)).SelectMany(Function(p) p.Controls.OfType(Of T)).FirstOrDefault())
+                              Return TempPage IsNot Nothing AndAlso Session.Invoke(Function() TempPage.Created AndAlso (TypeOf TempPage Is tabPageSupplier OrElse Find(Of conFlowMenu)(TempPage) IsNot Nothing))
+                          End Function, "the new " & GetType(T).Name)
+        Return TempPage
+    End Function
+
+    ''' <summary>
+    ''' An edit button, past the demo screen that comes first: the editor it opens under TempRoot.
+    ''' </summary>
+    Private Function Edit(Of T As Control)(ByVal TempEditButton As Button, ByVal TempRoot As Control) As T
+        Click(Function() TempEditButton)
+        Click(Function() Session.Prg.DemoObject.bContinue)
+        Return Session.Invoke(Function() Find(Of T)(TempRoot))
+    End Function
+
+    ''' <summary>
+    ''' The section's search bar as a user fills it, "Name contains TempName", then Search: the
+    ''' rows of the results grid once one shows TempName.
+    ''' </summary>
+    Private Function SearchByName(ByVal TempSection As String, ByVal TempName As String) As List(Of String)
+        Click(Menu(TempSection), "Search")
+        Dim TempSearch As Control = Session.Invoke(Function() Menu(TempSection)("Search"))
+        Session.Invoke(Sub()
+                           Dim TempBar As StatementBuilderBP.conSB = Find(Of StatementBuilderBP.conSB)(TempSearch)
+                           Dim TempField As ComboBox = TempBar.flowConditions.Controls("comboField")
+                           TempField.SelectedItem = TempField.Items.Cast(Of Object).First(Function(i) i.Text = Session.Prg.Language.Translate("Name"))
+                           TempBar.flowConditions.Controls("tValue").Text = TempName
+                           CType(TempSearch.Controls.Find("bSearchStatement", True)(0), Button).PerformClick()
+                       End Sub)
+        Dim TempRows As List(Of String) = Nothing
+        Session.WaitUntil(Function()
+                              TempRows = Session.Invoke(Function() CType(TempSearch.Controls.Find("gridResults", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToList())
+                              Return TempRows.Any(Function(r) r.Contains(TempName))
+                          End Function, TempName & " in the search results")
+        Return TempRows
+    End Function
+
+    ''' <summary>
+    ''' Remove in the page's flow menu, answered Yes: RenleTra's removed event closes the tab.
+    ''' </summary>
+    Private Sub Remove(ByVal TempPage As Control)
+        Click(Function() Find(Of conFlowMenu)(TempPage).bRemove, "Yes")
+        Session.WaitUntil(Function() Session.Invoke(Function() TempPage.IsDisposed OrElse TempPage.Parent Is Nothing OrElse TempPage.Parent.Parent Is Nothing), "the tab to close")
+    End Sub
+
+    <Fact>
+    Public Sub Person_Added_Modified_FoundByStatement_SavedByRenleTra_Removed()
+        Dim TempPerson As tabPagePerson = Add(Of tabPagePerson)("People")
+        Dim TempInfos As conPersonGeneralInfos = Session.Invoke(Function() Find(Of conPersonGeneralInfos)(TempPerson))
+        Dim TempEditor As conPersonEditor = Edit(Of conPersonEditor)(TempInfos.bPersonEdit, TempPerson)
+        Session.Invoke(Sub()
+                           TempEditor.tName.Text = "Zoé Tremblay"
+                           TempEditor.bOK.PerformClick()
+                       End Sub)
+        Session.WaitUntil(Function() Session.Invoke(Function() TempInfos.tName.Text) = "Zoé Tremblay", "the person modified")
+
+        Assert.Single(SearchByName("People", "Zoé Tremblay"))
+        Dim TempSaved As PersonClass = Session.OpenDatabase().Persons.Single(Function(p) p.Name = "Zoé Tremblay")
+
+        Click(Menu("People"), "Person")
+        Remove(TempPerson)
+        Assert.DoesNotContain(Session.OpenDatabase().Persons, Function(p) p.UID = TempSaved.UID)
+    End Sub
+
+    <Fact>
+    Public Sub Product_Added_Modified_FoundByStatement_SavedByRenleTra_Removed()
+        Dim TempProduct As tabPageProduct = Add(Of tabPageProduct)("Products")
+        Dim TempInfos As conProductGeneralInfos = Session.Invoke(Function() Find(Of conProductGeneralInfos)(TempProduct))
+        Dim TempEditor As conProductEditor = Edit(Of conProductEditor)(TempInfos.bProductEdit, TempProduct)
+        Session.Invoke(Sub()
+                           TempEditor.tName.Text = "Écrou à oreilles"
+                           TempEditor.bOK.PerformClick()
+                       End Sub)
+        Session.WaitUntil(Function() Session.Invoke(Function() TempInfos.tName.Text) = "Écrou à oreilles", "the product modified")
+
+        Assert.Single(SearchByName("Products", "Écrou à oreilles"))
+        Dim TempSaved As ProductClass = Session.OpenDatabase().Products.Single(Function(p) p.Name(0) = "Écrou à oreilles")
+
+        Click(Menu("Products"), "Product")
+        Remove(TempProduct)
+        Assert.DoesNotContain(Session.OpenDatabase().Products, Function(p) p.UID = TempSaved.UID)
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_AddedForASupplier_IsInTheSuppliersPurchases()
+        Dim TempSupplier As tabPageSupplier = Add(Of tabPageSupplier)("Suppliers")
+        Dim TempEditor As conSupplierEditor = Edit(Of conSupplierEditor)(TempSupplier.bEditSupplier, TempSupplier.Parent)
+        Session.Invoke(Sub()
+                           TempEditor.tName.Text = "Quincaillerie Côté"
+                           TempEditor.bOK.PerformClick()
+                       End Sub)
+        Session.WaitUntil(Function() Session.Invoke(Function() TempSupplier.tName.Text) = "Quincaillerie Côté", "the supplier modified")
+
+        Click(Session.FlowMenu, "Purchases")
+        Click(Menu("Purchases"), "Add")
+        Dim TempPurchase As conPurchaseEditor = Session.Invoke(Function() Find(Of conPurchaseEditor)(Session.FlowMenu("Purchases")))
+        Session.WaitUntil(Function() Session.Invoke(Function() TempPurchase.comboSuppliers.Items.Contains("Quincaillerie Côté")), "the suppliers")
+        Session.Invoke(Sub()
+                           TempPurchase.comboSuppliers.SelectedItem = "Quincaillerie Côté"
+                           TempPurchase.tInvoiceNumber.Text = "F-2041"
+                           TempPurchase.tAmount.Text = "250.40"
+                           TempPurchase.bOK.PerformClick()
+                       End Sub)
+
+        Click(Session.FlowMenu, "Suppliers")
+        Click(Menu("Suppliers"), "Supplier")
+        Session.Invoke(Sub() TempSupplier.bShowInvoices.PerformClick())
+        Session.WaitUntil(Function() Session.Invoke(Function() TempSupplier.gridResults.RowCount) > 0, "the supplier's purchases")
+        Dim TempRow As String = Session.Invoke(Function() String.Join("|", TempSupplier.gridResults.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
+        Assert.Equal(1, Session.Invoke(Function() TempSupplier.gridResults.RowCount))
+        Assert.Contains("|F-2041|250.40|", TempRow)
+        Assert.Contains("|Quincaillerie Côté|", TempRow)
+        Session.Invoke(Sub() CType(TempSupplier.Parent.Parent, tabControlWithCloseButtons).CloseTab(TempSupplier.Parent))
+    End Sub
+
+    <Fact>
+    Public Sub Basket_ShowsAMemorizedProduct_AndRemovesItOnceSelected()
+        Dim TempProduct As tabPageProduct = Add(Of tabPageProduct)("Products")
+        Click(Session.Invoke(Function() Find(Of conFlowMenu)(TempProduct)), "Memorize")
+        ' The basket, shown for the first time, asks RenleTra for all its items: the event telling
+        ' of this one comes first, as it does for a user, or fMain adds the item a second time.
+        Session.WaitUntil(Function() Session.Invoke(Function() Session.Prg.DB.Basket.Contains(TempProduct.CurrentProduct.WorkUID.ToString)), "RenleTra's event telling of the product in the basket")
+
+        Click(Session.FlowMenu, "Basket")
+        Dim TempBasket As conBasket = Session.FlowMenu("Basket")
+        Dim TempItem As DataButton = Nothing
+        Session.WaitUntil(Function()
+                              TempItem = Session.Invoke(Function() TempBasket.flowBasketItems.Controls.OfType(Of DataButton).FirstOrDefault(Function(b) CLng(b.Data("WorkUID")) = TempProduct.CurrentProduct.WorkUID))
+                              Return TempItem IsNot Nothing
+                          End Function, "the product in the basket")
+        Click(Function() TempItem)
+        Assert.True(TempItem.Selected)
+        Click(Function() TempBasket.flowActions.Controls.OfType(Of Button).First(Function(b) b.Text = Session.Prg.Language.Translate("Remove from basket")), "Yes")
+        Session.WaitUntil(Function() Session.Invoke(Function() Not TempBasket.flowBasketItems.Controls.Contains(TempItem)), "the product out of the basket")
+        Assert.False(Session.Prg.DB.Basket.Contains(TempProduct.CurrentProduct.WorkUID.ToString))
+
+        Click(Session.FlowMenu, "Products")
+        Click(Menu("Products"), "Product")
+        Remove(TempProduct)
+    End Sub
+End Class
