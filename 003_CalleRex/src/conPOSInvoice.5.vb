@@ -354,6 +354,20 @@ Partial Public Class conPOSInvoice
         UI.UIShowSection({"People", "Search"})
     End Sub
 
+    Private Sub bAddGenericItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bAddGenericItem.Click
+        ' No invoice item: AddInvoiceItem adds a generic product line, whose name and price are typed
+        ' in the line.
+        AddInvoiceItem(Nothing, Nothing)
+        SetCodeFocus()
+    End Sub
+
+    Private Sub bRefund_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bRefund.Click
+        ' The next item added is a refund line: its quantity is negative, and the totals and taxes
+        ' count it back.
+        tQuantityToAdd.Text = (-Math.Abs(Val(tQuantityToAdd.Text))).ToString
+        SetCodeFocus()
+    End Sub
+
     Private Sub comboStores_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboStores.SelectedIndexChanged
         ' SelectedIndex is -1 when nothing is selected, and then the current store is kept.
         If comboStores.SelectedIndex > -1 Then
