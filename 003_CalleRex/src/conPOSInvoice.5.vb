@@ -67,7 +67,7 @@ Partial Public Class conPOSInvoice
                     CurrentProduct.Price = New PriceClass
                     CurrentProduct.Price.Price = TempQuantity.UnitPrice
 
-                    Dim TempItem = GetItemFromBundleQuantity(CurrentProduct, TempQuantity.Quantity)
+                    Dim TempItem = GetItemFromBundleQuantity(CurrentProduct, TempQuantity.BundleQuantity)
 
                     TempItem.Price = TempQuantity.UnitPrice
                     TempItem.Quantity = TempQuantity.Quantity
