@@ -341,8 +341,9 @@ Public Class SimplePrint
     End Sub
 
     Public Sub GetPrintout(ByVal TempText As String, ByRef TempPicture As Bitmap, Optional ByVal TempReplaceBRsWithCRLFs As Boolean = False)
-        ' CRLF is folded to CR before splitting on CR, so each CRLF makes exactly one line.
-        TempText = TempText.Replace(vbCrLf, vbCr)
+        ' CRLF is folded to CR before splitting on CR, so each CRLF makes exactly one line; a lone LF
+        ' (the line end of text boxes under Mono) is one too.
+        TempText = TempText.Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
 
         Dim TempList As List(Of String) = ModGeneral.General.ArrayStringToList(TempText.Split(vbCr.ToCharArray))
         ' The footer lines are added after the template text and are drawn with the font state the
@@ -389,7 +390,7 @@ Public Class SimplePrint
     End Sub
 
     Public Sub GetPrintout(ByVal TempText As String, Optional ByRef TempPreviewControl As PrintPreviewControl = Nothing, Optional ByVal TempReplaceBRsWithCRLFs As Boolean = False)
-        TempText = TempText.Replace(vbCrLf, vbCr)
+        TempText = TempText.Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
 
         Dim TempList As List(Of String) = ModGeneral.General.ArrayStringToList(TempText.Split(vbCr.ToCharArray))
         TempList.Add("<>")
