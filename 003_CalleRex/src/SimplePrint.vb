@@ -22,7 +22,21 @@ Public Class SimplePrint
 
     Private Sub PrintPageV1(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         With ev.Graphics
-            PrintPageV1(sender, ev.Graphics, ev)
+            If IsNothing(Type.GetType("Mono.Runtime")) Then
+                PrintPageV1(sender, ev.Graphics, ev)
+            Else
+                ' Mono's printer graphics scale text and lines differently, so the page is drawn in
+                ' hundredths of an inch on a 300 dpi bitmap (fonts at 100 dpi, scaled by 3), which is
+                ' then printed over the whole page.
+                Dim TempPage As New Bitmap(ev.PageBounds.Width * 3, ev.PageBounds.Height * 3)
+                TempPage.SetResolution(100, 100)
+                Dim TempGraphics As Graphics = Graphics.FromImage(TempPage)
+                TempGraphics.Clear(Color.White)
+                TempGraphics.ScaleTransform(3, 3)
+                PrintPageV1(sender, TempGraphics, ev)
+                TempGraphics.Dispose()
+                .DrawImage(TempPage, ev.PageBounds)
+            End If
             ' The page graphics are disposed only after the whole page is drawn.
             .Dispose()
         End With
