@@ -24,10 +24,13 @@ Public Class SimplePrint
         With ev.Graphics
             If IsNothing(Type.GetType("Mono.Runtime")) Then
                 PrintPageV1(sender, ev.Graphics, ev)
+                ' The page graphics are disposed only after the whole page is drawn.
+                .Dispose()
             Else
                 ' Mono's printer graphics scale text and lines differently, so the page is drawn in
                 ' hundredths of an inch on a 300 dpi bitmap (fonts at 100 dpi, scaled by 3), which is
-                ' then printed over the whole page.
+                ' then printed over the whole page. Mono ends the page with these graphics, so they
+                ' stay undisposed.
                 Dim TempPage As New Bitmap(ev.PageBounds.Width * 3, ev.PageBounds.Height * 3)
                 TempPage.SetResolution(100, 100)
                 Dim TempGraphics As Graphics = Graphics.FromImage(TempPage)
@@ -36,9 +39,8 @@ Public Class SimplePrint
                 PrintPageV1(sender, TempGraphics, ev)
                 TempGraphics.Dispose()
                 .DrawImage(TempPage, ev.PageBounds)
+                TempPage.Dispose()
             End If
-            ' The page graphics are disposed only after the whole page is drawn.
-            .Dispose()
         End With
     End Sub
 
