@@ -251,7 +251,7 @@ ErrLabel:
         For i = 0 To TempList.Count - 1
             ' GetFiles returns paths prefixed with the searched path, so cutting TempPath.Length
             ' leaves a path relative to TempPath.
-            TempList.Item(i) = TempList.Item(i).Substring(TempPath.Length)
+            TempList.Item(i) = IO.Path.GetFullPath(TempList.Item(i)).Substring(IO.Path.GetFullPath(TempPath).Length).Replace(IO.Path.DirectorySeparatorChar, "\")
         Next
 
         'Option to replace backslashes \ by forward slashes / so a file in a Windows machine can be found in a Linux one
@@ -473,7 +473,7 @@ ErrLabel:
         ' JPEG quality setting requires.
         encoderParams.Param(0) = New System.Drawing.Imaging.EncoderParameter(System.Drawing.Imaging.Encoder.Quality, TempQuality)
         Dim jpgEncoder As System.Drawing.Imaging.ImageCodecInfo = GetEncoderInfo("image/jpeg")
-        TempImage.Save(TempFileName, jpgEncoder, encoderParams)
+        TempImage.Save(IO.Path.GetFullPath(TempFileName), jpgEncoder, encoderParams)
 
     End Sub
     Private Function GetEncoderInfo(ByVal mimeType As String) As System.Drawing.Imaging.ImageCodecInfo
@@ -500,16 +500,16 @@ ErrLabel:
         Dim TempPath As String = ""
         ' Without a backslash LastIndexOf gives -1, so the whole string is returned. Example:
         ' "C:\a\b.txt" gives "b.txt".
-        TempPath = TempFile.Substring(TempFile.LastIndexOf("\") + 1)
+        TempPath = TempFile.Substring(TempFile.LastIndexOfAny("\/") + 1)
         Return TempPath
     End Function
 
     'Return only the path part from a file
     Public Function GetFilePath(TempFile As String) As String
         Dim TempPath As String = ""
-        If TempFile.Contains("\") = True Then
+        If TempFile.IndexOfAny("\/") >= 0 Then
             ' Example: "C:\a\b.txt" gives "C:\a\"; a name with no backslash gives "".
-            TempPath = TempFile.Substring(0, TempFile.LastIndexOf("\"))
+            TempPath = TempFile.Substring(0, TempFile.LastIndexOfAny("\/"))
             If TempPath.EndsWith("\") = False Then
                 TempPath += "\"
             End If
