@@ -11,11 +11,11 @@ Public Class tabPageInvoice
     Private WithEvents TabPageParentParent As tabControlWithCloseButtons = Nothing
     Private panelValues As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
     Private panelGrids As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 140}
-    Private gridItems As DBGrid = NewGrid("ProductID", "Description", "Quantity", "Price", "Total")
+    Friend gridItems As DBGrid = NewGrid("ProductID", "Description", "Quantity", "Price", "Total")
     Private gridTaxes As DBGrid = NewGrid("Description", "Percentage", "Amount")
     Private gridDiscounts As DBGrid = NewGrid("Description", "ReferenceNumber", "Amount")
     Private gridPayments As DBGrid = NewGrid("PaymentMode", "Reference", "Amount")
-    Private WithEvents bPrint As New Button With {.Dock = DockStyle.Top}
+    Friend WithEvents bPrint As New Button With {.Dock = DockStyle.Top}
     Public Event PrintInvoice(ByRef TempInvoice As InvoiceClass)
     Public Event Closed(ByRef TempTabPage As tabPageInvoice)
 

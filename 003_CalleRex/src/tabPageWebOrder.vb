@@ -15,11 +15,11 @@ Public Class tabPageWebOrder
     Private panelValues As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
     Private panelButtons As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
     Private gridProducts As DBGrid = tabPageInvoice.NewGrid("ID", "Name", "QuantitiesPricesStrings")
-    Private WithEvents bAddToInvoice As New Button With {.AutoSize = True}
-    Private WithEvents bProcessQuantities As New Button With {.AutoSize = True}
-    Private WithEvents bMarkProcessed As New Button With {.AutoSize = True}
-    Private WithEvents bMarkUnProcessed As New Button With {.AutoSize = True}
-    Private WithEvents bRemoveOrder As New Button With {.AutoSize = True}
+    Friend WithEvents bAddToInvoice As New Button With {.AutoSize = True}
+    Friend WithEvents bProcessQuantities As New Button With {.AutoSize = True}
+    Friend WithEvents bMarkProcessed As New Button With {.AutoSize = True}
+    Friend WithEvents bMarkUnProcessed As New Button With {.AutoSize = True}
+    Friend WithEvents bRemoveOrder As New Button With {.AutoSize = True}
     Public Delegate Sub Delegate_GotWebOrderDelegate(ByRef TempData As Object)
     Private ObjDelegate_GotWebOrderDelegate As New Delegate_GotWebOrderDelegate(AddressOf GotWebOrderDelegate)
     Private ObjDelegate_GotCommandResultDelegate As New Delegate_GotWebOrderDelegate(AddressOf GotCommandResultDelegate)
@@ -39,7 +39,12 @@ Public Class tabPageWebOrder
             tabPageInvoice.AddValueBox(panelValues, TempProperty)
         Next
         Controls.AddRange(New Control() {gridProducts, panelValues, panelButtons})
+    End Sub
 
+    ''' <summary>
+    ''' The order is asked for once the page is loaded, so the answer is invoked on its thread.
+    ''' </summary>
+    Private Sub tabPage_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         SendCommand("[GetWebOrder]", ObjDelegate_GotWebOrderDelegate)
     End Sub
 
@@ -54,9 +59,12 @@ Public Class tabPageWebOrder
         Prg.DB.Search(Prg.DB.Business.WorkUID, "", TempSearch, Me, TempDelegate)
     End Sub
 
+    ''' <summary>
+    ''' No data: the site no longer holds the order (removed meanwhile); the page keeps what it shows.
+    ''' </summary>
     Private Sub GotWebOrderDelegate(ByRef TempData As Object)
+        If IsNothing(TempData("Data")) Then Exit Sub
         CurrentWebOrder = General.DeSerialize(TempData("Data"), True)
-        If IsNothing(CurrentWebOrder) Then Exit Sub
         General.FillTextControlsWithDataByTag(panelValues, CurrentWebOrder)
         gridProducts.FillGrid(CurrentWebOrder.Products, "", True)
     End Sub
