@@ -138,10 +138,6 @@ Partial Public Class conPOSInvoice
 
 #End Region
 
-    ''' <summary>
-    ''' This is created with the control, so there is an invoice from the start even before any item
-    ''' is added.
-    ''' </summary>
     Enum eSearchFrom
         eCode
         eID
@@ -162,6 +158,10 @@ Partial Public Class conPOSInvoice
     Delegate Sub Delegate_DepositEditCancelDelegate(ByRef TempData As Object)
     Delegate Sub Delegate_MsgBoxOKDelegate(ByVal TempMsgboxEvent As eMsgBoxEvent)
     Delegate Sub Delegate_MsgBoxCancelDelegate(ByVal TempMsgboxEvent As eMsgBoxEvent)
+    ''' <summary>
+    ''' This is created with the control, so there is an invoice from the start even before any item
+    ''' is added.
+    ''' </summary>
     Private CurrentInvoice As New InvoiceClass
     Private SearchFrom As eSearchFrom = eSearchFrom.eCode
     Private OverrideSearchFromForID As Boolean = False

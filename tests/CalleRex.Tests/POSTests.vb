@@ -105,14 +105,20 @@ Public Class POSTests
 #End Region
 
     ''' <summary>
-    ''' Two products, a discount and the payment the payments editor proposes: RenleTra numbers the
-    ''' invoice, and its totals and taxes (InvoiceClass) are those the screen showed.
+    ''' Two products, a customer, a discount and the payment the payments editor proposes: RenleTra
+    ''' numbers the invoice, and its totals and taxes (InvoiceClass) are those the screen showed.
     ''' </summary>
     <Fact>
     Public Sub Invoice_TwoItemsDiscountAndPayment_IsConfirmedAndNumbered()
         Dim TempInvoice As conPOSInvoice = NewInvoice()
         AddToInvoice(TempInvoice, AddProduct("Widget", "10"))
         AddToInvoice(TempInvoice, AddProduct("Gadget", "5"))
+        Dim TempCustomer As PersonClass = Session.Invoke(Function()
+                                                             Dim TempUID As Long = Session.Prg.DB.RequestNewWorkUIDs(1)
+                                                             Session.Prg.DB.AddObject(Session.Prg.DB.Business.WorkUID, "Person", "Persons", TempUID)
+                                                             Session.Prg.UI.UIAddPersonToInvoice(TempUID)
+                                                             Return Session.Prg.DB.ProcessDataRequestGetPerson(TempUID)
+                                                         End Function)
         Edit(Of conPOSDiscountsEditor)(TempInvoice.bDiscounts, Sub(e) e.flowDiscounts.Controls.OfType(Of DiscountEditItemControl).First.tAmount.Text = "2")
         Edit(Of conPOSPaymentsEditor)(TempInvoice.bPayments, Sub(e)
                                                                  End Sub)
@@ -121,6 +127,7 @@ Public Class POSTests
         Dim TempConfirmed As InvoiceClass = Confirm(TempInvoice)
 
         Assert.Matches("^" & Format(Now, "yyyyMMdd") & "-\d+$", TempConfirmed.InvoiceNumber)
+        Assert.Equal(TempCustomer.ID, TempConfirmed.CustomerID)
         Assert.Equal({"Widget", "Gadget"}, TempConfirmed.InvoiceItems.Select(Function(i) i.Description))
         Assert.Equal({0.65D, 1.3D}, TempConfirmed.Taxes.Select(Function(t) t.Amount))
         Assert.Equal(14.95D, TempConfirmed.Total)
