@@ -85,10 +85,12 @@ Public Class POSTests
     End Function
 
     ''' <summary>
-    ''' Confirms the invoice; RenleTra numbers it, and the print prompt is answered No. Returns the
-    ''' invoice as it was confirmed.
+    ''' Confirms the invoice; RenleTra numbers it, and the print prompt is answered No, or OK with
+    ''' TempPrint: the store's invoice template then goes through SimplePrint to the default printer
+    ''' (stubs/printer), and a print error's message box fails the test. Returns the invoice as it
+    ''' was confirmed.
     ''' </summary>
-    Private Function Confirm(ByVal TempInvoice As conPOSInvoice) As InvoiceClass
+    Private Function Confirm(ByVal TempInvoice As conPOSInvoice, Optional ByVal TempPrint As Boolean = False) As InvoiceClass
         Dim TempField As FieldInfo = GetType(conPOSInvoice).GetField("CurrentInvoice", BindingFlags.Instance Or BindingFlags.NonPublic)
         Dim TempConfirmed As InvoiceClass = Session.Invoke(Function()
                                                                TempInvoice.bConfirmInvoice.PerformClick()
@@ -99,7 +101,7 @@ Public Class POSTests
                               TempPrompt = Session.Invoke(Function() Session.Main.Controls.OfType(Of conMsgBox).FirstOrDefault())
                               Return TempPrompt IsNot Nothing
                           End Function, "the print prompt")
-        Session.Invoke(Sub() TempPrompt.bCancel.PerformClick())
+        Session.Invoke(Sub() If TempPrint Then TempPrompt.bOK.PerformClick() Else TempPrompt.bCancel.PerformClick())
         Return TempConfirmed
     End Function
 #End Region
@@ -124,7 +126,7 @@ Public Class POSTests
                                                                  End Sub)
         Assert.Equal("$ 14.95", Session.Invoke(Function() TempInvoice.lTotal.Text))
 
-        Dim TempConfirmed As InvoiceClass = Confirm(TempInvoice)
+        Dim TempConfirmed As InvoiceClass = Confirm(TempInvoice, True)
 
         Assert.Matches("^" & Format(Now, "yyyyMMdd") & "-\d+$", TempConfirmed.InvoiceNumber)
         Assert.Equal(TempCustomer.ID, TempConfirmed.CustomerID)
