@@ -189,7 +189,7 @@ ErrLabel:
 
             Return ByteArrayToString(gzBuffer)
         Else
-            MsgBox("GeneralClass->Unzip: No value to unzip")
+            ShowError("GeneralClass->Unzip: No value to unzip")
             Return ""
         End If
     End Function
@@ -611,7 +611,7 @@ ErrLabel:
                 ' A failed delete is only logged; WriteAllBytes below still runs.
                 IO.File.Delete(TempFileName)
             Catch ex As Exception
-                MsgBox("GeneralClass->SaveBinaryFile: Could not delete existing file: " & TempFileName & " error: " & ex.Message)
+                ShowError("GeneralClass->SaveBinaryFile: Could not delete existing file: " & TempFileName & " error: " & ex.Message)
             End Try
         End If
 

@@ -196,7 +196,7 @@ Partial Public Class ClientServerGeneralClass
 
             End Using
         Else
-            MsgBox("GeneralClass->DeSerialize: No data to deserialize")
+            ShowError("GeneralClass->DeSerialize: No data to deserialize")
         End If
 
         '-------------------------------

@@ -3,6 +3,6 @@ Module ModGeneral
     ''' Program-wide single instances that forms and classes reach by name.
     ''' </summary>
     Public Prg As New ProgramClass
-    Public General As New ClientServerGeneralClass
+    Public General As New ClientServerGeneralClass With {.ErrorManager = Prg.ErrorManager}
     Public Language As New LanguageClass
 End Module

@@ -3,7 +3,7 @@ Imports DBClasses.SQLStatement, DBClasses.RecordSet.SQLData, DBClasses.SQLWhereC
 
 Module ModGeneral
     Public Prg As New ProgramClass
-    Public General As New ClientServerGeneralClass
+    Public General As New ClientServerGeneralClass With {.ErrorManager = Prg.ErrorManager}
     Public Language As New LanguageClass
 
 End Module
