@@ -710,7 +710,7 @@ Public Class DBCommunicationsClass
 
                 Dim TempOnlyFileName As String = TempFile.FileName.Substring(0, TempFile.FileName.LastIndexOf("."))
                 Dim TempExtension As String = General.GetFileExtension(TempFile.FileName)
-                TempFileBinary = General.LoadBinaryFile(Prg.Settings.DataPath & "Files\" & TempOnlyFileName & "-Thumb." & TempExtension)
+                TempFileBinary = General.LoadBinaryFile(Prg.Settings.DataPath & "Files\" & TempOnlyFileName & "-thumb." & TempExtension)
                 TempFiles.Add(TempFileBinary, TemplFileWorkUID.ToString)
 
             End If
@@ -738,7 +738,7 @@ Public Class DBCommunicationsClass
 
             Dim TempOnlyFileName As String = TempFile.FileName.Substring(0, TempFile.FileName.LastIndexOf("."))
             Dim TempExtension As String = General.GetFileExtension(TempFile.FileName)
-            TempFileBinary = General.LoadBinaryFile(Prg.Settings.DataPath & "Files\" & TempOnlyFileName & "-Thumb." & TempExtension)
+            TempFileBinary = General.LoadBinaryFile(Prg.Settings.DataPath & "Files\" & TempOnlyFileName & "-thumb." & TempExtension)
 
         End If
 

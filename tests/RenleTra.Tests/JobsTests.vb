@@ -34,7 +34,7 @@ Public Class JobsTests
     ''' <summary>
     ''' A new product with 5 in stock, as conProducts adds it and tabPageProduct locks it and sets its stock.
     ''' </summary>
-    Private Shared Function AddProduct(ByVal TempPos As PosClient) As ProductClass
+    Public Shared Function AddProduct(ByVal TempPos As PosClient) As ProductClass
         Dim TempBusiness As BusinessClass = TempPos.RequestData("Business")
         Dim TempWorkUID As String = General.DecodeMessage(TempPos.Request("[NewWorkUIDs]", "1", "NewWorkUIDs"))(0)
         Assert.Equal("[DBEditOK]", TempPos.Request("[DBAddObject]", General.EncodeMessage(New List(Of String)({TempBusiness.WorkUID.ToString, "Product", "Products", TempWorkUID, "0"})), "ModifyResult"))
@@ -43,6 +43,20 @@ Public Class JobsTests
         TempPos.Client.SendValue("[DBModify]", General.EncodeMessage(New List(Of String)({"List", TempWorkUID, TempWorkUID, TempInStock, "5", "[-]"})))
         PosClient.WaitFor("[DBObjectModified]", "DBClasses.ProductClass:" & TempWorkUID)
         Return TempPos.RequestData("ObjectFromWorkUID", TempWorkUID)
+    End Function
+
+    ''' <summary>
+    ''' tabPageProduct's picture import: a jpg, which gets its thumbnail in Files. Returns the picture's WorkUID.
+    ''' </summary>
+    Public Shared Function AddPicture(ByVal TempPos As PosClient, ByVal TempProduct As ProductClass) As String
+        Dim TempJpg As New MemoryStream
+        Using TempBitmap As New Drawing.Bitmap(40, 30)
+            TempBitmap.Save(TempJpg, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        ' As CalleRex monitors it, the [DBObjectAdded] event tells the picture's WorkUID.
+        TempPos.Client.SendValue("[Monitor]", "[DBObjectAdded]")
+        TempPos.Client.SendList(New List(Of String)({"[DBFiles]", "AddFileToObject", TempProduct.WorkUID.ToString, "Pictures", Text.Encoding.GetEncoding(1252).GetString(TempJpg.ToArray), "jpg", ""}))
+        Return PosClient.WaitFor("[DBObjectAdded]", "DBClasses.FileClass", "Pictures")(3)
     End Function
 
     <Fact>
@@ -102,13 +116,7 @@ Public Class JobsTests
     <Fact>
     Public Sub UpdateWebSite_WritesTheWebFiles_ThatSynchronizeSends()
         Using TempPos As PosClient = SessionTests.LogIn(Fixture, "Pos1", True)
-            ' tabPageProduct's picture import: a jpg, which gets its thumbnail in Files.
-            Dim TempProduct As ProductClass = AddProduct(TempPos)
-            Dim TempJpg As New MemoryStream
-            Using TempBitmap As New Drawing.Bitmap(40, 30)
-                TempBitmap.Save(TempJpg, Drawing.Imaging.ImageFormat.Jpeg)
-            End Using
-            TempPos.Client.SendList(New List(Of String)({"[DBFiles]", "AddFileToObject", TempProduct.WorkUID.ToString, "Pictures", Text.Encoding.GetEncoding(1252).GetString(TempJpg.ToArray), "jpg", ""}))
+            AddPicture(TempPos, AddProduct(TempPos))
             Dim TempWeb As String = Fixture.Folder & "db/web/"
             Directory.Delete(TempWeb, True)
             ' conManagementWebSiteUpdater: the update, then its status until it is finished.

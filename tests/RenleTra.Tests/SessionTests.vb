@@ -45,6 +45,16 @@ Public Class SessionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Thumbnail_OfASavedJpgPicture_IsNotEmpty()
+        Using TempPos As PosClient = LogIn(Fixture, "Pos1", True)
+            Dim TempFileWorkUID As String = JobsTests.AddPicture(TempPos, JobsTests.AddProduct(TempPos))
+            ' As CalleRex's DBClass.GetThumbnail asks for it (conProductGeneralInfos, conProductPictures).
+            Dim TempThumbnails As Collection = PosClient.General.DeSerialize(TempPos.Request("[Data]", PosClient.General.EncodeMessage(New List(Of String)({"GetThumbnail", PosClient.General.EncodeMessage(New List(Of String)({TempFileWorkUID}))})), "Thumbnail"), True)
+            Assert.NotEmpty(CStr(TempThumbnails(TempFileWorkUID)))
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
