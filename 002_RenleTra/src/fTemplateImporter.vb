@@ -40,6 +40,7 @@ Public Class fTemplateImporter
 
             Select Case version
                 Case 1
+                    Me.tCopyright.Text = Files.Item("Copyright")
                     Dim list As New Dictionary(Of String, String)
                     list = Files.Item("Files")
 
@@ -69,6 +70,6 @@ Public Class fTemplateImporter
     End Sub
 
     Private Sub fTemplateImporter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Name = Prg.Language.Translate("Template importer")
+        Me.Text = Prg.Language.Translate("Template importer")
     End Sub
 End Class

@@ -119,12 +119,12 @@ Public Class DatabaseHost
 
     ''' <summary>
     ''' The two forms of the File menu's template packs on the database of DataPath: fTemplatePacker
-    ''' packs WebPath's files with Preview as its picture into PackFile; then the web site's
-    ''' index.html is removed, fTemplateImporter imports PackFile and the database is cleaned, as
-    ''' the menu does. Their dialogs are answered as a user would. Returns the names of the pack's
-    ''' files, and whether index.html is back.
+    ''' packs WebPath's files with Preview as its picture and Copyright into PackFile; then the web
+    ''' site's index.html is removed, fTemplateImporter imports PackFile and the database is cleaned,
+    ''' as the menu does. Their dialogs are answered as a user would. Returns the names of the pack's
+    ''' files, the copyright the importer shows once browsed to the pack, and whether index.html is back.
     ''' </summary>
-    Public Function PackAndImportTemplates(ByVal DataPath As String, ByVal WebPath As String, ByVal Preview As String, ByVal PackFile As String) As String()
+    Public Function PackAndImportTemplates(ByVal DataPath As String, ByVal WebPath As String, ByVal Preview As String, ByVal PackFile As String, Optional ByVal Copyright As String = "") As String()
         Dim TempPrg As Object = Prg()
         TempPrg.ResourcePath = ExeFolder() & "Resources/"
         TempPrg.Settings.DataPath = DataPath
@@ -139,6 +139,7 @@ Public Class DatabaseHost
         AddHandler TempTimer.Tick, Sub() AnswerDialogs(TempAnswers, TempAnswered)
         Dim TempPacker As New RenleTra.fTemplatePacker
         TempPacker.Show()
+        TempPacker.Controls.Find("tCopyright", True)(0).Text = Copyright
         For Each TempButton As String In {"bBrowseBaseDirectory", "bSelectTemplatePreview", "bPackFiles"}
             Click(TempPacker, TempButton)
         Next
@@ -149,13 +150,14 @@ Public Class DatabaseHost
         Dim TempImporter As New RenleTra.fTemplateImporter
         TempImporter.Show()
         TempImporter.Reset()
-        For Each TempButton As String In {"bBrowseFile", "bImportTemplate"}
-            Click(TempImporter, TempButton)
-        Next
+        Click(TempImporter, "bBrowseFile")
+        Dim TempCopyright As String = TempImporter.Controls.Find("tCopyright", True)(0).Text
+        Click(TempImporter, "bImportTemplate")
         If TempImporter.Imported Then TempPrg.DB.CleanDB()
         TempTimer.Dispose()
 
         Dim TempResult As New List(Of String)(CType(TempPack("Files"), Dictionary(Of String, String)).Keys)
+        TempResult.Add(TempCopyright)
         TempResult.Add(File.Exists(WebPath & "index.html").ToString)
         Return TempResult.ToArray
     End Function
