@@ -145,7 +145,8 @@ Public Class conFlowMenu
         'Select button control
 
         Dim TempData As FlowMenuButtonsAndControlsClass = Nothing
-        ' Indexing the dictionary throws KeyNotFoundException for a name that was never added.
+        ' A name that was never added (F8's Services, F9's Schedule in fMain) selects nothing.
+        If Not MyButtons.ContainsKey(TempName) Then Exit Sub
         TempData = MyButtons(TempName)
 
         ShowButtonControl(TempData.BackButtonBig, TempData.BackButtonMini, TempData.Control)

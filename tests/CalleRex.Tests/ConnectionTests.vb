@@ -43,4 +43,19 @@ Public Class ConnectionTests
         Assert.IsType(Of conPeople)(Session.FlowMenu("People"))
     End Sub
 
+    ''' <summary>
+    ''' F8 (Services) and F9 (Schedule) name sections that this flow menu does not hold: F8 leaves
+    ''' the section that F6 showed.
+    ''' </summary>
+    <Fact>
+    Public Sub FunctionKeyF8_LeavesTheSectionShown()
+        Session.Invoke(Sub()
+                           For Each TempKey As Keys In {Keys.F6, Keys.F8}
+                               Session.Main.PreProcessMessage(Message.Create(Session.Main.Handle, &H100, New IntPtr(TempKey), IntPtr.Zero))
+                           Next
+                       End Sub)
+        Assert.Same(Session.FlowMenu("People"), Session.Invoke(Function() Session.FlowMenu.panelControl.Controls(0)))
+        Session.Invoke(Sub() Session.FlowMenu.SelectButton("POS"))
+    End Sub
+
 End Class
