@@ -215,7 +215,7 @@ Public Class conPOSDiscountsEditor
                 TempDiscountString = ""
                 ' Each discount is stored as whatever LoadObjectFromString returns after the save
                 ' round trip, not as the instance found in ItemToEdit.
-                TempDiscountString = General.SaveObjectToString(TempDiscountToEdit, Nothing, False)
+                TempDiscountString = General.SaveObjectToString(TempDiscountToEdit, CType(Nothing, List(Of String)), False)
                 TempDiscount = New DBClasses.InvoiceDiscountClass
                 TempDiscount = General.LoadObjectFromString(TempDiscountString)
                 Discounts.Add(TempDiscount)

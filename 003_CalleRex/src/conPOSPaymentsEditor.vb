@@ -209,7 +209,7 @@ Public Class conPOSPaymentsEditor
                 Dim tSerial As String = ""
                 ' Clones each payment by serializing it and loading it back, so edits change only
                 ' these copies. The caller's objects stay untouched until OK puts this list back.
-                tSerial = General.SaveObjectToString(iPayment, Nothing, False)
+                tSerial = General.SaveObjectToString(iPayment, CType(Nothing, List(Of String)), False)
                 Dim tPayment As New InvoicePaymentClass
                 tPayment = General.LoadObjectFromString(tSerial)
                 Payments.Add(tPayment)

@@ -227,4 +227,21 @@ Public Class POSTests
         NewInvoice()
     End Sub
 
+    ''' <summary>
+    ''' Payments opened again on an invoice that holds a payment show that payment, and OK keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub Payments_EditedAgain_KeepTheInvoicesPayment()
+        Dim TempInvoice As conPOSInvoice = NewInvoice()
+        AddToInvoice(TempInvoice, AddProduct("Paid item", "20"))
+        Edit(Of conPOSPaymentsEditor)(TempInvoice.bPayments, Sub(e)
+                                                                 End Sub)
+        Dim TempShown As String() = Nothing
+        Edit(Of conPOSPaymentsEditor)(TempInvoice.bPayments, Sub(e) TempShown = e.flowPayments.Controls.OfType(Of PaymentEditItemControl).Select(Function(c) c.tAmount.Text).ToArray())
+
+        Assert.Equal({"23.00"}, TempShown)
+        Assert.Equal("23.00", Session.Invoke(Function() TempInvoice.lPaidAmount.Text))
+        NewInvoice()
+    End Sub
+
 End Class
