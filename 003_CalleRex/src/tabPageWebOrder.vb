@@ -67,6 +67,7 @@ Public Class tabPageWebOrder
         CurrentWebOrder = General.DeSerialize(TempData("Data"), True)
         General.FillTextControlsWithDataByTag(panelValues, CurrentWebOrder)
         gridProducts.FillGrid(CurrentWebOrder.Products, "", True)
+        bProcessQuantities.Visible = Not CurrentWebOrder.QuantitiesHaveBeenProcessed
     End Sub
 
     ''' <summary>

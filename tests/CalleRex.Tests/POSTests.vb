@@ -104,6 +104,33 @@ Public Class POSTests
         Session.Invoke(Sub() If TempPrint Then TempPrompt.bOK.PerformClick() Else TempPrompt.bCancel.PerformClick())
         Return TempConfirmed
     End Function
+
+    Private ReadOnly Property SoldItemsFile As String
+        Get
+            Return Session.Servers.Folder & "site/TempFiles/SoldItems.txt"
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The web site's SoldItems.txt written with TempLines, the web orders refreshed as a user does
+    ''' once new orders came in, and the order shown: its page once the order is loaded.
+    ''' </summary>
+    Private Function ShowWebOrder(ByVal TempOrderNumber As String, ByVal TempLines As String()) As tabPageWebOrder
+        Directory.CreateDirectory(Path.GetDirectoryName(SoldItemsFile))
+        File.WriteAllText(SoldItemsFile, String.Join(vbLf, TempLines))
+        Dim TempOrders As conPOSWebOrders = Session.Invoke(Function()
+                                                               POS.MyFlowMenu.SelectButton("WebOrders")
+                                                               Dim TempFound As conPOSWebOrders = POS.MyFlowMenu("WebOrders")
+                                                               TempFound.bPriceRefresh.PerformClick()
+                                                               Return TempFound
+                                                           End Function)
+        Session.WaitUntil(Function() Session.Invoke(Function() TempOrders.comboOrderNumbers.Items.Contains(TempOrderNumber)), "the order in the list")
+
+        Session.Invoke(Sub() Session.Prg.UI.UIShowWebOrder(TempOrderNumber, True))
+        Dim TempPage As tabPageWebOrder = Session.Invoke(Function() TempOrders.tabWebOrders.SelectedTab.Controls(0))
+        Session.WaitUntil(Function() Session.Invoke(Function() TempPage.CurrentWebOrder IsNot Nothing), "the order")
+        Return TempPage
+    End Function
 #End Region
 
     ''' <summary>
@@ -198,20 +225,11 @@ Public Class POSTests
     <Fact>
     Public Sub WebOrder_ListedShownAddedToInvoiceAndProcessed()
         Dim TempProduct As ProductClass = AddProduct("Web item", "7")
-        Dim TempFile As String = Session.Servers.Folder & "site/TempFiles/SoldItems.txt"
-        Directory.CreateDirectory(Path.GetDirectoryName(TempFile))
-        File.WriteAllText(TempFile, String.Join(vbLf, {"[OrderNo]", "9001", "[GMTDate]", "2026-12-01 15:30:00", "[ID]", TempProduct.ID, "[Quantities]", "2", "[BundleQuantities]", "1",
-                                                      "[Prices]", "7", "[EndProduct]", "[EndOrder]", ""}))
+        Dim TempFile As String = SoldItemsFile
         Dim TempInvoice As conPOSInvoice = NewInvoice()
-        Dim TempOrders As conPOSWebOrders = Session.Invoke(Function()
-                                                               POS.MyFlowMenu.SelectButton("WebOrders")
-                                                               Return POS.MyFlowMenu("WebOrders")
-                                                           End Function)
-        Session.WaitUntil(Function() Session.Invoke(Function() TempOrders.comboOrderNumbers.Items.Contains("9001")), "the order in the list")
-
-        Session.Invoke(Sub() Session.Prg.UI.UIShowWebOrder("9001", True))
-        Dim TempPage As tabPageWebOrder = Session.Invoke(Function() TempOrders.tabWebOrders.SelectedTab.Controls(0))
-        Session.WaitUntil(Function() Session.Invoke(Function() TempPage.CurrentWebOrder IsNot Nothing), "the order")
+        Dim TempPage As tabPageWebOrder = ShowWebOrder("9001", {"[OrderNo]", "9001", "[GMTDate]", "2026-12-01 15:30:00", "[ID]", TempProduct.ID, "[Quantities]", "2", "[BundleQuantities]", "1",
+                                                               "[Prices]", "7", "[EndProduct]", "[EndOrder]", ""})
+        Dim TempOrders As conPOSWebOrders = Session.Invoke(Function() POS.MyFlowMenu("WebOrders"))
         Session.Invoke(Sub() TempPage.bAddToInvoice.PerformClick())
         Assert.Equal({TempProduct.ID, "2", "7"}, Lines(TempInvoice).Select(Function(l) {l.ProductID, l.Quantity.ToString, l.Price.ToString}).Single)
 
@@ -224,6 +242,22 @@ Public Class POSTests
         Assert.DoesNotContain("9001", File.ReadAllText(TempFile))
 
         Session.Invoke(Sub() TempOrders.tabWebOrders.CloseTab(TempOrders.tabWebOrders.SelectedTab))
+        NewInvoice()
+    End Sub
+
+    ''' <summary>
+    ''' An order marked [Processed] on the site has had its sold quantities booked: its page does not
+    ''' offer to book them again.
+    ''' </summary>
+    <Fact>
+    Public Sub WebOrder_Processed_DoesNotOfferToProcessItsQuantities()
+        Dim TempProduct As ProductClass = AddProduct("Booked web item", "3")
+        Dim TempPage As tabPageWebOrder = ShowWebOrder("9002", {"[OrderNo]", "9002", "[Processed]", "[GMTDate]", "2026-12-02 10:00:00", "[ID]", TempProduct.ID, "[Quantities]", "1",
+                                                               "[BundleQuantities]", "1", "[Prices]", "3", "[EndProduct]", "[EndOrder]", ""})
+
+        Assert.True(TempPage.CurrentWebOrder.QuantitiesHaveBeenProcessed)
+        Assert.False(Session.Invoke(Function() TempPage.bProcessQuantities.Visible))
+        Session.Invoke(Sub() CType(POS.MyFlowMenu("WebOrders"), conPOSWebOrders).tabWebOrders.CloseTab(TempPage.Parent))
         NewInvoice()
     End Sub
 
