@@ -34,7 +34,8 @@ Public Class DBGrid
 
     ''' <summary>
     ''' Mono's cell collection inserts a cell set here without removing the one it replaces, so
-    ''' that one is removed and the row keeps one cell per column.
+    ''' that one is removed and the row keeps one cell per column. Nor does Mono repaint the cell
+    ''' as .NET does for a replaced cell, so it is invalidated here.
     ''' </summary>
     Default Public Overloads Property Item(ByVal TempColIndex As Integer, ByVal TempRowIndex As Integer) As DataGridViewCell
         Get
@@ -43,6 +44,7 @@ Public Class DBGrid
         Set(ByVal value As DataGridViewCell)
             MyBase.Item(TempColIndex, TempRowIndex) = value
             If Rows(TempRowIndex).Cells.Count > ColumnCount Then Rows(TempRowIndex).Cells.RemoveAt(TempColIndex + 1)
+            InvalidateCell(TempColIndex, TempRowIndex)
         End Set
     End Property
     ''' <summary>

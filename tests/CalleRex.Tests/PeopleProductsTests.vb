@@ -204,6 +204,43 @@ Public Class PeopleProductsSessionTests
         Assert.DoesNotContain(Session.OpenDatabase().Products, Function(p) p.UID = TempSaved.UID)
     End Sub
 
+    ''' <summary>
+    ''' A property value edited from the product's Properties grid: once RenleTra's modified event
+    ''' has refilled the row (UpdatedGrid), the grid paints the new value in the row's Value cell.
+    ''' </summary>
+    <Fact>
+    Public Sub Product_PropertyValueEdited_IsPaintedInItsGridRow()
+        Session.Invoke(Sub() Session.Prg.DB.AddObject(Session.Prg.DB.Business.WorkUID, "PropertyDefinition", "PropertyDefinitions", Session.Prg.DB.RequestNewWorkUIDs(1)))
+        Dim TempProduct As tabPageProduct = Add(Of tabPageProduct)("Products")
+        Click(Session.Invoke(Function() Find(Of conFlowMenu)(TempProduct)), "Properties")
+        Dim TempProperties As conProductProperties = Session.Invoke(Function() Find(Of conProductProperties)(TempProduct))
+        Session.WaitUntil(Function() Session.Invoke(Function() TempProperties.comboPropertyDefinitions.Items.Count) > 0, "the property definitions")
+        Session.Invoke(Sub()
+                           TempProperties.comboPropertyDefinitions.SelectedIndex = 0
+                           TempProperties.bAddProperty.PerformClick()
+                       End Sub)
+        Dim TempGrid As DBGrid = TempProperties.gridProperties
+        Session.WaitUntil(Function() Session.Invoke(Function() TempGrid.RowCount) = 1, "the property's row")
+        Dim TempRefilled As Boolean = False
+        Dim TempPainted As New List(Of String)
+        Session.Invoke(Sub()
+                           AddHandler TempGrid.UpdatedGrid, Sub() TempRefilled = True
+                           AddHandler TempGrid.CellPainting, Sub(s, e) If TempRefilled AndAlso e.RowIndex = 0 AndAlso e.ColumnIndex = TempGrid.Columns("Value").Index AndAlso e.ClipBounds.IntersectsWith(e.CellBounds) Then TempPainted.Add(CStr(e.FormattedValue))
+                           Session.Prg.UI.StartFlowEdit(TempProperties, CLng(TempGrid(0, 0).Value))
+                       End Sub)
+        Click(Function() Session.Prg.DemoObject.bContinue)
+        Session.Invoke(Sub()
+                           Dim TempEditor As conPropertyValueEditor = Find(Of conPropertyValueEditor)(TempProduct)
+                           TempEditor.tValue.Text = "Laiton"
+                           TempEditor.bOK.PerformClick()
+                           TempGrid.Refresh()
+                       End Sub)
+
+        Session.WaitUntil(Function() Session.Invoke(Function() TempPainted.Contains("Laiton")), "the new value painted in the grid row", 20)
+        Click(Menu("Products"), "Product")
+        Remove(TempProduct)
+    End Sub
+
     <Fact>
     Public Sub Purchase_AddedForASupplier_IsInTheSuppliersPurchases()
         Dim TempSupplier As tabPageSupplier = Add(Of tabPageSupplier)("Suppliers")
