@@ -987,7 +987,7 @@ Public Class fServer
 
         If MyDialogOK Then
             ChatServerClass.AllClients.Clear()
-            NotifyIcon1 = Nothing
+            NotifyIcon1.Dispose()
         Else
             e.Cancel = True
         End If
