@@ -124,7 +124,7 @@ Public Class DatabaseHost
     ''' as the menu does. Their dialogs are answered as a user would. Returns the names of the pack's
     ''' files, the copyright the importer shows once browsed to the pack, and whether index.html is back.
     ''' </summary>
-    Public Function PackAndImportTemplates(ByVal DataPath As String, ByVal WebPath As String, ByVal Preview As String, ByVal PackFile As String, Optional ByVal Copyright As String = "") As String()
+    Public Function PackAndImportTemplates(ByVal DataPath As String, ByVal WebPath As String, ByVal Preview As String, ByVal PackFile As String, ByVal Copyright As String) As String()
         Dim TempPrg As Object = Prg()
         TempPrg.ResourcePath = ExeFolder() & "Resources/"
         TempPrg.Settings.DataPath = DataPath

@@ -49,28 +49,12 @@ Public Class DatabaseTests
                 TempBitmap.Save(TempFolder & "preview.jpg", Drawing.Imaging.ImageFormat.Jpeg)
             End Using
 
-            Dim TempResult As String() = DatabaseHost.Create().PackAndImportTemplates(TempFolder & "data/", TempFolder & "web/", TempFolder & "preview.jpg", TempFolder & "pack.ttp")
+            Dim TempResult As String() = DatabaseHost.Create().PackAndImportTemplates(TempFolder & "data/", TempFolder & "web/", TempFolder & "preview.jpg", TempFolder & "pack.ttp", "(c) Ann Roy")
             Assert.Contains("index.html", TempResult)
+            Assert.Equal("(c) Ann Roy", TempResult(TempResult.Length - 2))
             Assert.DoesNotContain(TempResult, Function(TempName) TempName.StartsWith("Data"))
             Assert.Equal("True", TempResult.Last())
             Assert.Equal("1", DatabaseHost.Create().OpenDatabase(TempFolder & "data/")(4))
-        Finally
-            Directory.Delete(TempFolder, True)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub TemplateImporter_BrowsedToAPack_ShowsItsCopyright()
-        Dim TempFolder As String = Path.Combine(Path.GetTempPath(), "RenleTraTests" & Guid.NewGuid.ToString("N")) & "/"
-        Directory.CreateDirectory(TempFolder & "data")
-        Try
-            DatabaseHost.Create().InitialiseDatabase(TempFolder & "data/", TempFolder & "web\", "Test Shop")
-            Using TempBitmap As New Drawing.Bitmap(20, 10)
-                TempBitmap.Save(TempFolder & "preview.jpg", Drawing.Imaging.ImageFormat.Jpeg)
-            End Using
-
-            Dim TempResult As String() = DatabaseHost.Create().PackAndImportTemplates(TempFolder & "data/", TempFolder & "web/", TempFolder & "preview.jpg", TempFolder & "pack.ttp", "(c) Ann Roy")
-            Assert.Equal("(c) Ann Roy", TempResult(TempResult.Length - 2))
         Finally
             Directory.Delete(TempFolder, True)
         End Try
