@@ -21,12 +21,18 @@ Public Class conPictureImporter
 
 
     Private Sub bClipboardPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bClipboardPaste.Click
-        If Clipboard.GetImage IsNot Nothing Then
+        ' Under Mono, GetImage throws on an image that another program put on the clipboard: no image.
+        Dim TempImage As Image = Nothing
+        Try
+            TempImage = Clipboard.GetImage
+        Catch ex As Exception
+        End Try
+        If TempImage IsNot Nothing Then
 
             Dim tempFile As String = ""
             tempFile = General.GetTempFileName()
 
-            picPicture.Image = New Bitmap(Clipboard.GetImage())
+            picPicture.Image = New Bitmap(TempImage)
 
             ' picPicture uses AutoSize, so its size here equals the pasted image size.
             lSize.Text = picPicture.Width.ToString & " x " & picPicture.Height.ToString
@@ -139,7 +145,7 @@ Public Class conPictureImporter
         tempFile = General.GetFileToOpen("")
 
         If tempFile <> "" Then
-            picPicture.Image = New Bitmap(tempFile)
+            picPicture.Image = New Bitmap(New Bitmap(tempFile))
 
             ImageFile = General.LoadBinaryFile(tempFile)
             ' The extension is the text after the last dot, without the dot: "photo.v2.png" gives
