@@ -177,11 +177,12 @@ Partial Public Class fMain
             End If
 
             If Ok Then
-                ' Clearing a WithEvents field also detaches its event handlers.
-                NotifyIcon1 = Nothing
+                NotifyIcon1.Dispose()
             Else
                 e.Cancel = True
             End If
+        Else
+            NotifyIcon1.Dispose()
         End If
 
     End Sub

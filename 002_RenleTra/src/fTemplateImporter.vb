@@ -14,6 +14,7 @@ Public Class fTemplateImporter
         Me.Imported = False
         Me.picTemplatePreview.Image = New Bitmap(10, 10)
         Me.tTemplatePackFileName.Text = ""
+        Me.tCopyright.Text = ""
         Me.bImportTemplate.Enabled = False
         Me.listFiles.Items.Clear()
     End Sub
