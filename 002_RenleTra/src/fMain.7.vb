@@ -658,6 +658,8 @@ Partial Public Class fMain
                 Cursor.Current = Cursors.Default
 
                 MsgBox(Prg.Language.Translate("The database will now restart."))
+                fTemplateImporter.Dispose()
+                fTemplatePacker.Dispose()
                 ForceRestart = True
                 Application.Restart()
             End If
