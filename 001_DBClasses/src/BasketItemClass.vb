@@ -36,6 +36,7 @@ Public Class BasketItemClass
 
         Dim Temp As Button
         Temp = General.GetClone(TempButtonTemplate)
+        AddHandler Temp.Click, AddressOf Button_Clicked
 
         Return Temp
 
