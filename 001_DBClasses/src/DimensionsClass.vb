@@ -93,6 +93,7 @@
             .Height = ModMain.General.ConvertInchesToCM(_Height)
             .Width = ModMain.General.ConvertInchesToCM(_Width)
             .Weight = ModMain.General.ConvertLbsToKgs(_Weight)
+            .IsMetric = True
         End With
     End Function
 End Class
