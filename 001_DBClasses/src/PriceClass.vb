@@ -54,7 +54,7 @@ Public Class PriceClass
                         ' Whole-dollar amounts are left as they are.
                         If TempDecimalForRounding > 0 Then
                             Dim TempNumberToAdd As Integer = CInt(Int(TempDecimalForRounding / TempRoundNumber)) '1 or 8
-                            TempNumberToAdd += 1 '2 or 9
+                            If TempDecimalForRounding Mod TempRoundNumber <> 0 Then TempNumberToAdd += 1 '2 or 9
                             TempDecimalForRounding = (TempNumberToAdd * TempRoundNumber) / 100 '.5 or 5
                             ' The cents move up to the next multiple of the step and can carry
                             ' into the dollar. With a step of 5, 10.97 becomes 11.00.
@@ -170,7 +170,7 @@ Public Class PriceClass
                 Select Case _Discount.DiscountType
                     Case DiscountClass.eDiscountType.Percentage
                         'Percent Discount
-                        TempFinalPrice -= Val(Format((TempFinalPrice * _Discount.Value) / 100, "#0.00"))
+                        TempFinalPrice -= CDec(Format((TempFinalPrice * _Discount.Value) / 100, "#0.00"))
                     Case DiscountClass.eDiscountType.FixedAmount
                         'Dollar Discount
                         TempFinalPrice -= _Discount.Value
