@@ -45,13 +45,13 @@ Public Class PropertyValueClass
     End Property
 
     ''' <summary>
-    ''' Reads _Name directly, so it ignores Definition even when one is set.
+    ''' Reads Name, so it uses the Definition's names when one is set.
     ''' </summary>
     Public ReadOnly Property NameForSearch() As List(Of String)
         Get
             Dim TempNames As New List(Of String)
             Dim TempName As String = ""
-            For Each TempName In _Name
+            For Each TempName In Name
                 TempNames.Add(General.RemoveAccentedCharacters(TempName))
             Next
             Return TempNames
