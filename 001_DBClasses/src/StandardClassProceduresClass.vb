@@ -1144,6 +1144,7 @@ Imports System.Reflection
         TempWordList = General.GetPropertyValue(Me, TempPropertyName, TempFound, False)
         If IsNothing(TempWordList) = True Then
             TempWordList = New List(Of String)
+            SetPropertyValue(TempPropertyName, TempWordList)
         End If
         Do While TempWordList.Count - 1 < TempIndex
             TempWordList.Add("")
