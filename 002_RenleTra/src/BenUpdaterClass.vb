@@ -325,10 +325,10 @@ Public Class BenUpdaterClass
                         OtherPrice = OtherPrice.Replace("Était ", "")
                         OtherPrice = OtherPrice.Replace("était ", "")
                         OtherPrice = OtherPrice.Replace("$", "")
-                        ' Captured before the price is overwritten. The discount is the gap
-                        ' between this stored price and Vendant; for example, 24.99 and 19.99
+                        ' The former price read from the description. The discount is the gap
+                        ' between this price and Vendant; for example, 24.99 and 19.99
                         ' give 5.00.
-                        OldPrice = FoundProduct.Price.Price
+                        OldPrice = Val(Format(Val(OtherPrice), "#####.00"))
                         ' Comparing at two decimals avoids flagging a change for
                         ' floating-point noise. For example, 24.994 compares as 24.99.
                         If FoundProduct.Price.Price <> Val(Format(Val(OtherPrice), "######.00")) Then
@@ -341,7 +341,7 @@ Public Class BenUpdaterClass
                             FoundProduct.Price.Discount = CurrentDiscount
                             MustSave = True
                         End If
-                        If FoundProduct.Price.Discount.Value <> Val(Format(.Value, "######.00")) Then
+                        If Not IsNothing(FoundProduct.Price.Discount) AndAlso FoundProduct.Price.Discount.Value <> Val(Format(.Value, "######.00")) Then
                             FoundProduct.Price.Discount.Value = .Value
                             MustSave = True
                         End If
@@ -677,7 +677,7 @@ Public Class BenUpdaterClass
                         OtherPrice = OtherPrice.Replace("Était ", "")
                         OtherPrice = OtherPrice.Replace("était ", "")
                         OtherPrice = OtherPrice.Replace("$", "")
-                        OldPrice = FoundProduct.Price.Price
+                        OldPrice = CurrentProduct.Vendant
                         FoundProduct.Price.Price = Val(OtherPrice).ToString
                         NewDiscount.DiscountType = 1
                         NewDiscount.Value = Math.Abs(OldPrice - FoundProduct.Price.Price)
@@ -901,8 +901,8 @@ Public Class BenUpdaterClass
             CurrentFile = General.LoadBinaryFile(CurrentPic)
             Prg.DB.AddFileToObject(CurrentUID, "Pictures", CurrentFile, "jpg", "")
             Counter = Counter + 1
-            ' For example, the 2nd of 5 files reports 2 / 4 * 100 = 50.
-            RaiseEvent ProcessingPercent(Counter / (FilesToAdd.Count - 1) * 100)
+            ' For example, the 2nd of 5 files reports 2 / 5 * 100 = 40.
+            RaiseEvent ProcessingPercent(Counter / FilesToAdd.Count * 100)
         Next
     End Sub
 
