@@ -141,7 +141,9 @@ Public Class DBCommandRecordClass
                     Next
                 Else
                     General.SetPropertyValue(tObjectToRemFrom, ObjProp, Nothing)
-                    CType(TempAllObjects.Item(tDecodedObjects), Object).ParentWorkUIDs.Remove(CType(tObjectToRemFrom, Object).WorkUID)
+                    For Each R In tDecodedObjects
+                        CType(TempAllObjects.Item(R), Object).ParentWorkUIDs.Remove(CType(tObjectToRemFrom, Object).WorkUID)
+                    Next
                 End If
             Case Else
                 Prg.ErrorManager.AddError("DBCommandRecordClass->ProcessCommand: Unknown eCommandType: " & _CommandType.ToString)
