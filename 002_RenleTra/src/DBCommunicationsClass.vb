@@ -505,7 +505,7 @@ Public Class DBCommunicationsClass
         Dim TempWorkUID As Long
         For Each TempWorkUID In TempWorkUIDs
 
-            If TempWorkUID > 0 Then
+            If TempWorkUID > 0 AndAlso DBFileClass.AllObjects.Contains(TempWorkUID.ToString) Then
 
                 TempObject = DBFileClass.AllObjects(TempWorkUID.ToString)
                 Dim TempList As New List(Of String)
@@ -598,7 +598,7 @@ Public Class DBCommunicationsClass
                 End SyncLock
 
             Case "Supplier"
-                SyncLock DB.Business.Products
+                SyncLock DB.Business.Suppliers
                     Dim i As Integer = 0
                     For i = 0 To DB.Business.Suppliers.Count - 1
                         If DB.Business.Suppliers(i).ID = TempID Then
