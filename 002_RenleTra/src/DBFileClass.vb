@@ -196,6 +196,10 @@ Imports DBClasses
         ' Categories are cleared so each class gets its "*" and "#" records again in the new file,
         ' and category indexes restart from 0.
         _Categories.Clear()
+        _RecordPointers = New List(Of Integer)
+        _TotalRecords = 0
+        _TotalDeletedRecords = 0
+        _TotalUnoptimizedRecords = 0
 
         TempListedObject = TempMainObject.GetAllReferencedObjects
 
@@ -331,6 +335,7 @@ Imports DBClasses
         RaiseEvent LoadingPercent(0)
 
         TempFS = Nothing
+        Try
         TempData = GetRecordByPos(0, TempRecordType, CurrentRecordVersion, False, True, TempFS)
 
         ' An empty result ends the loop. That happens at end of file, and also when a record fails
@@ -509,7 +514,7 @@ Imports DBClasses
                                                         If VarLocation > -1 Then
                                                             Dim TempPropertyValue As String = ""
                                                             TempPropertyValue = GetPropertyValueInList(TempListData, TempPropertyName, TempCategory.Properties)
-                                                            Dim TempValue As String = TempPropertyValue(0)
+                                                            Dim TempValue As String = General.DecodeMessage(TempPropertyValue)(0)
                                                             ListedObjectData.SetPropertyValue(TempPropertyName, TempValue)
                                                             ListedObjectData.Version = TempDataEntry.Item("NewVersion")
                                                             TempUpdated = True
@@ -597,8 +602,10 @@ Imports DBClasses
 
         Loop
 
-        TempFS.Dispose()
-        TempFS = Nothing
+        Finally
+            If TempFS IsNot Nothing Then TempFS.Dispose()
+            TempFS = Nothing
+        End Try
 
         If ErrorsUpdatingObjects Then
             MsgBox("Database properties do not match with object properties:" & vbNewLine & vbNewLine & TempErrorMessages & vbNewLine & vbNewLine & "Please clean the Database.")
@@ -831,12 +838,13 @@ Imports DBClasses
 
             Dim TempNewRecord As String = GetRecordFromString(42, General.EncodeMessage(TempNewRecordData))
 
+            Dim TempNewRecordPos As Integer = CInt(General.GetFileLength(_FileName))
             General.AppendBinaryFile(_FileName, TempNewRecord)
 
             _Categories.Add(TempCategory)
 
             _TotalRecords += 1
-            _RecordPointers.Add(TempObject.RecordStartPosition)
+            _RecordPointers.Add(TempNewRecordPos)
         End If
 
         TempPropertyNames = TempObject.GetPropertiesWithoutReadOnly
@@ -851,12 +859,13 @@ Imports DBClasses
 
             Dim TempNewRecord As String = GetRecordFromString(35, General.EncodeMessage(TempCategory.NewProperties))
 
+            Dim TempNewRecordPos As Integer = CInt(General.GetFileLength(_FileName))
             General.AppendBinaryFile(_FileName, TempNewRecord)
 
             TempCategory.NewProperties.Clear()
 
             _TotalRecords += 1
-            _RecordPointers.Add(TempObject.RecordStartPosition)
+            _RecordPointers.Add(TempNewRecordPos)
         End If
 
         ' The category is stored by its index, found case-insensitively.
