@@ -105,7 +105,7 @@ Public Class DelegateClass
         TempForm.Close()
     End Sub
 
-    Public Delegate Sub Delegate_GetPropertyValue(ByRef TempObject As Object, ByVal TempPropertyName As String)
+    Public Delegate Function Delegate_GetPropertyValue(ByRef TempObject As Object, ByVal TempPropertyName As String) As Object
     Public ObjDelegate_GetPropertyValue As New Delegate_GetPropertyValue(AddressOf GetPropertyValue)
     Private Function GetPropertyValue(ByRef TempObject As Object, ByVal TempPropertyName As String) As Object
         Return General.GetPropertyValue(TempObject, TempPropertyName, False, False)
