@@ -252,6 +252,13 @@ Partial Public Class ClientServerGeneralClass
                                     For Each TempValue In TempPropertySetValues2
                                         TempValueList.Add(TempValue)
                                     Next
+                                Case "System.Int64"
+                                    Dim TempValueList As Object = GetPropertyValue(TempObject, TempPropertyName, False, False)
+                                    Dim TempPropertySetValues2 As New List(Of String)
+                                    TempPropertySetValues2 = DecodeMessage(TempPropertySetValues(1))
+                                    For Each TempValue In TempPropertySetValues2
+                                        TempValueList.Add(Long.Parse(TempValue))
+                                    Next
                                 Case Else
                                     ShowError("GeneralClass->LoadObjectFromList: Unknown list objects type: " & TempListObjectType)
                             End Select
@@ -260,12 +267,12 @@ Partial Public Class ClientServerGeneralClass
                         Select Case TempPropertyType
                             Case "System.DateTime"
                                 Dim TempValue As DateTime = Nothing
-                                TempValue = DateTime.FromBinary(Val(TempPropertySetValues(1)))
+                                TempValue = DateTime.FromBinary(Long.Parse(TempPropertySetValues(1)))
                                 SetPropertyValue(TempObject, TempPropertyName, TempValue)
 
                             Case "System.Decimal"
                                 Dim TempValue As Decimal = Nothing
-                                TempValue = Val(TempPropertySetValues(1))
+                                TempValue = Decimal.Parse(TempPropertySetValues(1).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
                                 SetPropertyValue(TempObject, TempPropertyName, TempValue)
                             Case "System.Double"
                                 Dim TempValue As Double = Nothing
@@ -277,7 +284,7 @@ Partial Public Class ClientServerGeneralClass
                                 SetPropertyValue(TempObject, TempPropertyName, TempValue)
                             Case "System.Int64"
                                 Dim TempValue As Int64 = Nothing
-                                TempValue = Val(TempPropertySetValues(1))
+                                TempValue = Long.Parse(TempPropertySetValues(1))
                                 SetPropertyValue(TempObject, TempPropertyName, TempValue)
                             Case "System.String"
                                 Dim TempValue As String = ""
