@@ -79,6 +79,9 @@ Partial Public Class ClientServerGeneralClass
         g.DrawLine(TopColorPen, p2, p4)
         g.DrawLine(TopColorPen, p3, p4)
 
+        b.Dispose()
+        TopColorPen.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -132,7 +135,7 @@ Partial Public Class ClientServerGeneralClass
 
 
             '---------------------------------------------------------------------
-            r = New Rectangle(r1.X, r1.Y, r4.X - r1.X, r4.Y)
+            r = New Rectangle(r1.X, r1.Y, r4.X - r1.X, r4.Y - r1.Y)
             b = New System.Drawing.Drawing2D.LinearGradientBrush(r, Color.FromArgb(255, 225, 225, 225), Color.FromArgb(255, 150, 150, 150), 0.0F) ' from left to right
 
         Else
@@ -150,7 +153,7 @@ Partial Public Class ClientServerGeneralClass
 
             '---------------------------------------------------------------------
 
-            r = New Rectangle(r1.X, r1.Y, r4.X, r4.Y - r1.Y)    ' Rectangle structure.
+            r = New Rectangle(r1.X, r1.Y, r4.X - r1.X, r4.Y - r1.Y)    ' Rectangle structure.
 
             b = New System.Drawing.Drawing2D.LinearGradientBrush(r, Color.FromArgb(255, 225, 225, 225), Color.FromArgb(255, 150, 150, 150), 90.0F)  ' from top to bottom
 
@@ -166,6 +169,9 @@ Partial Public Class ClientServerGeneralClass
 
         g.DrawLine(BottomColorPen, r2, r4)
         g.DrawLine(BottomColorPen, r3, r4)
+
+        b.Dispose()
+        BottomColorPen.Dispose()
 
     End Sub
 
