@@ -113,6 +113,7 @@ Partial Public Class ClientServerGeneralClass
             ' The right and bottom edges are pulled in first, then the left and top, so a form
             ' larger than the working area ends with its top-left corner visible. Example: working
             ' area 0..1920, width 800, X 1500: 1500 + 800 = 2300 > 1920, so X becomes 1120.
+            TempPos = TempForm.Location
             If TempForm.Location.X + TempForm.Width > Screen.GetWorkingArea(TempPos).Right Then
                 TempPos.X = Screen.GetWorkingArea(TempPos).Right - TempForm.Width
                 TempForm.Location = TempPos
