@@ -308,7 +308,7 @@ Partial Public Class ClientServerGeneralClass
             For Each ValueCell In TempRowList
                 ' Values with a Count property are treated as item lists. More than one item gives
                 ' an editable combo with the first item selected. Otherwise a text cell holds
-                ' element 0.
+                ' the first item, or an empty text when there is none.
                 If GetProperties(ValueCell).Contains("Count") Then
                     If GetPropertyValue(ValueCell, "Count", False, False) > 1 Then
                         NewComboCell = New DataGridViewComboBoxCell
@@ -320,7 +320,7 @@ Partial Public Class ClientServerGeneralClass
                         NewComboCell.ReadOnly = False
                     Else
                         NewTextCell = New DataGridViewTextBoxCell
-                        NewTextCell.Value = ValueCell(0)
+                        NewTextCell.Value = FirstItemOrEmpty(ValueCell)
                         TempGrid.Item(TempColNames(GridCol), GridRow) = NewTextCell
                         NewTextCell.ReadOnly = TempReadOnly
                     End If
@@ -348,6 +348,14 @@ Partial Public Class ClientServerGeneralClass
         Next
 
     End Sub
+
+    Private Function FirstItemOrEmpty(ByVal TempItems As Object) As Object
+        Dim Item As Object
+        For Each Item In TempItems
+            Return Item
+        Next
+        Return ""
+    End Function
 
     ''' <summary>
     ''' Only works on List of Collection/ List of List of Collection
