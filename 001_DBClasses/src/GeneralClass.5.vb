@@ -51,8 +51,9 @@ Partial Public Class ClientServerGeneralClass
             If TempGrid(0, c).Value = TempIndex Then
                 TempFound = True
                 TempGrid.Rows.RemoveAt(c)
+            Else
+                c = c + 1
             End If
-            c = c + 1
         Loop
 
     End Sub
@@ -118,8 +119,12 @@ Partial Public Class ClientServerGeneralClass
             TempHTTPRequest = HttpWebRequest.Create(TempURL)
             TempHTTPResponse = TempHTTPRequest.GetResponse
 
-            TempReader = New IO.StreamReader(TempHTTPResponse.GetResponseStream)
-            TempData = TempReader.ReadToEnd
+            Using TempHTTPResponse
+                TempReader = New IO.StreamReader(TempHTTPResponse.GetResponseStream)
+                Using TempReader
+                    TempData = TempReader.ReadToEnd
+                End Using
+            End Using
 
             TempResult = TempData
 
