@@ -236,7 +236,7 @@ Partial Public Class ClientServerGeneralClass
     End Sub
 
     Public Sub LoadListFromFile(ByVal FullPath As String, ByRef TempList As List(Of String), Optional ByRef ErrInfo As String = "")
-        Dim TempStreamReader As StreamReader
+        Dim TempStreamReader As StreamReader = Nothing
         Try
             ' This reader defaults to UTF-8 and switches if the file starts with a byte order
             ' mark. Lines are appended to TempList, which is not cleared first.
@@ -248,11 +248,13 @@ Partial Public Class ClientServerGeneralClass
         Catch TempException As Exception
             ShowError("GeneralClass->LoadListFromFile: Error: " & TempException.Message)
             ErrInfo = TempException.Message
+        Finally
+            If TempStreamReader IsNot Nothing Then TempStreamReader.Close()
         End Try
     End Sub
 
     Public Sub LoadListFromFileUnicode(ByVal FullPath As String, ByRef TempList As List(Of String), Optional ByRef ErrInfo As String = "")
-        Dim TempStreamReader As StreamReader
+        Dim TempStreamReader As StreamReader = Nothing
         ' Encoding.Unicode is UTF-16 little-endian.
         Dim TempEncoding As System.Text.Encoding = System.Text.Encoding.Unicode
         Try
@@ -264,11 +266,13 @@ Partial Public Class ClientServerGeneralClass
         Catch TempException As Exception
             ShowError("GeneralClass->LoadListFromFileUnicode: Error: " & TempException.Message)
             ErrInfo = TempException.Message
+        Finally
+            If TempStreamReader IsNot Nothing Then TempStreamReader.Close()
         End Try
     End Sub
 
     Public Sub LoadListFromFileSBCSCodePageEncoding(ByVal FullPath As String, ByRef TempList As List(Of String), Optional ByRef ErrInfo As String = "")
-        Dim TempStreamReader As StreamReader
+        Dim TempStreamReader As StreamReader = Nothing
         ' Encoding.Default is the system ANSI code page, so the same file can read differently on
         ' another machine.
         Dim TempEncoding As System.Text.Encoding = System.Text.Encoding.Default
@@ -281,11 +285,13 @@ Partial Public Class ClientServerGeneralClass
         Catch TempException As Exception
             ShowError("GeneralClass->LoadListFromFileDBCSCodePageEncoding: Error: " & TempException.Message)
             ErrInfo = TempException.Message
+        Finally
+            If TempStreamReader IsNot Nothing Then TempStreamReader.Close()
         End Try
     End Sub
 
     Public Sub SaveListToFile(ByVal TempFile As String, ByRef TempList As List(Of String), Optional ByRef ErrInfo As String = "")
-        Dim StreamWriter1 As StreamWriter
+        Dim StreamWriter1 As StreamWriter = Nothing
         Dim TempValue As String
         Try
             ' False means an existing file is overwritten. This writer uses UTF-8 without a byte
@@ -300,6 +306,8 @@ Partial Public Class ClientServerGeneralClass
         Catch TempException As Exception
             ShowError("GeneralClass->SaveListToFile: Error: " & TempException.Message)
             ErrInfo = TempException.Message
+        Finally
+            If StreamWriter1 IsNot Nothing Then StreamWriter1.Close()
         End Try
     End Sub
 
@@ -311,11 +319,14 @@ Partial Public Class ClientServerGeneralClass
         ' never set.
         StreamWriter1 = My.Computer.FileSystem.OpenTextFileWriter(TempFile, False, System.Text.Encoding.UTF8)
 
-        For Each TempValue In TempList
-            StreamWriter1.WriteLine(TempValue)
+        Try
+            For Each TempValue In TempList
+                StreamWriter1.WriteLine(TempValue)
 
-        Next TempValue
-        StreamWriter1.Close()
+            Next TempValue
+        Finally
+            StreamWriter1.Close()
+        End Try
         StreamWriter1 = Nothing
     End Sub
 
@@ -326,11 +337,14 @@ Partial Public Class ClientServerGeneralClass
         ' Exceptions here reach the caller, and ErrInfo is never set.
         StreamWriter1 = My.Computer.FileSystem.OpenTextFileWriter(TempFile, False, System.Text.Encoding.Default)
 
-        For Each TempValue In TempList
-            StreamWriter1.WriteLine(TempValue)
+        Try
+            For Each TempValue In TempList
+                StreamWriter1.WriteLine(TempValue)
 
-        Next TempValue
-        StreamWriter1.Close()
+            Next TempValue
+        Finally
+            StreamWriter1.Close()
+        End Try
         StreamWriter1 = Nothing
     End Sub
 
