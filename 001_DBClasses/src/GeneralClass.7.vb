@@ -251,6 +251,10 @@ Partial Public Class ClientServerGeneralClass
 
                     Next
 
+                ElseIf Not IsNothing(TempList(cEListIndex)(0)) Then
+
+                    cEIndex += TempList(cEListIndex)(0).Count
+
                 End If
 
             Next
@@ -448,7 +452,7 @@ Partial Public Class ClientServerGeneralClass
         Dim TempIndexAmount As Integer
         ' Counts the digits after the "." in the text of TempRoundUpFrom. For 0.015 the text
         ' "0.015" gives 5 - 1 - 1 = 3.
-        TempIndexAmount = TempRoundUpFrom.ToString.Length - TempRoundUpFrom.ToString.IndexOf(".") - 1
+        TempIndexAmount = TempRoundUpFrom.ToString(System.Globalization.CultureInfo.InvariantCulture).Length - TempRoundUpFrom.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf(".") - 1
 
         TempIndexAmount -= 1
 
@@ -505,7 +509,7 @@ Partial Public Class ClientServerGeneralClass
         If splitted.GetUpperBound(0) = 3 Then
 
             For i = 0 To 3
-                If IsStringNumbers(splitted(i)) = False Then
+                If IsStringNumbers(splitted(i)) = False OrElse Val(splitted(i)) > 255 Then
                     Results = False
                 End If
             Next
