@@ -193,16 +193,16 @@ Partial Public Class ClientServerGeneralClass
         Dim TempIndex As Integer = -1
 
         Dim TempCount As Integer
-        ' This returns the one-based position of the same reference, or -1 if absent. The body
-        ' runs before the Until check, so the collection must hold at least one item.
+        ' This returns the one-based position of the same reference, or -1 if absent. The
+        ' condition is checked before the body, so an empty collection gives -1.
         TempCount = 1
-        Do
+        Do While TempIndex = -1 And TempCount <= TempCollection.Count
             If TempCollection(TempCount) Is TempObject Then
                 TempIndex = TempCount
             End If
             TempCount = TempCount + 1
 
-        Loop Until TempIndex > -1 Or TempCount > TempCollection.Count
+        Loop
 
         FindObjectInCollection = TempIndex
 
@@ -281,7 +281,11 @@ Partial Public Class ClientServerGeneralClass
                         TempIntIdentifier = -1
                         ' Val gives 0 for text that does not start with a number, so a non-numeric
                         ' unbracketed identifier selects item 0.
-                        TempIntIdentifier = Val(GetStringBetweenCharacter(TempPropertyName, "(", ")"))
+                        If TempPropertyName.Contains("=") Then
+                            TempIntIdentifier = Val(TempPropertyName.Substring(TempPropertyName.IndexOf("=") + 1))
+                        Else
+                            TempIntIdentifier = Val(GetStringBetweenCharacter(TempPropertyName, "(", ")"))
+                        End If
                         TempItemIdentifier = TempIntIdentifier
                     End If
                     If TempPropertyName.Contains("=") Then
@@ -298,13 +302,13 @@ Partial Public Class ClientServerGeneralClass
                                 ' back to the first item instead of returning Nothing.
                                 If TempFallBackToZero Then
                                     If TempItemValue = "" Then
-                                        TempItemValue = TempObjectPropertyValue.First()
+                                        TempItemValue = Enumerable.First(DirectCast(TempObjectPropertyValue, System.Collections.IEnumerable).Cast(Of Object)())
                                     End If
                                 End If
                             Else
                                 If TempFallBackToZero Then
                                     If TempItemValue = "" Then
-                                        TempItemValue = TempObjectPropertyValue.First()
+                                        TempItemValue = Enumerable.First(DirectCast(TempObjectPropertyValue, System.Collections.IEnumerable).Cast(Of Object)())
                                     End If
                                 End If
 
@@ -333,7 +337,9 @@ Partial Public Class ClientServerGeneralClass
                             Dim TempItemPropertyValue As Object = Nothing
                             TempItemPropertyValue = GetPropertyValue(TempItemObject, TempItemPropertyName)
 
-                            If TempItemPropertyValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1[") Then 'If TempItemPropertyValue is a list()
+                            If IsNothing(TempItemPropertyValue) Then
+                                ' An unset property does not match.
+                            ElseIf TempItemPropertyValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1[") Then 'If TempItemPropertyValue is a list()
                                 For Each TempListItem In TempItemPropertyValue
                                     If TempListItem.ToString.ToLower = TempItemIdentifier.ToString.ToLower Then
                                         TempItemValue = TempItemObject
