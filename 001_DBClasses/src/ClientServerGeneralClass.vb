@@ -180,7 +180,11 @@ ErrLabel:
             ' array.
             ReDim gzBuffer(msgLength - 1)
             'The uncompress data
-            TempReadCount = zipStream.Read(gzBuffer, 0, msgLength)
+            TempPosition = 0
+            Do
+                TempReadCount = zipStream.Read(gzBuffer, TempPosition, msgLength - TempPosition)
+                TempPosition += TempReadCount
+            Loop While TempReadCount > 0 AndAlso TempPosition < msgLength
 
             zipStream.Close()
             ms.Close()
