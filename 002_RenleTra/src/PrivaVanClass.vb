@@ -1237,7 +1237,7 @@ Public Class PrivaVanClass
 
             I = I + 1
 
-            RaiseEvent ProcessingPercent((I) / (FilesToAdd.Count - 1) * 100)
+            RaiseEvent ProcessingPercent((I) / (FilesToAdd.Count) * 100)
         Next
 
         MsgBox("Ended files processing")
@@ -1449,9 +1449,9 @@ Public Class PrivaVanClass
                 Dim NewRecordReference As RecReception
                 NewRecordReference = Nothing
 
-                ' Reception details are linked only when ReceptionAnnee equals the year tested
-                ' here. Reception is a one-based position in that year's list.
-                If TempRecAchat.Reception <> 0 And TempRecAchat.ReceptionAnnee = 2004 Then
+                ' Reception details are linked whenever Reception is set. Reception is a one-based
+                ' position in the list for ReceptionAnnee.
+                If TempRecAchat.Reception <> 0 Then
                     NewRecordReference = OldReceptions.Item(TempRecAchat.ReceptionAnnee).Item(TempRecAchat.Reception - 1)
 
                     ' Codes other than 2, 3 and 4 leave CurrencyName unset.
@@ -1984,6 +1984,7 @@ Public Class PrivaVanClass
                         Case Else
                             MsgBox("Invoice import error, unknown command: " & TempCommand & " in " & TempIndex & " line: " & I.ToString)
                             I = FileNames.Count + 1
+                            Exit Sub
                     End Select
                     TempCommand = FileNames.Item(I)
                     I = I + 1
@@ -2037,6 +2038,7 @@ Public Class PrivaVanClass
                     Dim TempPayment As New InvoicePaymentClass
                     TempPayment.Amount = TempInvoice.Total
                     TempPayment.PaymentMode = "Comptant"
+                    TempInvoice.Payments.Add(TempPayment)
 
                 End If
 
@@ -2057,6 +2059,7 @@ Public Class PrivaVanClass
 
             Else
                 MsgBox("Invoice import error, expected 'File:': " & FileNames.Item(I) & " line: " & I.ToString)
+                I = I + 1
             End If
         Loop
 
