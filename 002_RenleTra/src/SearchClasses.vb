@@ -86,6 +86,7 @@ Public Class InvoiceSearchClass
 
         Else
             Prg.ErrorManager.AddError("InvoiceSearchClass->SearchInvoices: Unknown parameter: " & TmpSearchTypeString)
+            Return SearchResultsVariable
         End If
 
         CollResults = Nothing
