@@ -85,12 +85,15 @@ Public Class SettingsClass
     Public Sub LoadDataPath()
         Dim TempKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Peltavo\" & Application.ProductName & "\", RegistryKeyPermissionCheck.Default, RegistryRights.ExecuteKey)
         ' If the key is missing, DataPath keeps its current value.
-        If IsNothing(TempKey) = False Then DataPath = TempKey.GetValue("DataPath", "")
+        If IsNothing(TempKey) = False Then
+            DataPath = TempKey.GetValue("DataPath", "")
+            TempKey.Close()
+        End If
     End Sub
 
     Public Sub SaveDataPath()
         ' Creating the key first lets the OpenSubKey below find it on the very first save.
-        Registry.CurrentUser.CreateSubKey("Software\Peltavo\" & Application.ProductName & "\", RegistryKeyPermissionCheck.ReadWriteSubTree)
+        Registry.CurrentUser.CreateSubKey("Software\Peltavo\" & Application.ProductName & "\", RegistryKeyPermissionCheck.ReadWriteSubTree).Close()
         Dim TempKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Peltavo\" & Application.ProductName & "\", True)
 
         TempKey.SetValue("DataPath", DataPath)
