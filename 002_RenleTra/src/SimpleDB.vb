@@ -84,6 +84,7 @@ Public Class SimpleDBClass
             FileLength = FileLen(_File) 'get maximum file length
             DatStream = Nothing
 
+            Try
             While (CurrentPosition < FileLength)
 
                 ' The header has no fixed length, so the read grows by 20 characters until the "|"
@@ -126,20 +127,22 @@ Public Class SimpleDBClass
                     RecordQuickData = General.LoadBinaryData(_File, RecordElement.RecordStart + ("!" & RecordLength.ToString & ":" & RecordUID & "|[" & TempInt.ToString & "]").Length, TempInt, "", True, DatStream)
                     RecordElement.QuickData = RecordQuickData
 
-                    ' Dictionary.Add throws on a duplicate key, so the conflict is logged first.
+                    ' A duplicate key is logged, and the later record replaces the earlier one.
                     If _Index.ContainsKey(RecordUID) Then
                         Prg.ErrorManager.AddError("SimpleDBClass->LoadDBIndex: Error: Record UID " & RecordUID & " already exists in index.")
                     End If
 
-                    _Index.Add(RecordUID, RecordElement) 'new record description
+                    _Index(RecordUID) = RecordElement 'new record description
                 End If
 
                 CurrentPosition += RecordElementLength
             End While
 
-            ' One stream is passed to every read in the loop and disposed once, after the whole
-            ' file has been walked.
+            Finally
+            ' One stream is passed to every read in the loop and disposed once, after the loop
+            ' ends or fails.
             If DatStream IsNot Nothing Then DatStream.Dispose()
+            End Try
 
             Result = "OK"
             ' This is set only after a full pass. A missing file leaves it False, so the next
