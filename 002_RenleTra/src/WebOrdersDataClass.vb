@@ -9,6 +9,7 @@ Public Class WebOrdersDataClass
 
     Private LatestWebOrders As New Dictionary(Of String, WebOrderClass)
     Private LatestProducts As New Dictionary(Of String, ProductClass)
+    Private ReadOnly WebOrdersLock As New Object
 
 
     Public Function GetWebOrdersData(ByRef TempSearch As SearchClass) As Object
@@ -40,7 +41,7 @@ Public Class WebOrdersDataClass
     End Function
 
     Private Function GetWebOrders() As Object
-        SyncLock LatestWebOrders
+        SyncLock WebOrdersLock
 
             Dim TempWebOrders As Dictionary(Of String, WebOrderClass)
             Dim TempData As String = ""
@@ -85,7 +86,7 @@ Public Class WebOrdersDataClass
     End Function
 
     Private Function GetWebOrdersFromData(ByVal TempData As String) As Dictionary(Of String, WebOrderClass)
-        SyncLock LatestWebOrders
+        SyncLock WebOrdersLock
 
             Dim TempLoc As Long
             Dim k As Integer
@@ -243,6 +244,7 @@ Public Class WebOrdersDataClass
                         Else
                             ' An ID missing from the current product list is shown as "?" and
                             ' still kept with the order.
+                            TempProduct = Nothing
                             TempWebOrderProduct.Name = "?"
                         End If
                         k += 1
@@ -315,7 +317,7 @@ Public Class WebOrdersDataClass
     End Function
 
     Public Function GetWebOrder(ByVal TempOrderNumber As String) As WebOrderClass
-        SyncLock LatestWebOrders
+        SyncLock WebOrdersLock
 
             Dim TempWebOrder As WebOrderClass = Nothing
 
@@ -339,7 +341,7 @@ Public Class WebOrdersDataClass
     End Function
 
     Private Function OrderProcessSoldQuantities(ByVal TempOrderNumber As String) As Object
-        SyncLock LatestWebOrders
+        SyncLock WebOrdersLock
 
             Dim TempWebOrder As WebOrderClass
 
@@ -392,6 +394,7 @@ Public Class WebOrdersDataClass
     End Function
 
     Private Function MarkOrderProcessed(ByVal TempOrderNumber As String) As String
+        SyncLock WebOrdersLock
 
         Dim ErrorMessage As String = ""
 
@@ -406,10 +409,11 @@ Public Class WebOrdersDataClass
 
         Return ErrorMessage
 
+        End SyncLock
     End Function
 
     Private Function MarkOrderUnProcessed(ByVal TempOrderNumber As String) As String
-        SyncLock LatestWebOrders
+        SyncLock WebOrdersLock
             Dim ErrorMessage As String = ""
 
             ErrorMessage = Prg.PHPFileAccess.MarkOrderAsUnProcessed(TempOrderNumber)
@@ -424,7 +428,7 @@ Public Class WebOrdersDataClass
     End Function
 
     Private Function RemoveWebOrder(ByVal TempOrderNumber As String) As String
-        SyncLock LatestWebOrders
+        SyncLock WebOrdersLock
             Dim ErrorMessage As String = ""
 
             ErrorMessage = Prg.PHPFileAccess.RemoveWebOrder(TempOrderNumber)
