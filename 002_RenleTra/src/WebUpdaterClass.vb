@@ -30,6 +30,7 @@ Public Class WebUpdaterClass
             Data.Clear()
             Pages.Clear()
             PropertiesProducts.Clear()
+            PictureFiles.Clear()
 
             Prg.StatusWebSite.Data.Clear()
 
@@ -49,14 +50,16 @@ Public Class WebUpdaterClass
             SavePages()
             CopyPHPFiles()
             AddHtAccessFile()
-            RemoveUnusedWebPictureFiles()
+            If Not TempIgnorePictures Then
+                RemoveUnusedWebPictureFiles()
+            End If
+
+            Prg.StatusWebSite.Data.Remove("Activity") 'Do not translate
+            Prg.StatusWebSite.Data.Add(Prg.Language.Translate("Ready"), "Activity") 'Do not translate
+            Prg.StatusWebSite.Data.Add("", "Finished") 'Do not translate
+
+            UpdatingWebSite = False
         End If
-
-        Prg.StatusWebSite.Data.Remove("Activity") 'Do not translate
-        Prg.StatusWebSite.Data.Add(Prg.Language.Translate("Ready"), "Activity") 'Do not translate
-        Prg.StatusWebSite.Data.Add("", "Finished") 'Do not translate
-
-        UpdatingWebSite = False
 
     End Sub
 
@@ -199,6 +202,7 @@ Public Class WebUpdaterClass
                                         PictureModified = False
                                     End If
                                 End If
+                                SourceBitmap.Dispose()
 
                             Else
                                 PictureModified = True
@@ -217,9 +221,12 @@ Public Class WebUpdaterClass
 
                                 CopyrightBitmap.Dispose()
 
-                                General.DrawTextOnImageBottomRight(DestinationFileCopyRightPicture, Prg.DB.Business.WebSite.PicturesCopyright, False, New Drawing.Font("Tahoma", 9), Drawing.Color.Black, New Drawing.Point(), Drawing.Color.FromArgb(165, Drawing.Color.White))
+                                Using CopyrightFont As New Drawing.Font("Tahoma", 9)
+                                    General.DrawTextOnImageBottomRight(DestinationFileCopyRightPicture, Prg.DB.Business.WebSite.PicturesCopyright, False, CopyrightFont, Drawing.Color.Black, New Drawing.Point(), Drawing.Color.FromArgb(165, Drawing.Color.White))
+                                End Using
 
                                 General.SaveJPG(DestinationFileCopyRightPicture, DestinationMainPicturesPath & TempPicture.FileName, 95)
+                                DestinationFileCopyRightPicture.Dispose()
 
                             End If
 
@@ -234,7 +241,9 @@ Public Class WebUpdaterClass
 
 
                         If PictureModified Then
-                            General.SaveThumbnailJpg(New Drawing.Bitmap(IO.Path.GetFullPath(SourceFileName & TempPicture.FileName)), New Drawing.Size With {.Width = Prg.DB.Business.WebSite.ThumbnailMaxWidth, .Height = Prg.DB.Business.WebSite.ThumbnailMaxHeight}, DestinationThumbnailFileName, 95)
+                            SourceBitmap = New Drawing.Bitmap(IO.Path.GetFullPath(SourceFileName & TempPicture.FileName))
+                            General.SaveThumbnailJpg(SourceBitmap, New Drawing.Size With {.Width = Prg.DB.Business.WebSite.ThumbnailMaxWidth, .Height = Prg.DB.Business.WebSite.ThumbnailMaxHeight}, DestinationThumbnailFileName, 95)
+                            SourceBitmap.Dispose()
                             IO.File.SetLastWriteTime(DestinationThumbnailFileName, SourceLastWriteTime)
                             AddedFilesCount = AddedFilesCount + 1
                         End If
@@ -845,7 +854,11 @@ Public Class WebUpdaterClass
             TempString = TempString.Replace("[Business.Name]", Prg.DB.Business.Name)
 
             TempString = TempString.Replace("[WebSite.BaseAddress]", Prg.DB.Business.WebSite.WebSiteBaseAddress)
-            TempString = TempString.Replace("[WebSite.Domain]", Prg.DB.Business.WebSite.WebSiteBaseAddress.Substring(0, Prg.DB.Business.WebSite.WebSiteBaseAddress.IndexOf("/")))
+            If Prg.DB.Business.WebSite.WebSiteBaseAddress.Contains("/") Then
+                TempString = TempString.Replace("[WebSite.Domain]", Prg.DB.Business.WebSite.WebSiteBaseAddress.Substring(0, Prg.DB.Business.WebSite.WebSiteBaseAddress.IndexOf("/")))
+            Else
+                TempString = TempString.Replace("[WebSite.Domain]", Prg.DB.Business.WebSite.WebSiteBaseAddress)
+            End If
 
             TempString = TempString.Replace("[WebSite.PaymentEmail]", Prg.DB.Business.WebSite.PaypalEmail)
             TempString = TempString.Replace("[WebSite.PaymentCurrency]", Prg.DB.Business.WebSite.PaypalCurrency)
@@ -1086,7 +1099,7 @@ Public Class WebUpdaterClass
         Dim TempMaxTotalDimension As Decimal
         TempMaxTotalDimension = TempItem.MaxTotalDimension
         If Not TempItem.IsMetric Then
-            TempMaxTotalDimension = General.ConvertLbsToKgs(TempMaxTotalDimension)
+            TempMaxTotalDimension = General.ConvertInchesToCM(TempMaxTotalDimension)
         End If
 
         TempList.Add("MaxTotalDimension")
@@ -1203,7 +1216,12 @@ Public Class WebUpdaterClass
         Dim ZoneData As Dictionary(Of String, List(Of ShippingGridItemClass)) = GetShippingZoneData(TempLocation.ZoneNamesToUse, GridItemsList)
 
         For Each TempSGItemList As KeyValuePair(Of String, List(Of ShippingGridItemClass)) In ZoneData
-            Dim ZoneIndex As Integer = Prg.DB.Business.ShippingGrid.ZoneNames.IndexOf(TempSGItemList.Key)
+            Dim ZoneIndex As Integer = -1
+            For ZoneI As Integer = 0 To Prg.DB.Business.ShippingGrid.ZoneNames.Count - 1
+                If ZoneIndex = -1 AndAlso Prg.DB.Business.ShippingGrid.ZoneNames(ZoneI).ToLower = TempSGItemList.Key.ToLower Then
+                    ZoneIndex = ZoneI
+                End If
+            Next
             For Each TempSGItem As ShippingGridItemClass In TempSGItemList.Value
 
                 Dim ShippingRate As New ShippingRateClass
