@@ -106,6 +106,8 @@ Public Class conDBWizInitLocationInfos
                 lProvince.Visible = False
 
                 groupState.Visible = True
+
+                VerifyFilledInformations()
             Case "Canada"
                 groupState.Visible = False
                 comboState.Visible = True
