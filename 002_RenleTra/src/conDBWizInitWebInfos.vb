@@ -35,13 +35,15 @@ Public Class conDBWizInitWebInfos
         Dim TempData As New Generic.Dictionary(Of String, Object)
         Dim TempAmount As Decimal
 
-        ' Setting Text raises tBaseAddress_TextChanged, which calls back into this method; on that
-        ' pass the slash is already there, so the nesting stops after one extra round.
-        If tBaseAddress.Text.EndsWith("/") = False Then tBaseAddress.Text &= "/"
-        If tWebLocalFilesPath.Text.EndsWith("\") = False Then tWebLocalFilesPath.Text &= "\"
+        ' The trailing separators are added to the stored values only, so the text boxes are not
+        ' changed while the user is typing.
+        Dim TempBaseAddress As String = tBaseAddress.Text
+        Dim TempWebFilesLocalPath As String = tWebLocalFilesPath.Text
+        If TempBaseAddress.EndsWith("/") = False Then TempBaseAddress &= "/"
+        If TempWebFilesLocalPath.EndsWith("\") = False Then TempWebFilesLocalPath &= "\"
 
-        TempData.Add("BaseAddress", tBaseAddress.Text)
-        TempData.Add("WebFilesLocalPath", tWebLocalFilesPath.Text)
+        TempData.Add("BaseAddress", TempBaseAddress)
+        TempData.Add("WebFilesLocalPath", TempWebFilesLocalPath)
         TempData.Add("InfosRequestsEmail", tInfosRequestsEmail.Text)
         TempData.Add("OrdersEmail", tOrdersEmail.Text)
         ' Val reads only the leading number and always uses "." as the decimal mark: "12.5abc"
