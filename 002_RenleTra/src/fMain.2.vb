@@ -310,7 +310,7 @@ Partial Public Class fMain
                     Prg.DB.Comm.SendModifiedObjectEvent(TempObjectEvent)
                 End If
             Case Else
-                Prg.ErrorManager.AddError("fMain->ProcessDBModifyDelegate unknown modification type: " & TempList(0))
+                Prg.ErrorManager.AddError("fMain->ProcessDBModifyDelegate unknown modification type: " & TempRequestedData)
         End Select
     End Sub
 
