@@ -210,8 +210,8 @@ Partial Public Class fMain
         TV = Prg.DB.DBFile.TotalDeletedRecords
         TU = Prg.DB.DBFile.TotalUnoptimizedRecords
 
-        TempValueD = TV / TR
-        TempValueU = TU / TR
+        TempValueD = If(TR > 0, TV / TR, 0)
+        TempValueU = If(TR > 0, TU / TR, 0)
 
         lTotalRecords.Text = Prg.Language.Translate("Total Records") & ": " & TR.ToString
         lDeletedRecords.Text = Prg.Language.Translate("Deleted Records") & ": " & TV.ToString & " (" & Format(TempValueD, "##0.00%") & ")"
@@ -316,7 +316,7 @@ Partial Public Class fMain
             End If
             DebugStep = "Exited"
         Catch ex As System.Exception
-            Prg.ErrorManager.AddError("fMain->ProcessEventRequestConnection: " & TempList.ToString)
+            Prg.ErrorManager.AddError("fMain->ProcessEventRequestConnection: " & DebugStep & ": " & ex.Message & " " & General.EncodeMessage(TempList))
         End Try
     End Sub
 
@@ -393,6 +393,7 @@ Partial Public Class fMain
         Try
             Me.Invoke(ObjDelegate_ProcessRequestDBDataDelegate, UID, TempCodes, TempTab)
         Catch ex As Exception
+            Prg.ErrorManager.AddError("fMain->ProcessEventDBRequest: " & UID & ": " & ex.Message)
         End Try
     End Sub
 
