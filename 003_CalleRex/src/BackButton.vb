@@ -75,11 +75,12 @@ Public Class BackButton
             Return _ShowKeyShortcut
         End Get
         Set(ByVal value As Boolean)
+            Dim WasShown As Boolean = _ShowKeyShortcut
             _ShowKeyShortcut = value
             ' The caption is saved when the shortcut is shown and put back when hidden, so text
             ' set in between is lost.
             If _ShowKeyShortcut Then
-                OldText = Me.Text
+                If Not WasShown Then OldText = Me.Text
                 Me.Text = _KeyShortcut
             Else
                 Me.Text = OldText
@@ -179,6 +180,8 @@ Public Class BackButton
         Dim path As System.Drawing.Drawing2D.GraphicsPath = MakePath(rad - InnerOffset, TempRect)
         e.FillPath(MyBrush, path)
         path.Dispose()
+        MyBrush.Dispose()
+        MyPen.Dispose()
         If Not IsNothing(TempButton.Image) Then
             e.DrawImage(TempButton.Image, New Rectangle(5, DefaultSize.Height / 2 - TempButton.Image.Height / 2, TempButton.Image.Width, TempButton.Image.Height))
         End If
@@ -192,7 +195,9 @@ Public Class BackButton
             If Not IsNothing(TempButton.Image) Then TextX = 5 + TempButton.Image.Width + 2
             ' Text is centred on the clip height, while the icon is centred on DefaultSize.
             Y = e.ClipBounds.Height / 2 - e.MeasureString(TempButton.Text, TempButton.Font).Height / 2
-            e.DrawString(TempButton.Text, TempButton.Font, New SolidBrush(TempButton.ForeColor), TextX, Y)
+            Using TextBrush As New SolidBrush(TempButton.ForeColor)
+                e.DrawString(TempButton.Text, TempButton.Font, TextBrush, TextX, Y)
+            End Using
         End If
 
 
