@@ -72,6 +72,7 @@ Public Class ButtonCell
         '===================
         Dim _Font = New Font("Arial", 9)
         If Not IsNothing(Me.Style.Font) Then
+            _Font.Dispose()
             _Font = Me.Style.Font
         End If
         Dim _height As Integer = MeasureTextHeight(graphics, Me.ToolTipText, _Font, cellBounds.Width - 11, TextFormatFlags.Left)
@@ -79,6 +80,7 @@ Public Class ButtonCell
         ' The caption starts after the icon width, which stays 0 when there is no value; for a
         ' 40px cell and 14px text, y is top+12.
         graphics.DrawString(Me.ToolTipText, _Font, Brushes.Black, cellBounds.Left + _iWidth + 4, cellBounds.Top + 2 + (cellBounds.Height / 2) - (_height / 2) - 3)
+        If _Font IsNot Me.Style.Font Then _Font.Dispose()
         '===================
         'border
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, "", "", errorText, cellStyle, advancedBorderStyle, DataGridViewPaintParts.Border)
@@ -125,9 +127,9 @@ Public Class ButtonColumn
         End Get
         Set(value As System.Windows.Forms.DataGridViewCell)
 
-            ' Nothing passes; any other template must be assignable from ButtonCell, or
+            ' Nothing passes; any other template must be a ButtonCell or derive from it, or
             ' InvalidCastException is thrown.
-            If value IsNot Nothing AndAlso Not value.GetType().IsAssignableFrom(GetType(ButtonCell)) Then
+            If value IsNot Nothing AndAlso Not GetType(ButtonCell).IsAssignableFrom(value.GetType()) Then
                 Throw New InvalidCastException("Must be a ButtonCell")
             End If
 
