@@ -338,7 +338,7 @@ Partial Public Class DBClass
             ModGeneral.Prg.DB.Business = TempBusiness
             RaiseEvent GotBusiness()
         Catch ex As Exception
-
+            ModGeneral.Prg.ErrorManager.AddError("DBClass->ProcessDataRequestGetBusiness: " & ex.Message)
         End Try
 
     End Sub
