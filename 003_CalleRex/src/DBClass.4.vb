@@ -71,6 +71,7 @@ Partial Public Class DBClass
 
             ' BusinessHours is a single reference and is assigned straight from the batch result.
             Store.BusinessHours = CType(TempObjects(TempObject("BusinessHours.WorkUID").ToString), BusinessHoursClass)
+            If CType(TempObject("DefaultProductList.WorkUID"), Long) > 0 Then Store.DefaultProductList = CType(TempObjects(TempObject("DefaultProductList.WorkUID").ToString), ProductListClass)
 
             ' The batch result is only used to check that the address exists. The address itself
             ' is loaded again through ProcessDataRequestGetAddress.
@@ -122,6 +123,13 @@ Partial Public Class DBClass
                     TempSalesRep.Person = CType(TempObjects(tempSalesRepWorkUID.ToString), PersonClass)
 
                     Store.SalesReps.Add(TempSalesRep)
+                Next
+            End If
+
+            'Managers
+            If Not (IsNothing(TempObject("Managers.WorkUID"))) Then
+                For Each TempManagerWorkUID As Integer In TempObject("Managers.WorkUID")
+                    Store.Managers.Add(CType(TempObjects(TempManagerWorkUID.ToString), PersonClass))
                 Next
             End If
 
