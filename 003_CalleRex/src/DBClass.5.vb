@@ -227,8 +227,8 @@ Partial Public Class DBClass
 
         MyPropertiesDirection = New List(Of String)
         MyPropertiesDirection.Add("GroupObjects.WorkUID")
-        ' TempObject.WorkUID is read here, so GetObject must have found the record.
-        TypeSentValue = Prg.DB.GetPropertiesValues("GroupPropertyDefinitions", TempObject.WorkUID, MyPropertiesDirection)
+        ' The requested WorkUID is read here, so this does not depend on GetObject finding the record.
+        TypeSentValue = Prg.DB.GetPropertiesValues("GroupPropertyDefinitions", TempWorkUID, MyPropertiesDirection)
 
 
         If IsNothing(TypeSentValue) = False Then
