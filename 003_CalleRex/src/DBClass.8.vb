@@ -150,7 +150,9 @@ Public Class DBEventMonitorClass
         TempEvent.ParentObjectType = TempParentObjectType
         TempEvent.ParentWorkUID = TempParentObjectWorkUID
         TempEvent.ActionsToPerform = TempActionsToPerform
-        AllEvents.Add(TempEvent)
+        SyncLock AllEvents
+            AllEvents.Add(TempEvent)
+        End SyncLock
 
 
     End Sub
