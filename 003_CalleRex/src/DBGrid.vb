@@ -214,7 +214,7 @@ Public Class DBGrid
                 If TempObjectType.EndsWith("Class") Then TempObjectType = TempObjectType.Substring(0, TempObjectType.Length - "Class".Length)
                 Dim TempRow As Integer = -1
                 For TempIndex As Integer = 0 To TempObject.ParentWorkUIDs.Count - 1
-                    If TempObject.ParentWorkUIDs(TempIndex) > 0 And TempRow <= 0 Then
+                    If TempObject.ParentWorkUIDs(TempIndex) > 0 And TempRow < 0 Then
                         TempRow = FindRow("WorkUID", TempObject.ParentWorkUIDs(TempIndex))
                     End If
                 Next
@@ -461,6 +461,7 @@ Public Class DBGrid
     ''' restores by the same index, so columns must not be added or moved between the two calls.
     ''' </summary>
     Public Sub DisableAutoSize()
+        AutoSizeMemory.Clear()
         For TempIndex As Integer = 0 To ColumnCount - 1
             AutoSizeMemory.Add(Columns(TempIndex).AutoSizeMode, TempIndex.ToString)
             Columns(TempIndex).AutoSizeMode = DataGridViewAutoSizeColumnMode.None
@@ -782,10 +783,10 @@ Public Class DBGrid
                             EventMonitorClass.AddModifiedEventMonitor(Me, ObjDelegate_ModifiedChildObjectDelegate, TempChildWorkUID, Name & "." & TempChildWorkUID.ToString, True)
                             Dim TempLocation As New GridLocationClass
                             TempLocation.Column = TempIndex
-                            ' Location.Row here holds the parent's WorkUID, not a grid row
-                            ' index. FindRow reads SimpleWorkUIDLocations entries back as a
+                            ' Location.Row here holds the grid row index of the new row.
+                            ' FindRow reads SimpleWorkUIDLocations entries back as a
                             ' WorkUID.
-                            TempLocation.Row = TempObject.WorkUID
+                            TempLocation.Row = RowCount - 1
                             If WorkUIDLocations.Contains(TempChildWorkUID.ToString) Then
                                 WorkUIDLocations(TempChildWorkUID.ToString).add(TempLocation)
                             Else
