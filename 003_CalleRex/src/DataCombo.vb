@@ -133,7 +133,7 @@ Public Class DataCombo
         Loading = True
         Dim PropertyValueDisplayed As String = ""
         Dim TempValue As Object = General.GetPropertyValue(TempObject, MonitorDisplayPropertyName, False, False)
-        If TempValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1") Then
+        If Not IsNothing(TempValue) AndAlso TempValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1") Then
             PropertyValueDisplayed = TempValue(0)
         Else
             PropertyValueDisplayed = TempValue
@@ -164,12 +164,10 @@ Public Class DataCombo
                 IsSelected = True
             End If
 
-            MyValues.Remove(TempObject.WorkUID.ToString)
-            MyObjects.Remove(TempObject.WorkUID.ToString)
             Dim TempValue As Object = Nothing
             TempValue = General.GetPropertyValue(TempObject, MonitorDisplayPropertyName, False, False)
 
-            If TempValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1") Then
+            If Not IsNothing(TempValue) AndAlso TempValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1") Then
                 PropertyValueDisplayed = TempValue(0)
             Else
                 PropertyValueDisplayed = TempValue
@@ -180,6 +178,8 @@ Public Class DataCombo
                 If IsSelected = True Then
                     LastItem = PropertyValueDisplayed
                 End If
+                MyValues.Remove(TempObject.WorkUID.ToString)
+                MyObjects.Remove(TempObject.WorkUID.ToString)
                 MyValues.Add(TempObject.WorkUID, PropertyValueDisplayed)
                 MyObjects.Add(TempObject.WorkUID, TempObject)
                 ShowMyValues(LastItem)
