@@ -113,7 +113,7 @@ Public Class DataList
         Dim ObjValue As String = ""
         ' A list-valued display property shows only its first element.
         Dim PropertyValue As Object = General.GetPropertyValue(TempObject, MonitorDisplayPropertyName, False, False)
-        If PropertyValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1") Then
+        If Not IsNothing(PropertyValue) AndAlso PropertyValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1") Then
             ObjValue = PropertyValue(0)
         Else
             ObjValue = PropertyValue
@@ -146,7 +146,7 @@ Public Class DataList
             MyObjects.Remove(TempObject.WorkUID.ToString)
             Dim ObjValue As String = ""
             Dim PropertyValue As Object = General.GetPropertyValue(TempObject, MonitorDisplayPropertyName, False, False)
-            If PropertyValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1") Then
+            If Not IsNothing(PropertyValue) AndAlso PropertyValue.GetType.ToString.StartsWith("System.Collections.Generic.List`1") Then
                 ObjValue = PropertyValue(0)
             Else
                 ObjValue = PropertyValue
@@ -160,6 +160,7 @@ Public Class DataList
                 ShowMyValues(TempItem)
             Else
                 Prg.ErrorManager.AddError(Me.Name & "->DataCombo->ModifiedObjectDelegate: Value of object is nothing.")
+                ShowMyValues()
             End If
         Else
             Prg.ErrorManager.AddError(Me.Name & "->DataCombo->ModifiedObjectDelegate: Object not found:" & TempObject.GetType.ToString)
