@@ -82,7 +82,9 @@ Public Class EventMonitorClass
       AddMonitor.Key = TempKey
       AddMonitor.ControlToInvoke = TempControlToInvoke
       AddMonitor.RoutineToInvoke = TempRoutineToInvoke
-      AllEventMonitors.Add(AddMonitor)
+      SyncLock AllEventMonitors
+         AllEventMonitors.Add(AddMonitor)
+      End SyncLock
    End Function
 
    ''' <summary>
@@ -222,7 +224,7 @@ Public Class EventMonitorClass
          Try
             TempControl.Invoke(TempRoutine, TempParameters("PropertyName"), TempParameters("WorkUID"), TempParameters("ParentWorkUID"), TempParameters)
          Catch ex As Exception
-
+            Prg.ErrorManager.AddError("EventMonitorClass->ProcessRemovedObject: " & ex.Message)
          End Try
       Next
    End Sub
@@ -319,6 +321,7 @@ Public Class EventMonitorClass
    Public Shared Function FindEventMonitor(ByRef TempCallingForm As Object, ByVal TempKey As String, ByVal TempWorkUID As Long) As EventMonitorClass
       Dim TempMonitor As EventMonitorClass = Nothing
       FindEventMonitor = Nothing
+      SyncLock AllEventMonitors
       For Each TempMonitor In AllEventMonitors
          ' Is compares references, so the exact form instance must be passed, not another instance
          ' of the same form.
@@ -328,6 +331,7 @@ Public Class EventMonitorClass
             FindEventMonitor = TempMonitor
          End If
       Next
+      End SyncLock
    End Function
 
    ''' <summary>
@@ -350,6 +354,7 @@ Public Class EventMonitorClass
                                            TempCallingForm,
                                            TempDelegateToCall)
       Else
+         SyncLock AllEventMonitors
          If IsNothing(FindEventMonitor(TempCallingForm, TempKey, TempWorkUID)) = True Then
             AddAddedEventMonitor = AddMonitor(eEventType.ObjectAddedToThisObject,
                                               CInt(TempWorkUID),
@@ -360,6 +365,7 @@ Public Class EventMonitorClass
          Else
             AddAddedEventMonitor = Nothing
          End If
+         End SyncLock
       End If
    End Function
 
@@ -378,6 +384,7 @@ Public Class EventMonitorClass
                                               TempCallingForm,
                                               TempDelegateToCall)
       Else
+         SyncLock AllEventMonitors
          If IsNothing(FindEventMonitor(TempCallingForm, TempKey, TempWorkUID)) = True Then
             AddModifiedEventMonitor = AddMonitor(eEventType.ObjectModified,
                                                  CInt(TempWorkUID),
@@ -388,6 +395,7 @@ Public Class EventMonitorClass
          Else
             AddModifiedEventMonitor = Nothing
          End If
+         End SyncLock
       End If
    End Function
 
