@@ -116,7 +116,7 @@ Public Class InvoiceItemControl
 
                 MaxDiscount = GetItemTotalBeforeTaxes()
 
-                If TempDiscountAmount <= MaxDiscount Then
+                If TempDiscountAmount <= -Math.Abs(MaxDiscount) Then
                     'Discount is lower than item total.
                     DiscountAmount = MaxDiscount
                     'Return remainder to caller which will collapse into being zero since it will be the negative of the difference.
@@ -362,7 +362,7 @@ Public Class InvoiceItemControl
     Public Sub FlashMe()
         ' The counter lets overlapping flashes share one restore: only the last thread to finish
         ' puts the old color back.
-        FlashThreadsCount += 1
+        System.Threading.Interlocked.Increment(FlashThreadsCount)
         Dim TempThread As New System.Threading.Thread(AddressOf FlashMeThread)
         TempThread.Start()
     End Sub
@@ -384,9 +384,8 @@ Public Class InvoiceItemControl
         Loop Until MyStopWatch.ElapsedMilliseconds >= 1000
         MyStopWatch.Stop()
 
-        FlashThreadsCount -= 1
-        If FlashThreadsCount <= 0 Then
-            FlashThreadsCount = 0
+        If System.Threading.Interlocked.Decrement(FlashThreadsCount) <= 0 Then
+            System.Threading.Interlocked.CompareExchange(FlashThreadsCount, 0, -1)
             Me.Invoke(ObjDelegate_SetBackgroundColorDelegate, MyOldBackColor)
         End If
     End Sub
