@@ -15,7 +15,14 @@ Public Class LanguageTab
     ''' Collection with the keys "Control.Name", "PropertyName" and "Value".
     ''' </summary>
     Public Sub Initialise(ByRef TempControlType As Type, Optional ByVal TempReadOnly As Boolean = False, Optional ByRef TempReplacements As Microsoft.VisualBasic.Collection = Nothing)
+        Dim OldTabs As New List(Of System.Windows.Forms.TabPage)
+        For Each OldTab As System.Windows.Forms.TabPage In TabPages
+            OldTabs.Add(OldTab)
+        Next
         TabPages.Clear()
+        For Each OldTab As System.Windows.Forms.TabPage In OldTabs
+            OldTab.Dispose()
+        Next
         TongueControls.Clear()
 
         For Each TempTongue As TongueClass In Prg.DB.Business.Tongues
