@@ -256,6 +256,7 @@ Public Class ProgramClass
         Next
         Return TempString
     End Function
+    Private LastListBoxMenu As ContextMenuStrip = Nothing
     Public Sub AddListBoxContextMenu(ByRef TempList As ListBox)
         ' The menu is built on each right click over a selected item rather than assigned once.
         AddHandler TempList.MouseUp, AddressOf EventListBoxItemClicked
@@ -273,7 +274,12 @@ Public Class ProgramClass
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' Logic for deciding when you show the menu, what items are in it etc.
             If sender.SelectedIndex > -1 Then
+                If LastListBoxMenu IsNot Nothing Then
+                    RemoveHandler LastListBoxMenu.ItemClicked, AddressOf EventCopyClicked
+                    LastListBoxMenu.Dispose()
+                End If
                 Dim TempMenu As New ContextMenuStrip
+                LastListBoxMenu = TempMenu
                 TempMenu.Items.Add("&Copy")
                 Dim MyList As ListBox = CType(sender, ListBox)
                 TempMenu.Tag = MyList
