@@ -52,6 +52,7 @@ Public Class SettingsClass
                                                                   Security.AccessControl.RegistryRights.ExecuteKey)
         If Not IsNothing(TempKey) Then
             DataPath = TempKey.GetValue("DataPath", "")
+            TempKey.Close()
         Else
             DataPath = ""
         End If
@@ -59,7 +60,7 @@ Public Class SettingsClass
     Public Sub SaveDataPath()
         Dim RegKey As Microsoft.Win32.RegistryKey
         ' Creating the key first guarantees the writable open below finds it.
-        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Peltavo\" + Application.ProductName + "\", Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Peltavo\" + Application.ProductName + "\", Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree).Close()
         RegKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Peltavo\" + Application.ProductName + "\", True)
         RegKey.SetValue("DataPath", DataPath)
         RegKey.Close()
