@@ -95,7 +95,7 @@ Public Class SimplePrint
         ' The loop stops when one more line of the current font would not fit, or when the text
         ' ends. CurrentLine is kept between calls, so each page resumes where the last one
         ' stopped.
-        While CurrentZoneY < TextHeight - g.MeasureString(TempText1, MyFont).Height And CurrentLine < MyText.Count
+        While CurrentZoneY < CurrentY + TextHeight - g.MeasureString(TempText1, MyFont).Height And CurrentLine < MyText.Count
             Dim TempS As String = MyText(CurrentLine)
             If TempS.ToLower.StartsWith("<width>") Then
                 Dim TempS1 As String = TempS.Substring("<Width>".Length)
@@ -103,7 +103,7 @@ Public Class SimplePrint
                 ' Scales every later size, tab, line and rectangle to the printable width. A
                 ' 727-unit width with <Width>3.5 gives 727 / 350, about 2.08. Tags before this
                 ' line use the previous multiplier.
-                TextSizeMultiplier = TextWidth / (TempDec * 100)
+                If TempDec <> 0 Then TextSizeMultiplier = TextWidth / (TempDec * 100)
             End If
 
             If TempS.ToLower.StartsWith("<Font.Name>".ToLower) Then
@@ -202,10 +202,10 @@ Public Class SimplePrint
             End If
 
             If TempS.ToLower.StartsWith("<LeftTab>".ToLower) Then
-                ' The multiplier is applied twice. With <LeftTab>1 and a multiplier of 2, this
-                ' gives 200 here and 400 below.
+                ' The multiplier is applied once. With <LeftTab>1 and a multiplier of 2, this
+                ' gives 200.
                 Dim TempCurrentLineLeftTab As Decimal = Val(TempS.Substring("<LeftTab>".Length)) * 100 * TextSizeMultiplier
-                CurrentLineLeftTab = CSng(TempCurrentLineLeftTab) * TextSizeMultiplier
+                CurrentLineLeftTab = CSng(TempCurrentLineLeftTab)
             End If
             If TempS.ToLower = "<LeftTabEnd>".ToLower Then
                 CurrentLineLeftTab = 0
@@ -228,7 +228,7 @@ Public Class SimplePrint
                         If DrawRect.Width = 0 Then
                             g.DrawLine(Pens.Black, CurrentX, CurrentZoneY, CurrentX + TempD, CurrentZoneY)
                         Else
-                            g.DrawLine(Pens.Black, DrawRect.Left, DrawRectAtTopLockedY, CurrentX + TempD, DrawRectAtTopLockedY)
+                            g.DrawLine(Pens.Black, DrawRect.Left, DrawRectAtTopLockedY, DrawRect.Left + TempD, DrawRectAtTopLockedY)
                         End If
                     End If
                 End If
@@ -261,13 +261,13 @@ Public Class SimplePrint
             End If
 
             If TempS.ToLower.StartsWith("<Down>".ToLower) Then
-                ' As with LeftTab, the multiplier is applied twice. With <Down>0.5 and a
-                ' multiplier of 2, the flow moves 100 then 200 units.
+                ' As with LeftTab, the multiplier is applied once. With <Down>0.5 and a
+                ' multiplier of 2, the flow moves 100 units.
                 Dim TempDZ As Decimal = Val(TempS.Substring("<Down>".Length)) * 100 * TextSizeMultiplier
                 If DrawRect.Width = 0 Then
-                    CurrentZoneY = CSng(CurrentZoneY) + CSng(TempDZ) * TextSizeMultiplier
+                    CurrentZoneY = CSng(CurrentZoneY) + CSng(TempDZ)
                 Else
-                    DrawRectAtTopLockedY = CSng(DrawRectAtTopLockedY) + CSng(TempDZ) * TextSizeMultiplier
+                    DrawRectAtTopLockedY = CSng(DrawRectAtTopLockedY) + CSng(TempDZ)
                 End If
             End If
 
@@ -294,7 +294,11 @@ Public Class SimplePrint
                     DrawRect = New Rectangle(CurrentX + CDbl(Val(SplitS(1))) * 100 * TextSizeMultiplier, CurrentY + Val(SplitS(2)) * 100 * TextSizeMultiplier, Val(SplitS(3)) * 100 * TextSizeMultiplier, Val(SplitS(4)) * 100 * TextSizeMultiplier)
                     ' A pen width of 0 draws no border, but the rectangle still becomes the active
                     ' drawing area.
-                    If CDbl(SplitS(0)) > 0 Then g.DrawRectangle(New Pen(Brushes.Black, Val(SplitS(0))), DrawRect)
+                    If CDbl(SplitS(0)) > 0 Then
+                        Using TempPen As New Pen(Brushes.Black, Val(SplitS(0)))
+                            g.DrawRectangle(TempPen, DrawRect)
+                        End Using
+                    End If
                     DrawRectAtTopLockedY = CurrentY + Val(SplitS(2)) * 100 * TextSizeMultiplier
                 End If
             End If
@@ -305,7 +309,11 @@ Public Class SimplePrint
                     ' X is measured in from the right edge. With CurrentX 50, TextWidth 700,
                     ' offset 0.2, width 1 and multiplier 1, the rectangle spans 550 to 650.
                     DrawRect = New Rectangle(CurrentX + TextWidth - CDbl(Val(SplitS(1))) * 100 * TextSizeMultiplier - Val(SplitS(3)) * 100 * TextSizeMultiplier, CurrentY + Val(SplitS(2)) * 100 * TextSizeMultiplier, Val(SplitS(3)) * 100 * TextSizeMultiplier, Val(SplitS(4)) * 100 * TextSizeMultiplier)
-                    If CDbl(SplitS(0)) > 0 Then g.DrawRectangle(New Pen(Brushes.Black, Val(SplitS(0))), DrawRect)
+                    If CDbl(SplitS(0)) > 0 Then
+                        Using TempPen As New Pen(Brushes.Black, Val(SplitS(0)))
+                            g.DrawRectangle(TempPen, DrawRect)
+                        End Using
+                    End If
                     DrawRectAtTopLockedY = CurrentY + Val(SplitS(2)) * 100 * TextSizeMultiplier
                 End If
             End If
@@ -351,8 +359,20 @@ Public Class SimplePrint
                 ModGeneral.Prg.ErrorManager.AddError("SimplePrint->LoadSettings: Printer resolution index not found.")
             End If
         End If
-        If TempTemplate.PageSetup.Source > -1 And MyPrinterSettings.PaperSources.Count > 0 Then MyPageSettings.PaperSource = MyPrinterSettings.PaperSources(TempTemplate.PageSetup.Source)
-        If TempTemplate.PageSetup.PageFormat > -1 And MyPrinterSettings.PaperSizes.Count > 0 Then MyPageSettings.PaperSize = MyPrinterSettings.PaperSizes(TempTemplate.PageSetup.PageFormat)
+        If TempTemplate.PageSetup.Source > -1 And MyPrinterSettings.PaperSources.Count > 0 Then
+            If TempTemplate.PageSetup.Source <= MyPrinterSettings.PaperSources.Count - 1 Then
+                MyPageSettings.PaperSource = MyPrinterSettings.PaperSources(TempTemplate.PageSetup.Source)
+            Else
+                ModGeneral.Prg.ErrorManager.AddError("SimplePrint->LoadSettings: Paper source index not found.")
+            End If
+        End If
+        If TempTemplate.PageSetup.PageFormat > -1 And MyPrinterSettings.PaperSizes.Count > 0 Then
+            If TempTemplate.PageSetup.PageFormat <= MyPrinterSettings.PaperSizes.Count - 1 Then
+                MyPageSettings.PaperSize = MyPrinterSettings.PaperSizes(TempTemplate.PageSetup.PageFormat)
+            Else
+                ModGeneral.Prg.ErrorManager.AddError("SimplePrint->LoadSettings: Paper size index not found.")
+            End If
+        End If
 
     End Sub
 
