@@ -9,9 +9,11 @@ Public Class TimeWorkClass
     Public Sub DateDifference(ByRef TempFirstDate As Date, ByRef TempSecondDate As Date)
         Dim TempSpan As System.TimeSpan
         TempSpan = TempSecondDate.Subtract(TempFirstDate)
-        Years = Int(TempSpan.Days / 365.25)
-        Months = Int(TempSpan.Days / 30.4375) - Years * 12
-        Days = Int((TempSpan.Days - (Years * 365.25)) - (Months * 30.4375))
+        Dim TotalMonths As Integer = (TempSecondDate.Year - TempFirstDate.Year) * 12 + TempSecondDate.Month - TempFirstDate.Month
+        If TempFirstDate.AddMonths(TotalMonths) > TempSecondDate Then TotalMonths -= 1
+        Years = TotalMonths \ 12
+        Months = TotalMonths Mod 12
+        Days = TempSecondDate.Subtract(TempFirstDate.AddMonths(TotalMonths)).Days
         Hours = TempSpan.Hours
         Minutes = TempSpan.Minutes
         Seconds = TempSpan.Seconds
