@@ -42,6 +42,7 @@ Public Class UserClass
         TempCopy.AllowRemoteConnections = AllowRemoteConnections
         TempCopy.MaxIdleTime = MaxIdleTime
         TempCopy.LockedOwner = LockedOwner
+        TempCopy.RandomKey = RandomKey
     End Sub
 
     Public Function GetPropertyValue(ByVal TempPropertyName As String) As String
@@ -133,7 +134,7 @@ Public Class UserClass
         Dim ReturnValue As Integer = MaxIdleTime
         Dim TempSpan As TimeSpan = Now - IdleStartTime
 
-        ReturnValue = TempSpan.Seconds + TempSpan.Minutes * 60 + TempSpan.Hours * 60 * 60
+        ReturnValue = TempSpan.Seconds + TempSpan.Minutes * 60 + TempSpan.Hours * 60 * 60 + TempSpan.Days * 24 * 60 * 60
         ReturnValue = MaxIdleTime * 60 - ReturnValue
 
         Return ReturnValue
