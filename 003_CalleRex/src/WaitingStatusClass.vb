@@ -8,24 +8,43 @@ Public Class WaitingStatusClass
     Public Event CloseWaitingForm()
     Public ShowForm As Form = Nothing
     Private WithEvents MyTimer As New Timers.Timer(1000)
+    Private ReadOnly SyncRoot As New Object()
+    Private Running As Boolean = False
     Public Sub StartWaiting()
-        _TimeOut = TimeOut
-        WaitingTime = 0
-        MyTimer.Enabled = True
+        SyncLock SyncRoot
+            _TimeOut = TimeOut
+            WaitingTime = 0
+            Running = True
+            MyTimer.Enabled = True
+        End SyncLock
     End Sub
     Public Sub StopWaiting()
-        MyTimer.Enabled = False
+        SyncLock SyncRoot
+            Running = False
+            MyTimer.Enabled = False
+        End SyncLock
         RaiseEvent CloseWaitingForm()
     End Sub
     Private Sub MyTimerTick() Handles MyTimer.Elapsed
-        WaitingTime += 1
-        _TimeOut -= 1
-        If WaitingTime = 1 Then
+        Dim showNow As Boolean = False
+        Dim expired As Boolean = False
+        SyncLock SyncRoot
+            If Not Running Then Return
+            WaitingTime += 1
+            _TimeOut -= 1
+            showNow = (WaitingTime = 1)
+            If _TimeOut <= 0 Then
+                expired = True
+                Running = False
+                MyTimer.Enabled = False
+            End If
+        End SyncLock
+        If showNow Then
             RaiseEvent ShowWaitingForm()
         End If
 
-        If _TimeOut <= 0 Then
-            StopWaiting()
+        If expired Then
+            RaiseEvent CloseWaitingForm()
             RaiseEvent TimedOut()
         End If
     End Sub
