@@ -12,7 +12,7 @@ Public Class XMLDocClass
 
         For i = 0 To FileLines.Count - 1
             idx = FileLines(i).IndexOf("<")
-            If idx > 0 Then
+            If idx > 0 AndAlso FileLines(i).Substring(0, idx).Trim() = "" Then
                 right = "" : left = ""
                 left = FileLines(i).Substring(0, idx - 1)
                 right = FileLines(i).Substring(idx)
@@ -50,6 +50,7 @@ Public Class XMLDocClass
         Dim TempNode1 As XmlNode = Nothing
         TempNode1 = SelectSingleNode(TempNode)
         If IsNothing(TempNode1) = False AndAlso IsNothing(TempNode1(TempKey)) = False Then
+            If TempNode1(TempKey).ChildNodes.Count = 0 Then TempNode1(TempKey).AppendChild(CreateTextNode(""))
             TempNode1(TempKey).ChildNodes(0).Value = TempValue
             ReturnValue = True
         End If
