@@ -94,14 +94,14 @@ Public Class conAddressEditor
         ' The combo holds location names, so the chosen location is looked up again by name to get
         ' its WorkUID.
         Dim NewLocation As DBClasses.ShippingLocationClass = Prg.DB.Business.FindShippingLocationByName(CStr(comboLocations.SelectedItem))
-        ' An address with no default location always reports the selected location, even if the
-        ' operator never touched the combo.
+        ' An address with no default location always reports the selected location, if one is
+        ' selected, even if the operator never touched the combo.
         If IsNothing(AddressEdit.DefaultShippingLocation) = False Then
-            If NewLocation.WorkUID <> AddressEdit.DefaultShippingLocation.WorkUID Then
+            If IsNothing(NewLocation) = False AndAlso NewLocation.WorkUID <> AddressEdit.DefaultShippingLocation.WorkUID Then
                 DoUpdate = True
             End If
         Else
-            DoUpdate = True
+            DoUpdate = Not IsNothing(NewLocation)
         End If
 
         If DoUpdate = True Then
