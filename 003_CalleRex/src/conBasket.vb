@@ -5,6 +5,7 @@ Partial Class conBasket
 
     Private Initialised As Boolean = False
     Private LastClickedButton As DataButton = Nothing
+    Private StandardButtons As New List(Of DataButton)
 
     ''' <summary>
     ''' The delegates are kept in fields so the monitors and Invoke use one instance for the life of
@@ -37,6 +38,10 @@ Partial Class conBasket
 
             ' Each caller replaces the action buttons completely, so buttons from an earlier
             ' caller never remain.
+            For Each TempButton As DataButton In StandardButtons
+                TempButton.Dispose()
+            Next
+            StandardButtons.Clear()
             flowActions.Controls.Clear()
 
             If Not IsNothing(TempActionButtons) Then
@@ -204,6 +209,7 @@ Partial Class conBasket
         TempButton.Visible = True
         AddHandler TempButton.Click, AddressOf bActionRemoveFromBasket_Click
         flowActions.Controls.Add(TempButton)
+        StandardButtons.Add(TempButton)
 
         TempButton = New DataButton
         TempButton = General.GetClone(My.Forms.fHolder.bActionButton)
@@ -212,6 +218,7 @@ Partial Class conBasket
         TempButton.Visible = True
         AddHandler TempButton.Click, AddressOf bActionShow_Click
         flowActions.Controls.Add(TempButton)
+        StandardButtons.Add(TempButton)
     End Sub
 
     Private Function GetSelectedTypes() As List(Of String)
