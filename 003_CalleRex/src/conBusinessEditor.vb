@@ -3,6 +3,7 @@ Imports DBClasses
 Public Class conBusinessEditor
 
     Dim BusinessEdit As BusinessClass
+    Dim PickerFallbackDate As Nullable(Of Date)
 
     Public Event EditCanceled(ByVal TempWorkUID)
     Public Event EditOK(ByVal TempWorkUID As Int64, ByVal TempList As Object)
@@ -25,10 +26,10 @@ Public Class conBusinessEditor
         tName.Text = BusinessEdit.Name
         Try
             ' Throws for dates before the picker's 1900 minimum. The picker then keeps its own
-            ' value, which OK later reports as a change.
+            ' value, which OK does not report as a change unless the user edits it.
             datepickerFoundationDate.Value = BusinessEdit.FoundationDate
         Catch ex As Exception
-
+            PickerFallbackDate = datepickerFoundationDate.Value
         End Try
 
     End Sub
@@ -45,7 +46,7 @@ Public Class conBusinessEditor
             Updates.Add(tName.Text)
         End If
 
-        If BusinessEdit.FoundationDate <> datepickerFoundationDate.Value Then
+        If BusinessEdit.FoundationDate <> datepickerFoundationDate.Value AndAlso Not (PickerFallbackDate.HasValue AndAlso PickerFallbackDate.Value = datepickerFoundationDate.Value) Then
             Updates.Add("=" & TempProperties("FoundationDate").ToString)
             Updates.Add(General.GetStandardStringFromObject(datepickerFoundationDate.Value, datepickerFoundationDate.Value))
         End If
