@@ -64,8 +64,8 @@ Public Class conCountryEditor
                 ISNewState = True
             End If
         Else
-            ' With no existing default state, the selection always counts as a change.
-            ISNewState = True
+            ' With no existing default state, any selected state counts as a change.
+            ISNewState = Not IsNothing(TempState)
         End If
 
         If ISNewState Then
