@@ -55,9 +55,9 @@ Public Class conDictionaryEditor
             Dim Cols As List(Of String) = New List(Of String)
             Cols = General.DecodeMessage(Line)
             For i = 1 To gridDictionary.ColumnCount - 1
-                ' Each stored line must decode into at least one part per language, or indexing
-                ' here throws.
-                gridDictionary.Item(i, RowIndex).Value = Cols(i - 1)
+                ' A stored line may decode into fewer parts than there are languages; missing
+                ' parts leave the cell empty.
+                If i - 1 < Cols.Count Then gridDictionary.Item(i, RowIndex).Value = Cols(i - 1)
             Next
             RowIndex += 1
         Next
