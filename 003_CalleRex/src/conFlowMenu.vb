@@ -228,6 +228,7 @@ Public Class conFlowMenu
         TempControlParent.Controls.Remove(TempControl)
 
         TempControl.MyOldControl.BringToFront()
+        TempControl.Dispose()
     End Sub
 
     Public Sub ShowPictureImporter(ByRef TempControl As Control, ByRef TempRoutine As Object)
@@ -267,6 +268,7 @@ Public Class conFlowMenu
 
         TempButtonBig.EditControl = Nothing
         panelControl.Controls.Remove(TempControl)
+        TempControl.Dispose()
     End Sub
 
     Private Sub SetAccessUI(ByRef TempAccess As List(Of String)) Handles DB.UpdateAccess
@@ -470,7 +472,7 @@ Public Class conFlowMenu
                     ResizeFlowNotesDelegate()
                 Else
                     'Activate notes
-                    FlowNotesShowThreadsCount += 1
+                    Threading.Interlocked.Increment(FlowNotesShowThreadsCount)
                     Dim newThread As New Threading.Thread(AddressOf ShowNotesThread)
                     newThread.Start()
                 End If
@@ -485,9 +487,9 @@ Public Class conFlowMenu
             Threading.Thread.Sleep(100)
         Loop Until TempWatch.ElapsedMilliseconds >= 1000
         TempWatch.Stop()
-        FlowNotesShowThreadsCount -= 1
-        If (FlowNotesShowThreadsCount <= 0) AndAlso Not Prg.ProgramEnded Then
-            FlowNotesShowThreadsCount = 0
+        Dim TempRemaining As Integer = Threading.Interlocked.Decrement(FlowNotesShowThreadsCount)
+        If (TempRemaining <= 0) AndAlso Not Prg.ProgramEnded Then
+            Threading.Interlocked.CompareExchange(FlowNotesShowThreadsCount, 0, TempRemaining)
 
             Try
                 ' Invoke runs the collapse on the control's UI thread. Any exception it raises is
@@ -516,7 +518,13 @@ Public Class conFlowMenu
         Loop Until TempWatch.ElapsedMilliseconds >= 1000
         TempWatch.Stop()
         If WaitingBeforeShowing AndAlso Not Prg.ProgramEnded Then
-            Me.Invoke(ObjDelegate_ShowNotesDelegate)
+            Try
+                Me.Invoke(ObjDelegate_ShowNotesDelegate)
+            Catch ex As ObjectDisposedException
+
+            Catch ex As InvalidOperationException
+
+            End Try
         End If
     End Sub
     Private Sub ShowNotesDelegate()
