@@ -44,7 +44,12 @@ Public Class conInvoiceTemplateEditor
         Dim ResPrinters As List(Of String) = General.GetPrinterNames
         ' Runs on the worker thread, so the result has to be marshalled back to the UI thread
         ' before any control is touched.
-        Invoke(ObjDelegate_GotPrinterNamesDelegate, New Object() {ResPrinters})
+        ' The editor may already be closed, and then there is nothing left to fill.
+        Try
+            Invoke(ObjDelegate_GotPrinterNamesDelegate, New Object() {ResPrinters})
+        Catch ex As ObjectDisposedException
+        Catch ex As InvalidOperationException When IsDisposed OrElse Disposing
+        End Try
     End Sub
     Public Delegate Sub Delegate_GotPrinterNamesDelegate(ByVal TempPrinterNames As List(Of String))
     Private ObjDelegate_GotPrinterNamesDelegate As New Delegate_GotPrinterNamesDelegate(AddressOf GotPrinterNamesDelegate)
@@ -263,7 +268,7 @@ Public Class conInvoiceTemplateEditor
         ' PageFormat is stored as a position in this printer's list, not as a name. It names the
         ' same paper only while the printer reports the same list. A stored position in range
         ' overrides the printer default chosen above.
-        If comboPageFormats.Items.Count - 1 >= ItemToEdit.PageSetup.PageFormat Then
+        If ItemToEdit.PageSetup.PageFormat >= 0 AndAlso comboPageFormats.Items.Count - 1 >= ItemToEdit.PageSetup.PageFormat Then
             comboPageFormats.SelectedIndex = ItemToEdit.PageSetup.PageFormat
         End If
 
@@ -277,7 +282,7 @@ Public Class conInvoiceTemplateEditor
         End If
         If comboResolutions.SelectedIndex = -1 And comboResolutions.Items.Count > 0 Then comboResolutions.SelectedIndex = 0
 
-        If comboResolutions.Items.Count - 1 >= ItemToEdit.PageSetup.ResolutionIDX Then
+        If ItemToEdit.PageSetup.ResolutionIDX >= 0 AndAlso comboResolutions.Items.Count - 1 >= ItemToEdit.PageSetup.ResolutionIDX Then
             comboResolutions.SelectedIndex = ItemToEdit.PageSetup.ResolutionIDX
         End If
 
