@@ -70,7 +70,7 @@ Public Class conInvoicesSearch
     End Sub
 
     Private Sub bSetMonth_Click(sender As System.Object, e As System.EventArgs) Handles bSetYearAndMonth.Click
-        SetCurrentDate(CType(Me.CurrentYear, String), CType(Me.comboMonths.SelectedItem, String))
+        SetCurrentDate(CType(Me.comboYears.SelectedItem, String), CType(Me.comboMonths.SelectedItem, String))
     End Sub
 
     Private Sub bAllYears_Click(sender As System.Object, e As System.EventArgs) Handles bAllYears.Click
