@@ -192,7 +192,7 @@ Partial Class conListEditor
         Me.listItems.Location = New System.Drawing.Point(111, 25)
         Me.listItems.Name = "listItems"
         Me.listItems.Size = New System.Drawing.Size(649, 475)
-        Me.listItems.Sorted = True
+        Me.listItems.Sorted = False
         Me.listItems.TabIndex = 73
         '
         'conListEditor
