@@ -363,7 +363,9 @@ Public Class conManagementSalesReps
                 UI.UIShowStore(TempWorkUID)
             Case "colRemove"
                 '------------------------------------------------------Try lock the items
-                If Prg.DB.Lock(TempWorkUID) And Prg.DB.Lock(CurrentSalesRep.WorkUID) Then
+                Dim TempStoreLocked As Boolean = Prg.DB.Lock(TempWorkUID)
+                Dim TempSalesRepLocked As Boolean = Prg.DB.Lock(CurrentSalesRep.WorkUID)
+                If TempStoreLocked And TempSalesRepLocked Then
                     '------------------------------------------------------Confirm Remove
                     If MsgBox(Prg.Language.Translate("[Confirm Remove]"), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         '--------------ProcessRemoveWithUnLocking
@@ -374,8 +376,11 @@ Public Class conManagementSalesReps
                         '--------------UnLock
                         '--------------Did not confirm, unlock Item and Cancel
                         Prg.DB.UnLock(TempWorkUID)
+                        Prg.DB.UnLock(CurrentSalesRep.WorkUID)
                     End If
                 Else
+                    If TempStoreLocked Then Prg.DB.UnLock(TempWorkUID)
+                    If TempSalesRepLocked Then Prg.DB.UnLock(CurrentSalesRep.WorkUID)
                     MsgBox("Can't lock this item. This item is currently being used by another user.")
                 End If
 
