@@ -24,8 +24,8 @@ Public Class ConManagementWebSiteGeneralInfos
     Public Sub Initialise()
         Dim TempWebSiteUID As Int64
 
-        ' Runs only once. Later calls do nothing, so the monitors below are never registered
-        ' twice.
+        ' Runs until the web site data is loaded once. Later calls do nothing, so the monitors
+        ' below are never registered twice.
         If Not (Initialized) Then
             Initialized = True
 
@@ -37,6 +37,10 @@ Public Class ConManagementWebSiteGeneralInfos
             EditModeChanged(Prg.EditMode)
 
             ShowWebSite(CurrentWebSite)
+            If IsNothing(CurrentWebSite) Then
+                Initialized = False
+                Exit Sub
+            End If
 
             'monitores para atualizacao
             EventMonitorClass.AddModifiedEventMonitor(Me, ObjDelegate_ModifiedObjectDelegate, CurrentWebSite.workuid, "CurrentWebSite", True)
@@ -170,8 +174,9 @@ Public Class ConManagementWebSiteGeneralInfos
             chMemberLoginActivated.Checked = TempWebSite.MemberLoginActivated
 
             If IsNothing(TempWebSite.DefaultSortProperty) = False Then
-                ' If the new data has no default sort property, the label keeps its previous text.
                 lPropertyToSort.Text = TempWebSite.DefaultSortProperty.Name(0)
+            Else
+                lPropertyToSort.Text = ""
             End If
 
             CurrentWebSite = TempWebSite
