@@ -252,12 +252,12 @@ Public Class conManagementWebSiteStats
 
         TabName = TempAgent
         ' Agent names longer than 35 characters are cut to 35 plus "...", so a 50-character agent
-        ' gives a 38-character name. This truncation must match GetAgentActivityHandler, or the
-        ' tab lookup will miss and open duplicates. Agents whose first 35 characters match share
-        ' one tab.
+        ' gives a 38-character name for display. The tag is built from the full agent with the
+        ' year and month, as in GetAgentActivityHandler, so each agent and period has its own
+        ' tab.
         If (TabName.Length > 35) Then TabName = TabName.Substring(0, 35) & "..."
 
-        UI.TabAddTabPage(TempTabPage, Prg.Language.Translate("Activity") & " " & TabName, "Activity " & TabName, _
+        UI.TabAddTabPage(TempTabPage, Prg.Language.Translate("Activity") & " " & TabName, "Activity " & TempYear & "/" & TempMonth & " " & TempAgent, _
                             tabcontrolStats, Nothing, tabcontrol)
 
         Cursor = CursorTemp
@@ -333,11 +333,11 @@ Public Class conManagementWebSiteStats
         Dim TabName As String = ""
 
         TabName = TempAgent
-        ' This must truncate exactly as AddTabAgentActivity does, because the lookup key is built
-        ' from the truncated name.
+        ' This truncates as AddTabAgentActivity does. The lookup key is built from the full agent
+        ' with the year and month, matching the tag set there.
         If (TabName.Length > 35) Then TabName = TabName.Substring(0, 35) & "..."
 
-        Dim TabPage As TabPage = General.SelectTabByTag(tabcontrolStats, "Activity " & TabName)
+        Dim TabPage As TabPage = General.SelectTabByTag(tabcontrolStats, "Activity " & TempYear & "/" & TempMonth & " " & TempAgent)
         Dim tabcontrol As tabPageWebStatsAgentActivity
 
         ' An existing tab with this tag is reused, and a new one is added only when none is found.
@@ -346,7 +346,7 @@ Public Class conManagementWebSiteStats
             AddTabAgentActivity(TempYear, TempMonth, TempAgent, True)
 
             '| New Tab As Been Added, so Find Tab and Show It |'
-            TabPage = General.FindTabByTag(tabcontrolStats, "Activity " & TabName)
+            TabPage = General.FindTabByTag(tabcontrolStats, "Activity " & TempYear & "/" & TempMonth & " " & TempAgent)
             tabcontrol = TabPage.Controls(0)
 
         End If
