@@ -39,7 +39,9 @@ Public Class conManagementWebSiteTemplates
 			CurrentWebSite = Prg.DB.ProcessDataRequestGetWebSite(TempLong)
 			ShowWebSite(CurrentWebSite)
 
-			GridTemplates.SetObjectToMonitor(CurrentWebSite.WorkUID, "Templates")
+			If Not IsNothing(CurrentWebSite) Then
+				GridTemplates.SetObjectToMonitor(CurrentWebSite.WorkUID, "Templates")
+			End If
 		End If
 	End Sub
 #End Region
