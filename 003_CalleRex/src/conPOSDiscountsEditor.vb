@@ -51,7 +51,12 @@ Public Class conPOSDiscountsEditor
         ' Handlers were detached first because RemoveDiscountHandlers walks
         ' flowDiscounts.Controls, and after Clear the old controls are no longer reachable from
         ' it.
+        Dim OldControls(flowDiscounts.Controls.Count - 1) As Control
+        flowDiscounts.Controls.CopyTo(OldControls, 0)
         flowDiscounts.Controls.Clear()
+        For Each OldControl As Control In OldControls
+            OldControl.Dispose()
+        Next
 
         'Refreshing the complete list of items
         LastTempDiscountControl = Nothing
