@@ -253,6 +253,7 @@ Partial Public Class conPOSInvoice
             'setup the product information detail controls
             tProductName.Text = TempData("Data")(0)("Name")(0)
 
+            RemoveFlowBundlesButtons()
             AddFlowButtons(TempData("Data")(0))
 
             Dim TempProduct As ProductClass = GetProductFromData(TempData("Data")(0))
