@@ -411,7 +411,12 @@ Partial Public Class conPOSInvoice
         ' Handlers come off the old tax controls before they are cleared, and AddTaxHandlers puts
         ' them on the new ones at the end, so each control has exactly one handler.
         RemoveTaxHandlers()
+        Dim TempOldTaxControls(panelTaxes.Controls.Count - 1) As Control
+        panelTaxes.Controls.CopyTo(TempOldTaxControls, 0)
         panelTaxes.Controls.Clear()
+        For Each TempOldTaxControl As Control In TempOldTaxControls
+            TempOldTaxControl.Dispose()
+        Next
 
         ' Taxes are listed only when there are items or shipping and a location is set; otherwise
         ' the panel stays empty and GetTaxesTotal returns 0.
@@ -622,7 +627,7 @@ Partial Public Class conPOSInvoice
             Dim TempTaxAmount As Decimal = 0
             ' Taxes are summed from the displayed text, so ShowTaxesTotals must run first, and
             ' amounts typed in edit mode are counted.
-            TempTaxAmount = Val(TempControl.tAmount.Text)
+            Decimal.TryParse(TempControl.tAmount.Text, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, TempTaxAmount)
             TempTaxesTotal += TempTaxAmount
         Next
         GetTaxesTotal = TempTaxesTotal
