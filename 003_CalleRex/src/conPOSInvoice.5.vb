@@ -22,7 +22,7 @@ Partial Public Class conPOSInvoice
 
             If Not IsNothing(CurrentInvoice.ShippingInfos) Then
                 OldHandling = CurrentInvoice.ShippingInfos.ShippingHandling
-                OldApplyTaxes = True
+                OldApplyTaxes = CurrentInvoice.ShippingInfos.ApplyTaxes
             End If
 
             ' GetInvoiceShippingInfosFromPerson reads Me.CurrentPerson, so the field must be
@@ -114,7 +114,7 @@ Partial Public Class conPOSInvoice
     End Sub
 
     Private Sub RemoveFlowInvoiceItems()
-        For Each TempInvoiceItem As InvoiceItemControl In flowInvoiceItems.Controls
+        For Each TempInvoiceItem As InvoiceItemControl In New System.Collections.ArrayList(flowInvoiceItems.Controls)
             RemoveFlowInvoiceItemHandler(TempInvoiceItem)
         Next
 
