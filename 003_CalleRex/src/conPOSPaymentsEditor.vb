@@ -57,6 +57,9 @@ Public Class conPOSPaymentsEditor
     Private Sub ShowPayments()
         'Show the payments in the local payments variable
         RemovePaymentHandlers()
+        For iIndex As Integer = Me.flowPayments.Controls.Count - 1 To 0 Step -1
+            Me.flowPayments.Controls(iIndex).Dispose()
+        Next
         Me.flowPayments.Controls.Clear()
         Dim iPayment As InvoicePaymentClass
         Dim tControl As PaymentEditItemControl = Nothing
@@ -144,6 +147,7 @@ Public Class conPOSPaymentsEditor
                 ' The remaining items are not rebuilt.
                 Me.flowPayments.Controls.Remove(tTempControl)
                 Payments.Remove(tTempControl.Payment)
+                tTempControl.Dispose()
             Else
                 Prg.ErrorManager.AddError("conPOSPayments->RemovePayment: Payment control not found: " & TempWorkUID.ToString)
             End If
