@@ -43,7 +43,7 @@ Public Class conPOSShippingInfosEditor
         'Select the shipping service
         If Me.ShippingInfos.ShippingService <> "" Then
             Me.comboShippingMethods.SelectedItem = Me.ShippingInfos.ShippingService
-        ElseIf Me.comboShippingMethods.Items.Contains(Me.CurrentStore.DefaultShippingService) = True Then
+        ElseIf IsNothing(Me.CurrentStore) = False AndAlso Me.comboShippingMethods.Items.Contains(Me.CurrentStore.DefaultShippingService) = True Then
             'Select the default shipping service
             Me.comboShippingMethods.SelectedItem = Me.CurrentStore.DefaultShippingService
         End If
@@ -92,8 +92,8 @@ Public Class conPOSShippingInfosEditor
 
         If Me.listTrackings.SelectedIndex > -1 Then
             Me.listTrackings.Items.Remove(Me.listTrackings.SelectedItem)
-            If Me.listTrackings.Items.Count > 0 Then
-                Me.bRemoveTrackingNumber.Enabled = True
+            If Me.listTrackings.Items.Count = 0 Then
+                Me.bRemoveTrackingNumber.Enabled = False
             End If
         End If
 
