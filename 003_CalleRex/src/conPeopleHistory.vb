@@ -60,6 +60,9 @@ Public Class conPeopleHistory
             ' event reaches a disposed control.
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
             Me.Dispose()
         End If
     End Sub
