@@ -75,6 +75,9 @@ Public Class conPersonGeneralInfos
             ' reach the disposed control.
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
             Dispose()
         End If
     End Sub
