@@ -30,6 +30,10 @@ Public Class conPersonLogin
 
             UI.RemoveSplitContainerHandler(Me)
 
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
+
             Me.Dispose()
 
         End If
