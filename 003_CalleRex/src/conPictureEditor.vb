@@ -40,6 +40,7 @@ Public Class conPictureEditor
     Private Sub bEditPicture_Click(sender As System.Object, e As System.EventArgs) Handles bEditPicture.Click
         Dim TempPath As String = ""
 
+        If Not IO.File.Exists(FileNameTemp) Then
         FileNameTemp = ModGeneral.General.GetTempFileName
         FileNameTemp = FileNameTemp & "." & ModGeneral.General.GetFileExtension(ItemToEdit.FileName)
 
@@ -52,6 +53,7 @@ Public Class conPictureEditor
 
         ' Taken after our own write, so only later saves by the editor count as changes.
         FileLastModified = IO.File.GetLastWriteTime(FileNameTemp)
+        End If
 
         Process.Start(ModGeneral.Prg.POSSettings.PictureEditorProgram, """" & FileNameTemp & """")
 
@@ -118,8 +120,16 @@ Public Class conPictureEditor
                 ' Loading straight from the file keeps it locked, so a copy is drawn into a new
                 ' Bitmap and the first one disposed; this frees the file for the editor to save
                 ' again.
-                TempImage = New Bitmap(FileNameTemp)
+                Try
+                    TempImage = New Bitmap(FileNameTemp)
+                Catch ex As Exception
+                    ' The editor may still hold the file; the next tick tries again.
+                    FileLastModified = Nothing
+                    Return
+                End Try
+                Dim OldImage As Image = picPicture.Image
                 picPicture.Image = New Bitmap(TempImage)
+                If Not IsNothing(OldImage) Then OldImage.Dispose()
                 TempImage.Dispose()
                 TempImage = Nothing
                 PictureModified = True
@@ -157,7 +167,7 @@ Public Class conPictureEditor
             End If
             FileNameTemp = TempPath & FileNameTemp
 
-            picPicture.Image = MyClipboard("Picture")
+            picPicture.Image = New Bitmap(CType(MyClipboard("Picture"), Image))
 
             ' A pasted picture is written as JPEG at quality 95, whatever the item's extension.
             ModGeneral.General.SaveJPG(picPicture.Image, FileNameTemp, 95)
