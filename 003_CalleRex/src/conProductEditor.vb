@@ -12,6 +12,7 @@ Public Class conProductEditor
     Private IgnoreInput As Boolean = True
     Private ItemToEdit As ProductClass
     Private OriginalItem As New ProductClass
+    Private LoadedReleaseDate As Date
 
     Public Sub ShowProductByLanguage()
         tName.Text = ItemToEdit.Name.Item(comboTongues.SelectedIndex)
@@ -61,6 +62,7 @@ Public Class conProductEditor
         Catch ex As Exception
             ErrorFound = ex
         End Try
+        LoadedReleaseDate = datepickerReleaseDate.Value
         tSpecialOrderDelayWeeks.Text = ItemToEdit.SpecialOrderDelayWeeks
 
         ' The tongue list is filled while IgnoreInput is still True, so a selection change during
@@ -162,7 +164,7 @@ Public Class conProductEditor
             End If
         End If
 
-        If datepickerReleaseDate.Value <> ItemToEdit.ReleaseDate Then
+        If datepickerReleaseDate.Value <> LoadedReleaseDate Then
             CreatingString.Add("=" & PropertiesList("ReleaseDate").ToString)
             CreatingString.Add(General.GetStandardStringFromObject(datepickerReleaseDate.Value, datepickerReleaseDate.Value))
         End If
