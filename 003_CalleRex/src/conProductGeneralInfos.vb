@@ -69,6 +69,9 @@ Public Class conProductGeneralInfos
         If TempTabTag = CurrentProduct.WorkUID.ToString Then
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
             Me.Dispose()
         End If
     End Sub
@@ -189,7 +192,9 @@ Public Class conProductGeneralInfos
             chSoldOnlyInStore.Checked = TempProduct.SoldOnlyInStore
             ShowPrice(TempProduct.Price)
             ShowDimensions(TempProduct.Dimensions)
-            If TempProduct.Description.Count > 0 Then
+            If comboTongues.SelectedIndex > -1 AndAlso TempProduct.Description.Count - 1 >= comboTongues.SelectedIndex Then
+                tDescription.Text = TempProduct.Description.Item(comboTongues.SelectedIndex)
+            ElseIf TempProduct.Description.Count > 0 Then
                 tDescription.Text = TempProduct.Description.Item(0)
             Else
                 tDescription.Text = ""
