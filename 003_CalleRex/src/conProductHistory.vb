@@ -75,6 +75,10 @@ Public Class conProductHistory
             ' Pairs with AddSplitContainerHandler in Initialise.
             UI.RemoveSplitContainerHandler(Me)
 
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
+
             'Dispose if succesful
             Me.Dispose()
         End If
