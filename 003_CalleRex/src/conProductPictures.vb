@@ -75,6 +75,11 @@ Public Class conProductPictures
             'Remove Splitcontainer handlers
             UI.RemoveSplitContainerHandler(Me)
 
+            'Detach from global and tab events
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
+
             'Dispose
             Me.Dispose()
         End If
@@ -108,13 +113,16 @@ Public Class conProductPictures
         TempSender.BackgroundImage = My.Forms.fHolder.PicGradientBlue.Image
 
         'Get image
+        If Not IsNothing(CurrentImage) Then CurrentImage.Dispose()
         CurrentImage = Prg.DB.GetImage(TempWorkUID)
 
         'Load image
         If Not IsNothing(CurrentImage) Then
 
             ' Shows a copy, so the picture box and CurrentImage do not share one image object.
+            Dim OldImage As Image = picProductLargePic.Image
             picProductLargePic.Image = CurrentImage.Clone
+            If Not IsNothing(OldImage) Then OldImage.Dispose()
             tDescription.Text = CurrentThumbnail.tDescription.Text
             ' Reads like "640 x 480", in pixels.
             lSize.Text = CurrentImage.Width.ToString & " x " & CurrentImage.Height.ToString
@@ -173,7 +181,7 @@ Public Class conProductPictures
     Private Sub ShowPictures(ByRef TempPictures As List(Of FileClass))
         Dim Thread As New Threading.Thread(AddressOf ShowPicturesThread)
         'Start thread
-        Thread.Start(TempPictures)
+        Thread.Start(New List(Of FileClass)(TempPictures))
     End Sub
 
     ''' <summary>
@@ -263,7 +271,7 @@ Public Class conProductPictures
         colThumbnails = Prg.DB.GetThumbnail(TempWorkUID)
 
         ' The event is ignored unless a thumbnail exists and the event data is a FileClass.
-        If colThumbnails.Count > 0 And Not IsNothing(TempFile) Then
+        If Not IsNothing(colThumbnails) AndAlso colThumbnails.Count > 0 AndAlso Not IsNothing(TempFile) Then
             ' Takes the first thumbnail by position, unlike the keyed lookup in
             ' ShowPicturesThread.
             imgImage = colThumbnails(1)
@@ -275,6 +283,8 @@ Public Class conProductPictures
             'Set properties
             con.WorkUID = TempFile.WorkUID
             con.tDescription.Text = TempFile.Description
+            con.FileName = TempFile.FileName
+            con.EditModeChanged(Prg.EditMode)
 
             'Add thumbnail
             AddThumbnail(con)
@@ -316,7 +326,7 @@ Public Class conProductPictures
                 Dim colThumbnails As Collection = Nothing
                 Dim imgImage As Image = Nothing
                 colThumbnails = Prg.DB.GetThumbnail(TempWorkUID)
-                con.ShowImage(colThumbnails(1))
+                If Not IsNothing(colThumbnails) AndAlso colThumbnails.Count > 0 Then con.ShowImage(colThumbnails(1))
             End If
         Next
     End Sub
@@ -336,6 +346,7 @@ Public Class conProductPictures
             RemoveThumbnail(con)
 
             flowPictures.Controls.Remove(con)
+            con.Dispose()
         End If
 
         'Remove from product
