@@ -294,8 +294,8 @@ Public Class conProductsSearch
         If TempSaveFileDialog.FileName <> "" Then
             Dim TempData As List(Of List(Of String)) = gridResults.GetData(New String() {"colID", "Name", "colPrice"})
             Dim TempList As New List(Of String)
-            ' Fields are joined with a tab character.
-            TempList = General.ConvertToDelimited(TempData, vbTab)
+            ' Fields are joined with a comma.
+            TempList = General.ConvertToDelimited(TempData, ",")
             General.SaveListToANSIFile(TempSaveFileDialog.FileName, TempList, "")
         End If
 
