@@ -39,6 +39,7 @@ Public Class conPropertyValueEditor
     End Sub
 
     Private Sub bSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bSelect.Click
+        If listValues.SelectedItem Is Nothing Then Exit Sub
         tValue.Text = listValues.SelectedItem
     End Sub
 
