@@ -39,7 +39,8 @@ Public Class conShippingGridEditor
                 gridShippingGrid.Columns(gridShippingGrid.ColumnCount - 1).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
                 gridShippingGrid.Columns(gridShippingGrid.ColumnCount - 1).HeaderText = ZoneName
                 Dim ColumnData As New List(Of String)
-                For Each SGID As ShippingGridItemClass In ShippingGridData
+                For r As Integer = 0 To gridShippingGrid.RowCount - 1
+                    Dim SGID As ShippingGridItemClass = ShippingGridData(CLng(gridShippingGrid.Item(0, r).Value) - 1)
                     ' A zero cost is shown as an empty cell rather than "0".
                     If SGID.ZoneValues(ItemIndex) <> 0 Then ColumnData.Add(CStr(SGID.ZoneValues(ItemIndex))) Else ColumnData.Add("")
                 Next
@@ -67,7 +68,7 @@ Public Class conShippingGridEditor
         tHandling.Text = ItemToEdit.HandlingFee
         General.FillListBoxWithList(ItemToEdit.ZoneNames, listZoneNames, True)
 
-        ' With no stored rows, the grid is not filled and no zone columns are added here.
+        ' With no stored rows, the grid is not filled; zone columns are still added below.
         If ItemToEdit.GridRowsData <> "" Then
             Dim GridData As List(Of String) = General.DecodeMessage(ItemToEdit.GridRowsData)
             Dim SerializedShippingGridItem As String = ""
@@ -80,8 +81,8 @@ Public Class conShippingGridEditor
                 ShippingGridData.Add(SGI)
             Next
             gridShippingGrid.FillGrid(ShippingGridData, "", False)
-            AddZoneColumns()
         End If
+        AddZoneColumns()
     End Sub
 
     Private Sub bAddShippingGridItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAddShippingGridItem.Click
@@ -99,6 +100,7 @@ Public Class conShippingGridEditor
             .MaxCubicSize = 0
             .Name = "Shipping"
             .WorkUID = WorkUIDCount
+            .SetZoneValuesCount(listZoneNames.Items.Count)
         End With
         ShippingGridData.Add(SGI)
 
@@ -299,11 +301,18 @@ Public Class conShippingGridEditor
                     .MaxCubicSize = gridShippingGrid.Item(gridShippingGrid.FindColumnByName("colCubicSize"), RowIndex).Value
                     .Name = gridShippingGrid.Item(gridShippingGrid.FindColumnByName("colName"), RowIndex).Value
                     .WorkUID = WorkUIDCount
+                    .SetZoneValuesCount(listZoneNames.Items.Count)
+                    For z As Integer = 0 To listZoneNames.Items.Count - 1
+                        .ZoneValues(z) = CDec(Val(gridShippingGrid.Item(ShippingGridOriginalColumnsCount + z, RowIndex).Value))
+                    Next
                 End With
                 ShippingGridData.Add(SGI)
 
                 gridShippingGrid.RowCount += 1
                 gridShippingGrid.FillRow(gridShippingGrid.RowCount - 1, SGI, "", False, "", False)
+                For z As Integer = 0 To listZoneNames.Items.Count - 1
+                    gridShippingGrid.Item(ShippingGridOriginalColumnsCount + z, gridShippingGrid.RowCount - 1).Value = gridShippingGrid.Item(ShippingGridOriginalColumnsCount + z, RowIndex).Value
+                Next
             Case "colRemove"
                 If MsgBox(Prg.Language.Translate("[Confirm Remove]"), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then gridShippingGrid.Rows.Remove(gridShippingGrid.CurrentRow)
         End Select
@@ -351,8 +360,10 @@ Public Class conShippingGridEditor
                     ' ones instead of being added after them.
                     gridShippingGrid.RowCount = 0
                     gridShippingGrid.FillGrid(ShippingGridData, "", False)
-                    AddZoneColumns()
+                Else
+                    gridShippingGrid.RowCount = 0
                 End If
+                AddZoneColumns()
                 ' Pasting confirms at once: EditOK is raised with the changes against ItemToEdit,
                 ' without the user pressing OK.
                 bOK_Click(Nothing, Nothing)
