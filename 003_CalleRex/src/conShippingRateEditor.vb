@@ -75,9 +75,9 @@ Public Class conShippingRateEditor
 
         AddSetting = False
         Dim tempBox As DBClasses.BoxClass = Nothing
-        tempBox = Prg.DB.Business.FindBoxByName(comboBoxes.SelectedItem)
+        If Not IsNothing(comboBoxes.SelectedItem) Then tempBox = Prg.DB.Business.FindBoxByName(comboBoxes.SelectedItem)
         If Not IsNothing(ItemToEdit.Box) Then
-            If tempBox.WorkUID <> ItemToEdit.Box.WorkUID Then
+            If Not IsNothing(tempBox) AndAlso tempBox.WorkUID <> ItemToEdit.Box.WorkUID Then
                 AddSetting = True
             End If
         Else
@@ -85,22 +85,22 @@ Public Class conShippingRateEditor
             ' else changed.
             AddSetting = True
         End If
-        If AddSetting Then
+        If AddSetting AndAlso Not IsNothing(tempBox) Then
             List.Add("=" & tempCol("Box").ToString)
             List.Add(tempBox.WorkUID.ToString)
         End If
 
         AddSetting = False
         Dim TempShippingService As DBClasses.ShippingServiceClass = Nothing
-        TempShippingService = Prg.DB.Business.FindShippingServiceByName(comboShippingServices.SelectedItem)
+        If Not IsNothing(comboShippingServices.SelectedItem) Then TempShippingService = Prg.DB.Business.FindShippingServiceByName(comboShippingServices.SelectedItem)
         If Not IsNothing(ItemToEdit.ShippingService) Then
-            If TempShippingService.WorkUID <> ItemToEdit.ShippingService.WorkUID Then
+            If Not IsNothing(TempShippingService) AndAlso TempShippingService.WorkUID <> ItemToEdit.ShippingService.WorkUID Then
                 AddSetting = True
             End If
         Else
             AddSetting = True
         End If
-        If AddSetting Then
+        If AddSetting AndAlso Not IsNothing(TempShippingService) Then
             List.Add("=" & tempCol("ShippingService").ToString)
             List.Add(TempShippingService.WorkUID.ToString)
         End If
