@@ -49,11 +49,11 @@ Public Class conStoreEditor
             TempList.Add("=" & ShortProps("DefaultInvoiceTemplate").ToString)
             TempList.Add(comboDefaultInvoiceTemplate.SelectedItem)
         End If
-        If ItemToEdit.DefaultPaymentMethod <> comboDefaultPaymentMethod.SelectedItem Then
+        If comboDefaultPaymentMethod.SelectedItem IsNot Nothing AndAlso ItemToEdit.DefaultPaymentMethod <> comboDefaultPaymentMethod.SelectedItem Then
             TempList.Add("=" & ShortProps("DefaultPaymentMethod").ToString)
             TempList.Add(comboDefaultPaymentMethod.SelectedItem)
         End If
-        If ItemToEdit.DefaultShippingService <> comboDefaultShippingService.SelectedItem Then
+        If comboDefaultShippingService.SelectedItem IsNot Nothing AndAlso ItemToEdit.DefaultShippingService <> comboDefaultShippingService.SelectedItem Then
             TempList.Add("=" & ShortProps("DefaultShippingService").ToString)
             TempList.Add(comboDefaultShippingService.SelectedItem)
         End If
