@@ -18,7 +18,14 @@ Public Class conStoreInput
 
         ' This also removes the hidden bAddress template from the panel; the field still refers to
         ' it.
+        Dim TempOldControls As New List(Of System.Windows.Forms.Control)
+        For Each TempControl As System.Windows.Forms.Control In flowAddresses.Controls
+            If TempControl IsNot bAddress Then TempOldControls.Add(TempControl)
+        Next
         flowAddresses.Controls.Clear()
+        For Each TempControl As System.Windows.Forms.Control In TempOldControls
+            TempControl.Dispose()
+        Next
 
         If Not IsNothing(TempStore) Then
             TempButton = TempStore.Address.GetButtonWithData(bAddress)
