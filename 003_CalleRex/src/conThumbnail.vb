@@ -51,7 +51,11 @@ Public Class conThumbnail
     Public Sub ShowImage(ByRef TempImage As Image)
         If Not IsNothing(TempImage) Then
             Dim tmpImage As Image = General.GetThumbnail(TempImage, picThumbnail.Width, picThumbnail.Height)
+            Dim oldImage As Image = picThumbnail.Image
             picThumbnail.Image = tmpImage
+            If Not IsNothing(oldImage) AndAlso oldImage IsNot tmpImage AndAlso oldImage IsNot TempImage Then
+                oldImage.Dispose()
+            End If
         End If
     End Sub
 
@@ -83,6 +87,10 @@ Public Class conThumbnail
 
     Private Sub bEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bEdit.Click
         RaiseEvent EditFile(Me, WorkUID)
+    End Sub
+
+    Private Sub conThumbnail_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        UI = Nothing
     End Sub
 
     ''' <summary>
