@@ -29,7 +29,7 @@ Public Class fAddressEditor
 
         NewPage.Controls.Add(AddressControl)
         tabAddresses.TabPages.Add(NewPage)
-        tabAddresses.TabIndex = tabAddresses.TabCount
+        tabAddresses.SelectedIndex = tabAddresses.TabCount - 1
     End Sub
 
     ''' <summary>
