@@ -31,7 +31,7 @@ Public Class fConfigure
         Call Prg.Language.TranslateForm(Me)
 
         'Data Path
-        If NewSettings.DataPath = "" Then General.SelectDataPath("[Select Data File Path]", "", "")
+        If NewSettings.DataPath = "" Then NewSettings.DataPath = General.SelectDataPath("[Select Data File Path]", "", "")
         tDataPath.Text = NewSettings.DataPath
         ' Tag keeps the path shown at open; Escape in the box restores it.
         tDataPath.Tag = tDataPath.Text
