@@ -601,7 +601,7 @@ Public Class fMain
                 ProcessModifiedObjectTongue(TempWorkUID, TempParentWorkUID, TempData)
             Case "DBClasses.PropertyDefinitionClass"
                 ProcessModifiedObjectPropertyDefinition(TempWorkUID, TempParentWorkUID, TempData)
-            Case "DBClasses.PropertyGroupClass"
+            Case "DBClasses.GroupPropertyDefinitionsClass"
                 ProcessModifiedObjectPropertyGroup(TempWorkUID, TempParentWorkUID, TempData)
             Case "DBClasses.CountryClass"
                 ProcessModifiedObjectCountry(TempWorkUID, TempParentWorkUID, TempData)
@@ -1095,17 +1095,17 @@ Public Class fMain
             Case Keys.F5
                 ' The function keys also use MyFlowMenu, which exists only after the business is
                 ' ready.
-                MyFlowMenu.SelectButton("POS")
+                If Not IsNothing(MyFlowMenu) Then MyFlowMenu.SelectButton("POS")
             Case Keys.F6
-                MyFlowMenu.SelectButton("People")
+                If Not IsNothing(MyFlowMenu) Then MyFlowMenu.SelectButton("People")
             Case Keys.F7
-                MyFlowMenu.SelectButton("Products")
+                If Not IsNothing(MyFlowMenu) Then MyFlowMenu.SelectButton("Products")
             Case Keys.F8
-                MyFlowMenu.SelectButton("Services")
+                If Not IsNothing(MyFlowMenu) Then MyFlowMenu.SelectButton("Services")
             Case Keys.F9
-                MyFlowMenu.SelectButton("Schedule")
+                If Not IsNothing(MyFlowMenu) Then MyFlowMenu.SelectButton("Schedule")
             Case Keys.F12
-                MyFlowMenu.SelectButton("Manage")
+                If Not IsNothing(MyFlowMenu) Then MyFlowMenu.SelectButton("Manage")
             Case Keys.Enter
                 ' While TempPreviewKeyEnabled is True, Enter is consumed here and never reaches
                 ' the focused control. When it is False, Enter passes through.
