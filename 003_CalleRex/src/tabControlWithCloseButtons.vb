@@ -131,6 +131,7 @@ Public Class tabControlWithCloseButtons
                 End If
             Next
         End If
+        CanceledTabIndex = -1
     End Sub
     Private Sub tabControlWithCloseButton_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles MyBase.Selecting
         If Not DontCancel Then
