@@ -70,6 +70,9 @@ Public Class tabPageSupplier
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
             General.SaveControlSplitPositions(Me)
+            TabPageParentParent = Nothing
+            DB = Nothing
+            UI = Nothing
             Me.Dispose()
 
         End If
