@@ -41,14 +41,17 @@ Public Class tabPageWebStatsLocations
 
     Private Sub Close(ByVal TempTabTag As String) Handles TabPageParentParent.RemovedTab
 
-        ' Every closed tab raises this event, so only the tab whose tag matches this page's date
+        ' Every closed tab raises this event, so only the tab whose tag matches this page's own tab
         ' tears it down.
-        If TempTabTag = CurrentDate Then
+        If Not IsNothing(TabPageParent) AndAlso Not IsNothing(TabPageParent.Tag) AndAlso TempTabTag = TabPageParent.Tag.ToString Then
 
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
             ' Split positions are saved before Dispose, while the split containers still exist.
             ModGeneral.General.SaveControlSplitPositions(Me)
+            UI = Nothing
+            DB = Nothing
+            TabPageParentParent = Nothing
             Me.Dispose()
 
         End If
