@@ -34,12 +34,16 @@ Public Class tabPageWebStatsTopProducts
     Private Sub Close(ByVal TempTabTag As String) Handles TabPageParentParent.RemovedTab
 
         ' RemovedTab fires for every tab the parent control closes, so only the tab whose tag
-        ' equals this page's date cleans up here.
-        If TempTabTag = CurrentDate Then 'This tabpage is getting removed
+        ' equals this page's own tab's tag cleans up here.
+        If Not IsNothing(TabPageParent) AndAlso Not IsNothing(TabPageParent.Tag) AndAlso TempTabTag = TabPageParent.Tag.ToString Then 'This tabpage is getting removed
 
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
             General.SaveControlSplitPositions(Me)
+
+            DB = Nothing
+            UI = Nothing
+            TabPageParentParent = Nothing
 
             ' Dispose comes last because the monitor, handler and split-position calls above still
             ' use this control.
