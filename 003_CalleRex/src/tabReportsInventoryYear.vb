@@ -42,7 +42,7 @@ Public Class tabReportsInventoryYear
     Private Sub SetAccessUI(ByRef TempAccess As List(Of String)) Handles DB.UpdateAccess
     End Sub
     Private Sub Close(ByVal TempTabTag As String) Handles TabPageParentParent.RemovedTab
-        If TempTabTag = CurrentDate Then
+        If Not IsNothing(TabPageParent) AndAlso Not IsNothing(TabPageParent.Tag) AndAlso TempTabTag = TabPageParent.Tag.ToString Then
             'Remove monitors
             EventMonitorClass.RemoveMonitors(Me)
 
