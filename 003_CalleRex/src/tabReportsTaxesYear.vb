@@ -31,7 +31,7 @@ Public Class tabReportsTaxesYear
     End Sub
 
     Private Sub Close(ByVal TempTabTag As String) Handles TabPageParentParent.RemovedTab
-        If TempTabTag = CurrentDate Then
+        If Not IsNothing(TabPageParent) AndAlso Not IsNothing(TabPageParent.Tag) AndAlso TempTabTag = TabPageParent.Tag.ToString Then
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
             General.SaveControlSplitPositions(Me)
