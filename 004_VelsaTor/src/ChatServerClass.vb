@@ -23,6 +23,8 @@ Public Class ChatServerClass
     Private partialStr As String
     Private data As Byte()
     Private MessageBuffer As String
+    Private PendingBuffer As String
+    Private PendingLock As New Object
     Private Shared ProcessingBuffer As New Object
     Public Shared ClassName As String = "[ChatServerClass]"
 
@@ -150,10 +152,11 @@ Public Class ChatServerClass
                     TempE = TempTest
                     ChatServer1 = TempE.Value
                     If LCase(ChatServer1._clientNick) = LCase(user) Then
-                        If Encrypt = True Then message = General.Encrypt(Prg.FindUser(user, "").RandomKey, message)
+                        Dim SendText As String = message
+                        If Encrypt = True Then SendText = General.Encrypt(Prg.FindUser(user, "").RandomKey, message)
 
-                        CodeProtocole = Format(Len(message))
-                        CodeMessage = "!" & CodeProtocole & ":" & Format(i) & ":" & message
+                        CodeProtocole = Format(Len(SendText))
+                        CodeMessage = "!" & CodeProtocole & ":" & Format(i) & ":" & SendText
 
                         If ChatServer1.PrivateSendMessage(CodeMessage, DisconnectAfterSend) = False Then
                             DisconnectAfterSend = True
@@ -183,10 +186,12 @@ Public Class ChatServerClass
         Dim TempE As DictionaryEntry
         Dim TempTest As DictionaryEntry
 
-        For Each TempTest In AllClients
-            TempE = TempTest
-            If LCase(CType(TempE.Value, ChatServerClass)._clientNick) = LCase(TempOldNick) Then CType(TempE.Value, ChatServerClass)._clientNick = TempNewNick
-        Next
+        SyncLock (AllClients)
+            For Each TempTest In AllClients
+                TempE = TempTest
+                If LCase(CType(TempE.Value, ChatServerClass)._clientNick) = LCase(TempOldNick) Then CType(TempE.Value, ChatServerClass)._clientNick = TempNewNick
+            Next
+        End SyncLock
     End Sub
     Private Function PrivateSendMessage(ByVal message As String, Optional ByVal DisconnectAfterSend As Boolean = False) As Boolean
         If _client.Connected Then
@@ -209,6 +214,7 @@ Public Class ChatServerClass
         End If
     End Function
     Public Sub ReceiveMessage(ByVal ar As IAsyncResult)
+        SyncLock (AllClients)
         SyncLock _client
             Dim Count As Integer
             Dim i As Integer
@@ -224,7 +230,9 @@ Public Class ChatServerClass
                     data_received(i) = data(i)
                 Next
 
-                MessageBuffer &= General.ByteArrayToString(data_received)
+                SyncLock PendingLock
+                    PendingBuffer &= General.ByteArrayToString(data_received)
+                End SyncLock
                 ProcessBuffer()
 
                 Try
@@ -236,6 +244,7 @@ Public Class ChatServerClass
             Catch ex As Exception
                 RemoveClient(_clientIP)
             End Try
+        End SyncLock
         End SyncLock
     End Sub
     Public Sub ProcessBuffer()
@@ -252,6 +261,10 @@ Public Class ChatServerClass
         Dim ThisMessageLength As Integer
         Dim TempIndexValue As Double
         SyncLock ProcessingBuffer
+            SyncLock PendingLock
+                MessageBuffer &= PendingBuffer
+                PendingBuffer = ""
+            End SyncLock
             Do
                 Recall = False
                 If MessageBuffer.StartsWith("!") And MessageBuffer.Contains(":") Then
@@ -320,7 +333,12 @@ Public Class ChatServerClass
         End SyncLock
     End Sub
     Public Sub RemoveClient(ByVal TempIP As String)
-        AllClients.Remove(TempIP)
+        Dim TempRemoved As ChatServerClass
+        SyncLock (AllClients)
+            TempRemoved = AllClients(TempIP)
+            AllClients.Remove(TempIP)
+        End SyncLock
+        If Not TempRemoved Is Nothing AndAlso Not TempRemoved._client Is Nothing Then TempRemoved._client.Close()
         RaiseEvent RemovedClient(TempIP)
     End Sub
     Public Function EncodeMessage(ByVal TempValues As List(Of String))
