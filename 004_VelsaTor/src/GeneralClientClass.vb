@@ -90,6 +90,7 @@ Public Class GeneralClientClass
                     bytesRead = 0
                     bytesRead = Me.TCPClient.GetStream.EndRead(ar)
                 Catch ex As Exception
+                    bytesRead = -1
                     RaiseEvent Disconnected()
                 End Try
                 ' A read of zero bytes raises no message.
@@ -102,10 +103,12 @@ Public Class GeneralClientClass
                         ReceivedBytes(Index) = Data(Index)
                     Next
                     RaiseEvent GotMessage(General.ByteArrayToString(ReceivedBytes))
+                ElseIf bytesRead = 0 Then
+                    RaiseEvent Disconnected()
                 End If
 
-                ' Re-arms the read only while still connected, which ends the loop otherwise.
-                If Connected Then
+                ' Re-arms the read only after data was read and while still connected, which ends the loop otherwise.
+                If bytesRead >= 1 AndAlso Connected Then
                     Try
                         TCPClient.GetStream().BeginRead(Data, 0, TCPClient.ReceiveBufferSize, AddressOf ReceiveMessage, Nothing)
                     Catch ex As Exception
@@ -121,14 +124,12 @@ Public Class GeneralClientClass
     ''' </summary>
     Public Sub Disconnect()
         If Not IsNothing(TCPClient) Then
-            If TCPClient.Connected Then
-                Try
-                    TCPClient.GetStream.Close()
-                    TCPClient.Close()
-                Catch ex As Exception
+            Try
+                If TCPClient.Connected Then TCPClient.GetStream.Close()
+                TCPClient.Close()
+            Catch ex As Exception
 
-                End Try
-            End If
+            End Try
         End If
     End Sub
 End Class
