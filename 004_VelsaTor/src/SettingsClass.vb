@@ -39,6 +39,7 @@ Public Class SettingsClass
         oKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Peltavo\" & Application.ProductName & "\", Microsoft.Win32.RegistryKeyPermissionCheck.Default, System.Security.AccessControl.RegistryRights.ExecuteKey)
         If IsNothing(oKey) = False Then
             DataPath = oKey.GetValue("DataPath", "")
+            oKey.Close()
         Else
             DataPath = ""
         End If
@@ -48,7 +49,7 @@ Public Class SettingsClass
         Dim oKey As Microsoft.Win32.RegistryKey
 
         ' Creates the key if absent so the writable open below finds it.
-        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Peltavo\" & Application.ProductName & "\", Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Peltavo\" & Application.ProductName & "\", Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree).Close()
         oKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Peltavo\" & Application.ProductName & "\", True)
 
         oKey.SetValue("DataPath", DataPath)
