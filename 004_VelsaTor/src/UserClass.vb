@@ -176,10 +176,10 @@ Public Class UserClass
     Public Function GetIdleTimeLeft() As Integer
         Dim TempIdleTimeLeft As Integer = MaxIdleTime
 
-        ' Only the Hours, Minutes and Seconds parts are summed and whole days are dropped, so 1
-        ' day and 5 minutes counts as 300 seconds.
+        ' The Days, Hours, Minutes and Seconds parts are summed, so 1 day and 5 minutes counts as
+        ' 86700 seconds.
         With Now - IdleStartTime
-            TempIdleTimeLeft = .Seconds + (.Minutes * 60) + (.Hours * 60 * 60)
+            TempIdleTimeLeft = .Seconds + (.Minutes * 60) + (.Hours * 60 * 60) + (.Days * 24 * 60 * 60)
         End With
 
         ' Seconds left: with MaxIdleTime 2 and 90 s idle this gives 120 - 90 = 30. It goes
