@@ -75,10 +75,11 @@ Public Class fConfigure
             Prg.Server.IsDifferent(NewSettings.Server) Then
             If MsgBox(Prg.Language.Translate("Cancel the modifications?"), MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 e.Cancel = True
-            Else
-                'Save form position
-                General.SaveFormPosition(Me, True)
             End If
+        End If
+        If Not e.Cancel Then
+            'Save form position
+            General.SaveFormPosition(Me, True)
         End If
     End Sub
 
@@ -100,10 +101,10 @@ Public Class fConfigure
                 ' This must run before NewSettings is copied into Prg.Settings, because
                 ' Prg.Settings.DataPath must still name the old folder. Files already in the new
                 ' folder are kept, not overwritten.
-                If Not File.Exists(NewSettings.DataPath & "IO Server Data.txt") Then
+                If Not File.Exists(NewSettings.DataPath & "IO Server Data.txt") AndAlso File.Exists(Prg.Settings.DataPath & "IO Server Data.txt") Then
                     File.Copy(Prg.Settings.DataPath & "IO Server Data.txt", NewSettings.DataPath & "IO Server Data.txt")
                 End If
-                If Not File.Exists(NewSettings.DataPath & "Users.txt") Then
+                If Not File.Exists(NewSettings.DataPath & "Users.txt") AndAlso File.Exists(Prg.Settings.DataPath & "Users.txt") Then
                     File.Copy(Prg.Settings.DataPath & "Users.txt", NewSettings.DataPath & "Users.txt")
                 End If
             End If
