@@ -402,7 +402,11 @@ Public Class DBClass
                         If TempFile.Key.ToLower.EndsWith(".htm") Or TempFile.Key.ToLower.EndsWith(".html") Then
                             TempFileContents = TempFileContents.Replace("[Business.Name]", Prg.DB.Business.Name)
                             TempFileContents = TempFileContents.Replace("[WebSite.BaseAddress]", Prg.DB.Business.WebSite.WebSiteBaseAddress)
-                            TempFileContents = TempFileContents.Replace("[WebSite.Domain]", Prg.DB.Business.WebSite.WebSiteBaseAddress.Substring(0, Prg.DB.Business.WebSite.WebSiteBaseAddress.IndexOf("/")))
+                            If Prg.DB.Business.WebSite.WebSiteBaseAddress.Contains("/") Then
+                                TempFileContents = TempFileContents.Replace("[WebSite.Domain]", Prg.DB.Business.WebSite.WebSiteBaseAddress.Substring(0, Prg.DB.Business.WebSite.WebSiteBaseAddress.IndexOf("/")))
+                            Else
+                                TempFileContents = TempFileContents.Replace("[WebSite.Domain]", Prg.DB.Business.WebSite.WebSiteBaseAddress)
+                            End If
                             TempFileContents = TempFileContents.Replace("[WebSite.InformationsRequestEmail]", Prg.DB.Business.WebSite.InformationsRequestEmail)
                         End If
                     End If
