@@ -190,6 +190,27 @@ Public Class DatabaseHost
         Next
     End Sub
 
+    ''' <summary>
+    ''' Invoices.txt in DataPath as ConfirmInvoice saves an invoice twice under one number, left as
+    ''' a save that stops between its append and the marking of the replaced record leaves it. Returns
+    ''' the count of the index as a new SimpleDBClass loads it and the notes of the invoice it gives.
+    ''' </summary>
+    Public Function LoadInvoicesAfterInterruptedSave(ByVal DataPath As String) As String()
+        Prg().ErrorManager.MyNotifyIcon = New Windows.Forms.NotifyIcon
+        Dim TempQuickData As String = New DBClasses.ClientServerGeneralClass().EncodeMessage(New List(Of String)({"2024", "5", "1"}))
+        Dim TempInvoices As New RenleTra.SimpleDBClass With {.File = DataPath & "Invoices.txt"}
+        For Each TempNotes As String In {"first", "second"}
+            TempInvoices.SaveRecord("20240501-001", New DBClasses.InvoiceClass With {.InvoiceNumber = "20240501-001", .Notes = TempNotes}, {"UID", "WorkUID", "DateCreated", "DateModified"}, True, TempQuickData)
+        Next
+        Using TempStream As New FileStream(DataPath & "Invoices.txt", FileMode.Open)
+            TempStream.WriteByte(AscW("!"c))
+        End Using
+
+        TempInvoices = New RenleTra.SimpleDBClass With {.File = DataPath & "Invoices.txt"}
+        Dim TempCount As Integer = TempInvoices.Index.Count
+        Return New String() {TempCount.ToString, CType(TempInvoices.LoadRecord("20240501-001"), DBClasses.InvoiceClass).Notes}
+    End Function
+
     Public Function CountObjects() As Long
         Return RenleTra.DBFileClass.AllObjects.Count
     End Function

@@ -38,6 +38,17 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub Invoices_AfterASaveStoppedBeforeMarkingTheOldRecord_LoadTheNewOne()
+        Dim TempFolder As String = Path.Combine(Path.GetTempPath(), "RenleTraTests" & Guid.NewGuid.ToString("N")) & "/"
+        Directory.CreateDirectory(TempFolder)
+        Try
+            Assert.Equal({"1", "second"}, DatabaseHost.Create().LoadInvoicesAfterInterruptedSave(TempFolder))
+        Finally
+            Directory.Delete(TempFolder, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TemplatePack_PacksTheSitesOwnFiles_AndImportsThem()
         Dim TempFolder As String = Path.Combine(Path.GetTempPath(), "RenleTraTests" & Guid.NewGuid.ToString("N")) & "/"
         Directory.CreateDirectory(TempFolder & "data")

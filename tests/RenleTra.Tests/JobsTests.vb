@@ -150,4 +150,23 @@ Public Class JobsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub UpdateWebSite_AskedAgainWhileItRuns_FinishesTheWebFiles_AndGoesOnServing()
+        Using TempPos As PosClient = SessionTests.LogIn(Fixture, "Pos1", True)
+            Dim TempWeb As String = Fixture.Folder & "db/web/"
+            If Directory.Exists(TempWeb) Then Directory.Delete(TempWeb, True)
+            ' Two clicks of conManagementWebSiteUpdater's update, the second before the first is done.
+            TempPos.Client.SendMessage("[DBUpdateWebSite]")
+            TempPos.Client.SendMessage("[DBUpdateWebSite]")
+            Dim TempStatus As Collection
+            Do
+                Threading.Thread.Sleep(500)
+                TempStatus = General.DeSerialize(TempPos.Request("[GetStatus]", "WebSiteUpdate", "WebSiteUpdate"), True)
+            Loop Until TempStatus.Contains("Finished")
+            Assert.True(File.Exists(TempWeb & "PHPFileAccess.php"))
+            Threading.Thread.Sleep(2000)
+            Assert.Equal("Test Shop", CType(TempPos.RequestData("Business"), BusinessClass).Name)
+        End Using
+    End Sub
+
 End Class

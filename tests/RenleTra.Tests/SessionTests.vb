@@ -46,6 +46,19 @@ Public Class SessionTests
     End Sub
 
     <Fact>
+    Public Sub MultipleObjects_WithARemovedProduct_GivesTheOthers()
+        Using TempPos As PosClient = LogIn(Fixture, "Pos1", True)
+            Dim TempBusiness As BusinessClass = TempPos.RequestData("Business")
+            Dim TempProduct As ProductClass = JobsTests.AddProduct(TempPos)
+            ' As CalleRex's DBClass.RemoveObject removes it, while another point of sale still shows it.
+            Assert.Equal("[DBEditOK]", TempPos.Request("[DBRemoveObject]", PosClient.General.EncodeMessage(New List(Of String)({TempBusiness.WorkUID.ToString, "Products", TempProduct.WorkUID.ToString, "0"})), "ModifyResult"))
+            ' As CalleRex's DBClass.GetObjectsFromWorkUIDs asks for them.
+            Dim TempObjects As Collection = TempPos.RequestData("Multiple Objects", PosClient.General.EncodeMessage(New List(Of String)({TempBusiness.WorkUID.ToString, TempProduct.WorkUID.ToString})))
+            Assert.Equal("Test Shop", CType(TempObjects(TempBusiness.WorkUID.ToString), BusinessClass).Name)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Thumbnail_OfASavedJpgPicture_IsNotEmpty()
         Using TempPos As PosClient = LogIn(Fixture, "Pos1", True)
             Dim TempFileWorkUID As String = JobsTests.AddPicture(TempPos, JobsTests.AddProduct(TempPos))
