@@ -243,6 +243,7 @@ Partial Public Class ClientServerGeneralClass
     Public Sub SaveThumbnailJpg(ByRef TempImage As Image, ByVal TempSize As Size, ByVal TempFileName As String, ByVal TempQuality As Integer)
         Dim TempThumbnail As Image = Me.GetThumbnail(TempImage, TempSize.Width, TempSize.Height)
         Me.SaveJPG(TempThumbnail, TempFileName, TempQuality)
+        TempThumbnail.Dispose()
     End Sub
     'Creates a transperent image with a rectangle in it with tempcolor
     Public Function FillRectangle(ByVal TempColor As Color, ByVal TempRectangle As Rectangle) As Image

@@ -164,7 +164,12 @@ L0:
         Dim length As Integer = BitConverter.ToInt32(lengthBuffer, 0)
         Dim uncompressedData(length - 1) As Byte
 
-        Dim numRead As Integer = decompressedStream.Read(uncompressedData, 0, length)
+        Dim numRead As Integer = 0
+        Dim TempReadCount As Integer
+        Do
+            TempReadCount = decompressedStream.Read(uncompressedData, numRead, length - numRead)
+            numRead += TempReadCount
+        Loop While TempReadCount > 0 AndAlso numRead < length
 
         decompressedStream.Close()
         ms.Close()
@@ -769,7 +774,7 @@ L0:
         Dim I As Integer
         If TempValues.GetUpperBound(0) = 3 Then
             For I = 0 To 3
-                If Not IsStringNumbers(TempValues(I)) Then RetVal = False
+                If Not IsStringNumbers(TempValues(I)) OrElse Val(TempValues(I)) > 255 Then RetVal = False
             Next
 
         Else
