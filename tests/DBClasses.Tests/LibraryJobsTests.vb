@@ -67,6 +67,14 @@ Public Class LibraryJobsTests
     End Sub
 
     <Fact>
+    Public Sub WeightPrice_AlreadyOnTheStep_IsNotRaised()
+        ' 0.25 x 3.80 = 0.95, already a multiple of the 0.05 step.
+        Dim TempUnit As New WeightPriceUnitClass With {.Price = 3.8D, .RoundToClosest = 0.05D}
+        Dim TempPrice As New PriceClass With {.UseWeightBasedPrice = True, .Weight = 0.25D, .WeightUnit = TempUnit}
+        Assert.Equal(0.95D, TempPrice.Price)
+    End Sub
+
+    <Fact>
     Public Sub IsItemTaxable_ExcludesByPropertyIgnoringCaseAndAccents()
         Dim TempTax As New TaxClass
         Dim TempExclusion As New PropertyValueClass With {.Value = "Livre"}
