@@ -44,11 +44,13 @@ Public Class fServer
                         'Test if user is connected:
                         If TempUser.GetIdleTimeLeft < 0 And TempTest Then
                             UserOnline = False
-                            For Each TempObjDictionary In ChatServerClass.AllClients
-                                If LCase(CType(TempObjDictionary.Value, ChatServerClass)._clientNick) = LCase(TempUser.Name) Then
-                                    UserOnline = True
-                                End If
-                            Next
+                            SyncLock (ChatServerClass.AllClients)
+                                For Each TempObjDictionary In ChatServerClass.AllClients
+                                    If LCase(CType(TempObjDictionary.Value, ChatServerClass)._clientNick) = LCase(TempUser.Name) Then
+                                        UserOnline = True
+                                    End If
+                                Next
+                            End SyncLock
 
                             If UserOnline Then
                                 Prg.ChatServer.SendMessage(TempUser.Name, "[Test]", False, True)
