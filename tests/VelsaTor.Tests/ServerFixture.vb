@@ -34,7 +34,7 @@ Public Class ServerFixture
         TempProgram.Settings.Save(TempProgram.SettingObjects, "")
         TempProgram.AddUser("Admin", "admin", True)
         TempProgram.AddUser("Boss", "boss", True)
-        For Each TempName As String In {"DB", "Pos1", "Pos2", "Clerk"}
+        For Each TempName As String In {"DB", "Pos1", "Pos2", "Clerk", "Till"}
             TempProgram.AddUser(TempName, LCase(TempName))
         Next
         TempProgram.SaveUsers(DataPath & UserClass.ClassFile)

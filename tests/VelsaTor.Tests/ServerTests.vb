@@ -112,6 +112,22 @@ Public Class ServerTests
         Assert.Equal({"[RequestError]", "[UserNotFound]", "Nobody"}, WaitFor("[RequestError]"))
     End Sub
 
+    'Each chunk read is added to the client's buffer while the previous chunk's thread parses it.
+    <Fact>
+    Public Sub MessagesSentBackToBack_EachAnsweredOnce()
+        Dim TempTill As ClientClass = Login("Till", "till")
+        For TempIndex As Integer = 1 To 1000
+            TempTill.SendMessage("[GetUserCount]")
+        Next
+        For TempIndex As Integer = 1 To 1000
+            WaitFor("[UserCount]")
+        Next
+        Threading.Thread.Sleep(1000)
+        SyncLock Received
+            Assert.Empty(Received.FindAll(Function(l) l(0) = "[UserCount]"))
+        End SyncLock
+    End Sub
+
     <Fact>
     Public Sub AdminAddsAUser_SavedInUsersFile_AndANonAdminIsDenied()
         Dim TempBoss As ClientClass = Login("Boss", "boss")
