@@ -185,7 +185,7 @@ Partial Public Class conPOSInvoice
 
                 TempTax.Description = TempNewDescription
                 TempTax.Percentage = TempNewPercentage
-                TempTax.Amount = Val(TempControl.lAmount.Text)
+                Decimal.TryParse(TempControl.lAmount.Text, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, TempTax.Amount)
 
 
                 TempTaxes.Add(TempTax)
