@@ -35,6 +35,9 @@ Public Class conPersonProductsOnHold
         If TempTabTag = CurrentPerson.WorkUID.ToString Then
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
             Dispose()
         End If
     End Sub

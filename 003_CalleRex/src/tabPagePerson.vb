@@ -70,6 +70,7 @@ Public Class tabPagePerson
         If TempTabTag = CurrentPerson.WorkUID.ToString Then
             EventMonitorClass.RemoveMonitors(Me)
             EventMonitorClass.RemoveMonitors(CurrentPersonMonitor)
+            TabPageParentParent = Nothing
             Dispose()
         End If
 
