@@ -216,4 +216,31 @@ Public Class ManageTests
         Assert.Equal(Session.Prg.Language.Translate("Ready"), Session.Invoke(Function() TempUpdater.lUpdateWebSiteStatus.Text))
     End Sub
 
+    ''' <summary>
+    ''' Remove on one of the sales rep's stores, answered No: the rep and the store are both left
+    ''' unlocked, so they can be locked (edited) again.
+    ''' </summary>
+    <Fact>
+    Public Sub SalesRep_StoreRemoveAnsweredNo_LeavesBothUnlocked()
+        Dim TempSalesReps As conManagementSalesReps = Screen(Of conManagementSalesReps)("SalesReps")
+        Dim TempRep As Long = Session.Prg.CurrentSalesRep.WorkUID
+        Session.Invoke(Sub() Session.Prg.UI.UIShowSalesRep(TempRep))
+        Session.WaitUntil(Function() Session.Invoke(Function() TempSalesReps.GridStores.RowCount > 0), "the rep's stores")
+        Dim TempStore As Long = Session.Invoke(Function() CLng(TempSalesReps.GridStores(0, 0).Value))
+
+        Session.Main.BeginInvoke(New Action(Sub()
+                                                Dim TempGrid As DBGrid = TempSalesReps.GridStores
+                                                Dim TempColumn As Integer = TempGrid.FindColumnByName("colRemove")
+                                                TempGrid.CurrentCell = TempGrid(TempColumn, 0)
+                                                GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(TempGrid, {New DataGridViewCellEventArgs(TempColumn, 0)})
+                                            End Sub))
+        Session.AnswerMessageBox("No")
+
+        For Each TempWorkUID As Long In {TempRep, TempStore}
+            ' The unlock goes out as a message of its own: the lock is asked again until it's granted.
+            Session.WaitUntil(Function() Session.Invoke(Function() Session.Prg.DB.Lock(TempWorkUID)), "the lock of " & TempWorkUID, 10)
+            Session.Invoke(Sub() Session.Prg.DB.UnLock(TempWorkUID))
+        Next
+    End Sub
+
 End Class

@@ -278,4 +278,47 @@ Public Class POSTests
         NewInvoice()
     End Sub
 
+    ''' <summary>
+    ''' Taxes of a thousand or more show with a group separator ("1,000.00"): the total counts them
+    ''' in full, and the confirmed invoice keeps them.
+    ''' </summary>
+    <Fact>
+    Public Sub Invoice_TaxesOfAThousandOrMore_AreCountedAndSaved()
+        Dim TempInvoice As conPOSInvoice = NewInvoice()
+        AddToInvoice(TempInvoice, AddProduct("Piano", "20000"))
+        Assert.Equal("$ 22,995.00", Session.Invoke(Function() TempInvoice.lTotal.Text))
+        Edit(Of conPOSPaymentsEditor)(TempInvoice.bPayments, Sub(e)
+                                                                 End Sub)
+
+        Dim TempConfirmed As InvoiceClass = Confirm(TempInvoice)
+        Assert.Equal({1000D, 1995D}, TempConfirmed.Taxes.Select(Function(t) t.Amount))
+        Assert.Equal(22995D, TempConfirmed.Total)
+    End Sub
+
+    ''' <summary>
+    ''' Shipping infos entered with taxes off keep them off when a customer is then added: the
+    ''' shipping is not taxed, on the screen nor in the confirmed invoice.
+    ''' </summary>
+    <Fact>
+    Public Sub ShippingWithoutTaxes_StaysUntaxed_WhenACustomerIsAdded()
+        Dim TempInvoice As conPOSInvoice = NewInvoice()
+        Edit(Of conPOSShippingInfosEditor)(TempInvoice.bAddShippingInfos, Sub(e)
+                                                                            e.tShippingHandling.Text = "10"
+                                                                            e.chTaxable.Checked = False
+                                                                        End Sub)
+        Session.Invoke(Sub()
+                           Dim TempUID As Long = Session.Prg.DB.RequestNewWorkUIDs(1)
+                           Session.Prg.DB.AddObject(Session.Prg.DB.Business.WorkUID, "Person", "Persons", TempUID)
+                           Session.Prg.UI.UIAddPersonToInvoice(TempUID)
+                       End Sub)
+        Session.Invoke(Sub() TempInvoice.bAddGenericItem.PerformClick())
+        Assert.Equal("$ 10.00", Session.Invoke(Function() TempInvoice.lTotal.Text))
+        Edit(Of conPOSPaymentsEditor)(TempInvoice.bPayments, Sub(e)
+                                                                 End Sub)
+
+        Dim TempConfirmed As InvoiceClass = Confirm(TempInvoice)
+        Assert.False(TempConfirmed.ShippingInfos.ApplyTaxes)
+        Assert.Equal(10D, TempConfirmed.Total)
+    End Sub
+
 End Class
