@@ -45,6 +45,9 @@ Public Class conProductPrivateData
         If TempTabTag = CurrentProduct.WorkUID.ToString Then
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
             Dispose()
         End If
     End Sub

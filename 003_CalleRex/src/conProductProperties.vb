@@ -89,6 +89,9 @@ Partial Public Class conProductProperties
             '*
             '* Remove any object events
             '*
+            UI = Nothing
+            DB = Nothing
+            TabPanel = Nothing
             Me.Dispose()
 
         End If

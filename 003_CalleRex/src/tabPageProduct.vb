@@ -56,6 +56,8 @@ Public Class tabPageProduct
         If TempTabTag = CurrentProduct.WorkUID.ToString Then
             EventMonitorClass.RemoveMonitors(Me)
             EventMonitorClass.RemoveMonitors(CurrentProductMonitor)
+            UI = Nothing
+            TabPageParentParent = Nothing
             Dispose()
         End If
     End Sub
