@@ -36,9 +36,9 @@ Public Class tabPageWebStatsAgentActivity
     End Sub
 
     Private Sub Close(ByVal TempTabTag As String) Handles TabPageParentParent.RemovedTab
-        ' This handler sees every removed tab, so only the tab whose tag equals the date given at
-        ' construction closes this page.
-        If TempTabTag = CurrentDate Then
+        ' This handler sees every removed tab, so only the tab whose tag equals the tag of this
+        ' page's own tab closes this page.
+        If Not IsNothing(TabPageParent) AndAlso Not IsNothing(TabPageParent.Tag) AndAlso TempTabTag = TabPageParent.Tag.ToString Then
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
 

@@ -39,7 +39,7 @@ Public Class tabPageWebStatsAgents
     End Sub
     Private Sub Close(ByVal TempTabTag As String) Handles TabPageParentParent.RemovedTab
         'Check whether our tab is being closed
-        If TempTabTag = CurrentDate Then
+        If Not IsNothing(TabPageParent) AndAlso Not IsNothing(TabPageParent.Tag) AndAlso TempTabTag = TabPageParent.Tag.ToString Then
             'Remove monitors
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)

@@ -33,8 +33,8 @@ Public Class tabPageWebStatsTopProperties
 
     Private Sub Close(ByVal TempTabTag As String) Handles TabPageParentParent.RemovedTab
         ' Every tab removal raises this event, so only act when the removed tab's tag matches the
-        ' date this page was created with.
-        If TempTabTag = CurrentDate Then
+        ' tag of this page's own tab.
+        If Not IsNothing(TabPageParent) AndAlso Not IsNothing(TabPageParent.Tag) AndAlso TempTabTag = TabPageParent.Tag.ToString Then
 
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)

@@ -54,9 +54,9 @@ Public Class tabPageWebStatsVisits
     End Sub
 
     Private Sub Close(ByVal TempTabTag As String) Handles TabPageParentParent.RemovedTab           '7. Close
-        ' RemovedTab is raised for every tab that closes. Only the tab whose tag equals
-        ' CurrentDate disposes this page.
-        If TempTabTag = CurrentDate Then
+        ' RemovedTab is raised for every tab that closes. Only the tab whose tag equals the tag
+        ' of this page's own tab disposes this page.
+        If Not IsNothing(TabPageParent) AndAlso Not IsNothing(TabPageParent.Tag) AndAlso TempTabTag = TabPageParent.Tag.ToString Then
             EventMonitorClass.RemoveMonitors(Me)
             UI.RemoveSplitContainerHandler(Me)
 
