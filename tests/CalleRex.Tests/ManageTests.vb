@@ -145,6 +145,38 @@ Public Class ManageTests
                    End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The shipping grid (Shipping Rates) as the database holds it: six zones, two rows with their
+    ''' costs. A duplicated row keeps the costs of the row it copies; the grid is then put back.
+    ''' </summary>
+    <Fact>
+    Public Sub ShippingGrid_DuplicatedRow_KeepsItsZoneCosts()
+        Dim TempGrid As ShippingGridClass = Session.Prg.DB.Business.ShippingGrid
+        Dim TempRows As String = TempGrid.GridRowsData
+        Dim TempGeneral As New ClientServerGeneralClass
+        Dim TempCosts As Func(Of String, List(Of String)) = Function(r) TempGeneral.DecodeMessage(r).Skip(9).ToList()
+        InEditMode(Sub()
+            Dim TempShipping As conManagementShipping = Screen(Of conManagementShipping)("Shipping")
+            Edit(Of conShippingGridEditor)(Sub()
+                                               TempShipping.TabControl1.SelectedTab = TempShipping.TabPage5
+                                               TempShipping.bShippingGridEdit.PerformClick()
+                                           End Sub,
+                                           Sub(e)
+                                               Dim TempColumn As Integer = e.gridShippingGrid.FindColumnByName("colAddCopy6")
+                                               e.gridShippingGrid.CurrentCell = e.gridShippingGrid(TempColumn, 0)
+                                               GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(e.gridShippingGrid, New Object() {New DataGridViewCellEventArgs(TempColumn, 0)})
+                                           End Sub)
+                   End Sub)
+        Try
+            Dim TempSaved As List(Of String) = TempGeneral.DecodeMessage(Saved(Function(b) TempGeneral.DecodeMessage(b.ShippingGrid.GridRowsData).Count = 3).ShippingGrid.GridRowsData)
+            Assert.Equal(3, TempSaved.Count)
+            Assert.Equal(TempCosts(TempGeneral.DecodeMessage(TempRows)(0)), TempCosts(TempSaved(2)))
+        Finally
+            Session.Invoke(Sub() Session.Prg.DB.ModifyObject(TempGrid, "GridRowsData", TempRows))
+            Saved(Function(b) b.ShippingGrid.GridRowsData = TempRows)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SalesRep_AccessEdited_IsSaved()
         InEditMode(Sub()

@@ -53,6 +53,34 @@ Public Class PeopleProductsTests
         Assert.Equal("Élise Roy", TempRows(0)("Name"))
     End Sub
 
+    ''' <summary>
+    ''' The tabs of people, products and suppliers close with the button at a tab's left. A click
+    ''' on the selected tab, after the last tab was closed while the first was selected, keeps the
+    ''' first tab selected.
+    ''' </summary>
+    <Fact>
+    Public Sub Tabs_LastTabClosed_ThenTheSelectedTabClicked_StaysSelected()
+        Dim TempTabs As New tabControlWithCloseButtons With {.Dock = DockStyle.Fill}
+        Dim TempForm As New Form
+        TempForm.Controls.Add(TempTabs)
+        TempTabs.TabPages.Add(New TabPage("Anne Roy") With {.Tag = "1"})
+        TempTabs.TabPages.Add(New TabPage("Écrou") With {.Tag = "2"})
+        TempForm.Show()
+        Dim TempClick As Action(Of Point) = Sub(TempPoint)
+                                                For Each TempEvent As String In {"OnMouseDown", "OnMouseUp"}
+                                                    GetType(Control).GetMethod(TempEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(TempTabs, New Object() {New MouseEventArgs(MouseButtons.Left, 1, TempPoint.X, TempPoint.Y, 0)})
+                                                Next
+                                            End Sub
+        Try
+            TempClick(TempTabs.GetTabRect(1).Location + New Size(10, 5))
+            Assert.Equal(1, TempTabs.TabCount)
+            TempClick(TempTabs.GetTabRect(0).Location + New Size(TempTabs.GetTabRect(0).Width - 5, 5))
+            Assert.Equal(0, TempTabs.SelectedIndex)
+        Finally
+            TempForm.Close()
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -295,6 +323,82 @@ Public Class PeopleProductsSessionTests
         Assert.False(Session.Prg.DB.Basket.Contains(TempProduct.CurrentProduct.WorkUID.ToString))
 
         Click(Session.FlowMenu, "Products")
+        Click(Menu("Products"), "Product")
+        Remove(TempProduct)
+    End Sub
+
+    ''' <summary>
+    ''' A product's page is built anew each time its tab opens: its tab closed, opened again and
+    ''' closed again, it closes each time.
+    ''' </summary>
+    <Fact>
+    Public Sub Product_TabClosedAndOpenedAgain_ClosesAgain()
+        Dim TempProduct As tabPageProduct = Add(Of tabPageProduct)("Products")
+        Dim TempWorkUID As Long = TempProduct.CurrentProduct.WorkUID
+        Dim TempTabs As tabControlWithCloseButtons = Session.Invoke(Function() CType(TempProduct.Parent.Parent, tabControlWithCloseButtons))
+        For Each TempTime As Integer In {1, 2}
+            Dim TempPage As TabPage = Session.Invoke(Function() CType(TempProduct.Parent, TabPage))
+            Session.Invoke(Sub() TempTabs.CloseTab(TempPage))
+            Assert.False(Session.Invoke(Function() TempTabs.TabPages.Contains(TempPage)))
+            Session.Invoke(Sub() Session.Prg.UI.UIShowProduct(TempWorkUID, True))
+            Session.WaitUntil(Function()
+                                  TempProduct = Session.Invoke(Function() TempTabs.TabPages.Cast(Of TabPage).Where(Function(p) CStr(p.Tag) = TempWorkUID.ToString).SelectMany(Function(p) p.Controls.OfType(Of tabPageProduct)).FirstOrDefault())
+                                  Return TempProduct IsNot Nothing AndAlso Session.Invoke(Function() TempProduct.Created AndAlso Find(Of conFlowMenu)(TempProduct) IsNot Nothing)
+                              End Function, "the product's tab opened again")
+        Next
+        Click(Menu("Products"), "Product")
+        Remove(TempProduct)
+    End Sub
+
+    ''' <summary>
+    ''' A new product's release date is not set (the Date default, which the editor's date picker
+    ''' can't show): edited without touching the date, the product keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub Product_EditedWithoutItsReleaseDate_KeepsIt()
+        Dim TempProduct As tabPageProduct = Add(Of tabPageProduct)("Products")
+        Dim TempReleaseDate As Date = TempProduct.CurrentProduct.ReleaseDate
+        Dim TempInfos As conProductGeneralInfos = Session.Invoke(Function() Find(Of conProductGeneralInfos)(TempProduct))
+        Dim TempEditor As conProductEditor = Edit(Of conProductEditor)(TempInfos.bProductEdit, TempProduct)
+        Session.Invoke(Sub()
+                           TempEditor.tName.Text = "Boulon à ailettes"
+                           TempEditor.bOK.PerformClick()
+                       End Sub)
+        Session.WaitUntil(Function() Session.Invoke(Function() TempInfos.tName.Text) = "Boulon à ailettes", "the product modified")
+
+        Assert.Equal(TempReleaseDate, Session.OpenDatabase().Products.Single(Function(p) p.Name(0) = "Boulon à ailettes").ReleaseDate)
+        Click(Menu("Products"), "Product")
+        Remove(TempProduct)
+    End Sub
+
+    ''' <summary>
+    ''' A picture added to a product while its Pictures page is open: its thumbnail, clicked, shows
+    ''' the picture's file name as RenleTra saved it. Removed, its thumbnail goes.
+    ''' </summary>
+    <Fact>
+    Public Sub Product_PictureAddedWhilePicturesShown_ShowsItsFileName()
+        Dim TempProduct As tabPageProduct = Add(Of tabPageProduct)("Products")
+        Click(Session.Invoke(Function() Find(Of conFlowMenu)(TempProduct)), "Pictures")
+        Dim TempPictures As conProductPictures = Session.Invoke(Function() Find(Of conProductPictures)(TempProduct))
+        Dim TempFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "callerex-picture.png")
+        Using TempImage As New Bitmap(40, 30)
+            TempImage.Save(TempFile, Imaging.ImageFormat.Png)
+        End Using
+        Dim TempData As String = (New ClientServerGeneralClass).LoadBinaryFile(TempFile)
+        IO.File.Delete(TempFile)
+        Session.Invoke(Sub() Session.Prg.DB.AddFileToObject(TempProduct.CurrentProduct.WorkUID, "Pictures", TempData, "png", "Face avant"))
+        Dim TempThumbnail As conThumbnail = Nothing
+        Session.WaitUntil(Function()
+                              TempThumbnail = Session.Invoke(Function() TempPictures.flowPictures.Controls.OfType(Of conThumbnail).FirstOrDefault())
+                              Return TempThumbnail IsNot Nothing
+                          End Function, "the picture's thumbnail")
+        Session.Invoke(Sub() TempThumbnail.bShowFile.PerformClick())
+
+        Dim TempSaved As String = Session.OpenDatabase().Products.Single(Function(p) p.UID = TempProduct.CurrentProduct.UID).Pictures.Single().FileName
+        Assert.NotEqual("", TempSaved)
+        Assert.Equal(TempSaved, Session.Invoke(Function() TempPictures.tFileName.Text))
+        Click(Function() TempThumbnail.bRemove, "Yes")
+        Session.WaitUntil(Function() Session.Invoke(Function() Not TempPictures.flowPictures.Controls.Contains(TempThumbnail)), "the thumbnail removed")
         Click(Menu("Products"), "Product")
         Remove(TempProduct)
     End Sub
