@@ -131,6 +131,42 @@ Public Class ManageTests
                    End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The business's foundation date was never set (it lies before the date picker's 1900): OK
+    ''' after editing the name alone leaves it unset. The name is put back.
+    ''' </summary>
+    <Fact>
+    Public Sub Business_NameEdited_KeepsTheUnsetFoundationDate()
+        Dim TempRename As Action(Of String) =
+            Sub(TempName)
+                Dim TempInfos As conManagementGeneralInfos = Screen(Of conManagementGeneralInfos)("Infos")
+                Session.Invoke(Sub() TempInfos.bManagementGeneralInfosEdit.PerformClick())
+                Session.Main.BeginInvoke(New Action(Sub() Session.Prg.DemoObject.bContinue.PerformClick()))
+                Dim TempEditor As conBusinessEditor = Nothing
+                Session.WaitUntil(Function()
+                                      ' The error that ProcessDataRequestGetBusiness logs (once a run) is answered.
+                                      If Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible) Then Session.AnswerMessageBox("OK")
+                                      TempEditor = Session.Invoke(Function() Find(Of conBusinessEditor)(Session.Main))
+                                      Return TempEditor IsNot Nothing
+                                  End Function, "the business editor")
+                Session.Invoke(Sub()
+                                   TempEditor.tName.Text = TempName
+                                   TempEditor.bOK.PerformClick()
+                               End Sub)
+                Session.WaitUntil(Function() Session.Invoke(Function() Session.Prg.DB.Business.Name) = TempName, "the name " & TempName)
+            End Sub
+        InEditMode(Sub()
+                       TempRename("Test Shop 2")
+                       Try
+                           Dim TempSaved As BusinessClass = Saved(Function(b) b.Name = "Test Shop 2")
+                           Assert.Equal("Test Shop 2", TempSaved.Name)
+                           Assert.Equal(Date.MinValue, TempSaved.FoundationDate)
+                       Finally
+                           TempRename("Test Shop")
+                       End Try
+                   End Sub)
+    End Sub
+
     <Fact>
     Public Sub Store_DefaultPaymentMethod_IsSaved()
         InEditMode(Sub()

@@ -189,6 +189,24 @@ Public Class POSTests
     End Sub
 
     ''' <summary>
+    ''' A discount of -2 on a line of 20 is taken as it is, not as the whole line: the taxes count
+    ''' on 22.
+    ''' </summary>
+    <Fact>
+    Public Sub Discount_SmallNegative_OnALine_IsTakenAsItIs()
+        Dim TempInvoice As conPOSInvoice = NewInvoice()
+        Session.Invoke(Sub()
+                           TempInvoice.bAddGenericItem.PerformClick()
+                           TempInvoice.flowInvoiceItems.Controls.OfType(Of InvoiceItemControl).First.tPrice.Text = "20"
+                       End Sub)
+        Edit(Of conPOSDiscountsEditor)(TempInvoice.bDiscounts, Sub(e) e.flowDiscounts.Controls.OfType(Of DiscountEditItemControl).First.tAmount.Text = "-2")
+
+        ' 20 + 2 = 22, taxes 1.10 and 2.19.
+        Assert.Equal("$ 25.29", Session.Invoke(Function() TempInvoice.lTotal.Text))
+        NewInvoice()
+    End Sub
+
+    ''' <summary>
     ''' Invoices > Search finds this month's confirmed invoice; Show opens its tab.
     ''' </summary>
     <Fact>
