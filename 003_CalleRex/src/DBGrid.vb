@@ -35,7 +35,9 @@ Public Class DBGrid
     ''' <summary>
     ''' Mono's cell collection inserts a cell set here without removing the one it replaces, so
     ''' that one is removed and the row keeps one cell per column. Nor does Mono repaint the cell
-    ''' as .NET does for a replaced cell, so it is invalidated here.
+    ''' as .NET does for a replaced cell, so it is invalidated here. Mono's grid holds its current
+    ''' cell as the cell itself: when the replaced cell is current, the new one is made current
+    ''' before the old one is removed, whose column index would otherwise point past the row.
     ''' </summary>
     Default Public Overloads Property Item(ByVal TempColIndex As Integer, ByVal TempRowIndex As Integer) As DataGridViewCell
         Get
@@ -43,6 +45,7 @@ Public Class DBGrid
         End Get
         Set(ByVal value As DataGridViewCell)
             MyBase.Item(TempColIndex, TempRowIndex) = value
+            If Rows(TempRowIndex).Cells.Count > ColumnCount AndAlso CurrentCell Is Rows(TempRowIndex).Cells(TempColIndex + 1) Then SetCurrentCellAddressCore(TempColIndex, TempRowIndex, False, False, False)
             If Rows(TempRowIndex).Cells.Count > ColumnCount Then Rows(TempRowIndex).Cells.RemoveAt(TempColIndex + 1)
             InvalidateCell(TempColIndex, TempRowIndex)
         End Set

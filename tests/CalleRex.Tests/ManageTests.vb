@@ -144,8 +144,6 @@ Public Class ManageTests
                 Session.Main.BeginInvoke(New Action(Sub() Session.Prg.DemoObject.bContinue.PerformClick()))
                 Dim TempEditor As conBusinessEditor = Nothing
                 Session.WaitUntil(Function()
-                                      ' The error that ProcessDataRequestGetBusiness logs (once a run) is answered.
-                                      If Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible) Then Session.AnswerMessageBox("OK")
                                       TempEditor = Session.Invoke(Function() Find(Of conBusinessEditor)(Session.Main))
                                       Return TempEditor IsNot Nothing
                                   End Function, "the business editor")
