@@ -35,7 +35,9 @@ Public Class DBGrid
     ''' <summary>
     ''' Mono's cell collection inserts a cell set here without removing the one it replaces, so
     ''' that one is removed and the row keeps one cell per column. Nor does Mono repaint the cell
-    ''' as .NET does for a replaced cell, so it is invalidated here.
+    ''' as .NET does for a replaced cell, so it is invalidated here. Mono's grid holds its current
+    ''' cell as the cell itself: when the replaced cell is current, the new one is made current
+    ''' before the old one is removed, whose column index would otherwise point past the row.
     ''' </summary>
     Default Public Overloads Property Item(ByVal TempColIndex As Integer, ByVal TempRowIndex As Integer) As DataGridViewCell
         Get
@@ -43,6 +45,7 @@ Public Class DBGrid
         End Get
         Set(ByVal value As DataGridViewCell)
             MyBase.Item(TempColIndex, TempRowIndex) = value
+            If Rows(TempRowIndex).Cells.Count > ColumnCount AndAlso CurrentCell Is Rows(TempRowIndex).Cells(TempColIndex + 1) Then SetCurrentCellAddressCore(TempColIndex, TempRowIndex, False, False, False)
             If Rows(TempRowIndex).Cells.Count > ColumnCount Then Rows(TempRowIndex).Cells.RemoveAt(TempColIndex + 1)
             InvalidateCell(TempColIndex, TempRowIndex)
         End Set
@@ -214,7 +217,7 @@ Public Class DBGrid
                 If TempObjectType.EndsWith("Class") Then TempObjectType = TempObjectType.Substring(0, TempObjectType.Length - "Class".Length)
                 Dim TempRow As Integer = -1
                 For TempIndex As Integer = 0 To TempObject.ParentWorkUIDs.Count - 1
-                    If TempObject.ParentWorkUIDs(TempIndex) > 0 And TempRow <= 0 Then
+                    If TempObject.ParentWorkUIDs(TempIndex) > 0 And TempRow < 0 Then
                         TempRow = FindRow("WorkUID", TempObject.ParentWorkUIDs(TempIndex))
                     End If
                 Next
@@ -461,6 +464,7 @@ Public Class DBGrid
     ''' restores by the same index, so columns must not be added or moved between the two calls.
     ''' </summary>
     Public Sub DisableAutoSize()
+        AutoSizeMemory.Clear()
         For TempIndex As Integer = 0 To ColumnCount - 1
             AutoSizeMemory.Add(Columns(TempIndex).AutoSizeMode, TempIndex.ToString)
             Columns(TempIndex).AutoSizeMode = DataGridViewAutoSizeColumnMode.None
@@ -782,10 +786,10 @@ Public Class DBGrid
                             EventMonitorClass.AddModifiedEventMonitor(Me, ObjDelegate_ModifiedChildObjectDelegate, TempChildWorkUID, Name & "." & TempChildWorkUID.ToString, True)
                             Dim TempLocation As New GridLocationClass
                             TempLocation.Column = TempIndex
-                            ' Location.Row here holds the parent's WorkUID, not a grid row
-                            ' index. FindRow reads SimpleWorkUIDLocations entries back as a
+                            ' Location.Row here holds the grid row index of the new row.
+                            ' FindRow reads SimpleWorkUIDLocations entries back as a
                             ' WorkUID.
-                            TempLocation.Row = TempObject.WorkUID
+                            TempLocation.Row = RowCount - 1
                             If WorkUIDLocations.Contains(TempChildWorkUID.ToString) Then
                                 WorkUIDLocations(TempChildWorkUID.ToString).add(TempLocation)
                             Else

@@ -185,7 +185,7 @@ Partial Public Class conPOSInvoice
 
                 TempTax.Description = TempNewDescription
                 TempTax.Percentage = TempNewPercentage
-                TempTax.Amount = Val(TempControl.lAmount.Text)
+                Decimal.TryParse(TempControl.lAmount.Text, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, TempTax.Amount)
 
 
                 TempTaxes.Add(TempTax)
@@ -253,6 +253,7 @@ Partial Public Class conPOSInvoice
             'setup the product information detail controls
             tProductName.Text = TempData("Data")(0)("Name")(0)
 
+            RemoveFlowBundlesButtons()
             AddFlowButtons(TempData("Data")(0))
 
             Dim TempProduct As ProductClass = GetProductFromData(TempData("Data")(0))

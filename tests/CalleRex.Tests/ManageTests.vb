@@ -131,6 +131,40 @@ Public Class ManageTests
                    End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The business's foundation date was never set (it lies before the date picker's 1900): OK
+    ''' after editing the name alone leaves it unset. The name is put back.
+    ''' </summary>
+    <Fact>
+    Public Sub Business_NameEdited_KeepsTheUnsetFoundationDate()
+        Dim TempRename As Action(Of String) =
+            Sub(TempName)
+                Dim TempInfos As conManagementGeneralInfos = Screen(Of conManagementGeneralInfos)("Infos")
+                Session.Invoke(Sub() TempInfos.bManagementGeneralInfosEdit.PerformClick())
+                Session.Main.BeginInvoke(New Action(Sub() Session.Prg.DemoObject.bContinue.PerformClick()))
+                Dim TempEditor As conBusinessEditor = Nothing
+                Session.WaitUntil(Function()
+                                      TempEditor = Session.Invoke(Function() Find(Of conBusinessEditor)(Session.Main))
+                                      Return TempEditor IsNot Nothing
+                                  End Function, "the business editor")
+                Session.Invoke(Sub()
+                                   TempEditor.tName.Text = TempName
+                                   TempEditor.bOK.PerformClick()
+                               End Sub)
+                Session.WaitUntil(Function() Session.Invoke(Function() Session.Prg.DB.Business.Name) = TempName, "the name " & TempName)
+            End Sub
+        InEditMode(Sub()
+                       TempRename("Test Shop 2")
+                       Try
+                           Dim TempSaved As BusinessClass = Saved(Function(b) b.Name = "Test Shop 2")
+                           Assert.Equal("Test Shop 2", TempSaved.Name)
+                           Assert.Equal(Date.MinValue, TempSaved.FoundationDate)
+                       Finally
+                           TempRename("Test Shop")
+                       End Try
+                   End Sub)
+    End Sub
+
     <Fact>
     Public Sub Store_DefaultPaymentMethod_IsSaved()
         InEditMode(Sub()
@@ -143,6 +177,38 @@ Public Class ManageTests
 
             Assert.Equal("Visa", Saved(Function(b) b.Stores(0).DefaultPaymentMethod = "Visa").Stores(0).DefaultPaymentMethod)
                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The shipping grid (Shipping Rates) as the database holds it: six zones, two rows with their
+    ''' costs. A duplicated row keeps the costs of the row it copies; the grid is then put back.
+    ''' </summary>
+    <Fact>
+    Public Sub ShippingGrid_DuplicatedRow_KeepsItsZoneCosts()
+        Dim TempGrid As ShippingGridClass = Session.Prg.DB.Business.ShippingGrid
+        Dim TempRows As String = TempGrid.GridRowsData
+        Dim TempGeneral As New ClientServerGeneralClass
+        Dim TempCosts As Func(Of String, List(Of String)) = Function(r) TempGeneral.DecodeMessage(r).Skip(9).ToList()
+        InEditMode(Sub()
+            Dim TempShipping As conManagementShipping = Screen(Of conManagementShipping)("Shipping")
+            Edit(Of conShippingGridEditor)(Sub()
+                                               TempShipping.TabControl1.SelectedTab = TempShipping.TabPage5
+                                               TempShipping.bShippingGridEdit.PerformClick()
+                                           End Sub,
+                                           Sub(e)
+                                               Dim TempColumn As Integer = e.gridShippingGrid.FindColumnByName("colAddCopy6")
+                                               e.gridShippingGrid.CurrentCell = e.gridShippingGrid(TempColumn, 0)
+                                               GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(e.gridShippingGrid, New Object() {New DataGridViewCellEventArgs(TempColumn, 0)})
+                                           End Sub)
+                   End Sub)
+        Try
+            Dim TempSaved As List(Of String) = TempGeneral.DecodeMessage(Saved(Function(b) TempGeneral.DecodeMessage(b.ShippingGrid.GridRowsData).Count = 3).ShippingGrid.GridRowsData)
+            Assert.Equal(3, TempSaved.Count)
+            Assert.Equal(TempCosts(TempGeneral.DecodeMessage(TempRows)(0)), TempCosts(TempSaved(2)))
+        Finally
+            Session.Invoke(Sub() Session.Prg.DB.ModifyObject(TempGrid, "GridRowsData", TempRows))
+            Saved(Function(b) b.ShippingGrid.GridRowsData = TempRows)
+        End Try
     End Sub
 
     <Fact>
@@ -214,6 +280,33 @@ Public Class ManageTests
         Session.WaitUntil(Function() File.Exists(TempFile), "the web files")
         Session.WaitUntil(Function() Not Session.Invoke(Function() TempUpdater.timerUpdateWebSite.Enabled), "the update's end")
         Assert.Equal(Session.Prg.Language.Translate("Ready"), Session.Invoke(Function() TempUpdater.lUpdateWebSiteStatus.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Remove on one of the sales rep's stores, answered No: the rep and the store are both left
+    ''' unlocked, so they can be locked (edited) again.
+    ''' </summary>
+    <Fact>
+    Public Sub SalesRep_StoreRemoveAnsweredNo_LeavesBothUnlocked()
+        Dim TempSalesReps As conManagementSalesReps = Screen(Of conManagementSalesReps)("SalesReps")
+        Dim TempRep As Long = Session.Prg.CurrentSalesRep.WorkUID
+        Session.Invoke(Sub() Session.Prg.UI.UIShowSalesRep(TempRep))
+        Session.WaitUntil(Function() Session.Invoke(Function() TempSalesReps.GridStores.RowCount > 0), "the rep's stores")
+        Dim TempStore As Long = Session.Invoke(Function() CLng(TempSalesReps.GridStores(0, 0).Value))
+
+        Session.Main.BeginInvoke(New Action(Sub()
+                                                Dim TempGrid As DBGrid = TempSalesReps.GridStores
+                                                Dim TempColumn As Integer = TempGrid.FindColumnByName("colRemove")
+                                                TempGrid.CurrentCell = TempGrid(TempColumn, 0)
+                                                GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(TempGrid, {New DataGridViewCellEventArgs(TempColumn, 0)})
+                                            End Sub))
+        Session.AnswerMessageBox("No")
+
+        For Each TempWorkUID As Long In {TempRep, TempStore}
+            ' The unlock goes out as a message of its own: the lock is asked again until it's granted.
+            Session.WaitUntil(Function() Session.Invoke(Function() Session.Prg.DB.Lock(TempWorkUID)), "the lock of " & TempWorkUID, 10)
+            Session.Invoke(Sub() Session.Prg.DB.UnLock(TempWorkUID))
+        Next
     End Sub
 
 End Class
