@@ -152,7 +152,7 @@ Partial Public Class ClientServerGeneralClass
         Using TempMemoryStream As New MemoryStream()
 
             TempBinaryFormatter.Serialize(TempMemoryStream, TempObject)
-            TempReturn = System.Text.Encoding.GetEncoding(1252).GetString(TempMemoryStream.ToArray)
+            TempReturn = CodePage1252.GetString(TempMemoryStream.ToArray)
 
         End Using
 
@@ -187,7 +187,7 @@ Partial Public Class ClientServerGeneralClass
             ' -----------------------------------
             ' DeSerilize string to object
             Dim TempByteArray As Byte() = New Byte(TempObjectData.Length) {}
-            TempByteArray = System.Text.Encoding.GetEncoding(1252).GetBytes(TempObjectData)
+            TempByteArray = CodePage1252.GetBytes(TempObjectData)
 
             Dim TempBinaryFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
             Using TempMemoryStream As New MemoryStream(TempByteArray)

@@ -1049,7 +1049,7 @@ L0:
         Dim bFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
         Using ms As New MemoryStream()
             bFormatter.Serialize(ms, TempObject)
-            RetVal = System.Text.Encoding.GetEncoding(1252).GetString(ms.ToArray)
+            RetVal = CodePage1252.GetString(ms.ToArray)
         End Using
 
         Return RetVal
@@ -1060,7 +1060,7 @@ L0:
 
         Dim TempObjectData1(TempObjectData.Length) As Byte
 
-        TempObjectData1 = System.Text.Encoding.GetEncoding(1252).GetBytes(TempObjectData)
+        TempObjectData1 = CodePage1252.GetBytes(TempObjectData)
 
         bFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
         Using ms As New MemoryStream(TempObjectData1)
