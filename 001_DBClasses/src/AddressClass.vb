@@ -210,6 +210,6 @@ Public Class AddressClass
         End With
     End Sub
     Private Sub Address_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        RaiseEvent AddressClicked(sender, e, DirectCast(Me, Object))
+        RaiseEvent AddressClicked(sender, e, Me)
     End Sub
 End Class

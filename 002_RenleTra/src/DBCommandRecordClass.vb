@@ -76,7 +76,7 @@ Public Class DBCommandRecordClass
                         End If
                         ' Keeps the child's parent list in step with the link just made, for both
                         ' list and single properties.
-                        CType(tObjectToAdd, Object).ParentWorkUIDs.add(CType(tObjectToAddTo, Object).WorkUID)
+                        tObjectToAdd.ParentWorkUIDs.add(tObjectToAddTo.WorkUID)
                     Else
                         Prg.ErrorManager.AddError("DBCommandRecordClass->ProcessCommand: eCommandType.AddObjectToObject: Property name not found: " & ObjProp)
                     End If
@@ -99,7 +99,7 @@ Public Class DBCommandRecordClass
                     ' child and nothing is linked.
                     If IsNothing(tPropValue) = False Then
                         tPropValue.Add(tObjectToAdd)
-                        CType(tObjectToAdd, Object).ParentWorkUIDs.add(CType(tObjectToAddTo, Object).WorkUID)
+                        tObjectToAdd.ParentWorkUIDs.add(tObjectToAddTo.WorkUID)
                     Else
                         Prg.ErrorManager.AddError("DBCommandRecordClass->ProcessCommand: eCommandType.AddMultipleObjectsToObject: Property name is nothing: " & ObjProp)
                     End If
@@ -121,7 +121,7 @@ Public Class DBCommandRecordClass
                     ' A single-object property is cleared whatever object it currently holds.
                     General.SetPropertyValue(tObjectToRemFrom, ObjProp, Nothing)
                 End If
-                CType(tObjectToRem, Object).ParentWorkUIDs.Remove(CType(tObjectToRemFrom, Object).WorkUID)
+                tObjectToRem.ParentWorkUIDs.Remove(tObjectToRemFrom.WorkUID)
             Case eCommandType.RemoveMultipleObjectsFromObject
                 Dim ObjProp As String = ""
                 Dim tDecodedObjects As Object = Nothing
@@ -137,12 +137,12 @@ Public Class DBCommandRecordClass
                     ' update.
                     For Each R In tDecodedObjects
                         tRemObjPropValue.Remove(TempAllObjects.Item(R))
-                        CType(TempAllObjects.Item(R), Object).ParentWorkUIDs.Remove(CType(tObjectToRemFrom, Object).WorkUID)
+                        TempAllObjects.Item(R).ParentWorkUIDs.Remove(tObjectToRemFrom.WorkUID)
                     Next
                 Else
                     General.SetPropertyValue(tObjectToRemFrom, ObjProp, Nothing)
                     For Each R In tDecodedObjects
-                        CType(TempAllObjects.Item(R), Object).ParentWorkUIDs.Remove(CType(tObjectToRemFrom, Object).WorkUID)
+                        TempAllObjects.Item(R).ParentWorkUIDs.Remove(tObjectToRemFrom.WorkUID)
                     Next
                 End If
             Case Else

@@ -224,7 +224,7 @@ Partial Public Class fMain
                     Dim TempObjectWorkUID As Long = CLng(Val(TempList(0)))
                     Dim TempFileType As String = TempList(2)
                     ' action
-                    Prg.DB.RemoveFileFromObject(TempDBUser, CLng(TempList(0)), CLng(TempList(1)), CStr(TempList(2)))
+                    Prg.DB.RemoveFileFromObject(TempDBUser, CLng(TempList(0)), CLng(TempList(1)), TempList(2))
                     ' send event back to all users informing that all Notes linked to a record or file have been removed (e.g. new image added to a customer)
 
                     Prg.DB.Comm.SendRemovedObjectEvent(TempFileType, TempFileWorkUID, TempObjectWorkUID)
@@ -495,13 +495,13 @@ Partial Public Class fMain
 
             Case "InvoiceFromNumber"
 
-                Dim TempInvoiceNumber As String = CStr(TempList(1))
+                Dim TempInvoiceNumber As String = TempList(1)
 
                 Prg.DB.Comm.SendInvoiceFromInvoiceNumber(TempDBUser, TempInvoiceNumber)
 
             Case "GetRecordFromID"
 
-                Dim TempRecordID As String = CStr(TempList(1))
+                Dim TempRecordID As String = TempList(1)
 
                 Prg.DB.Comm.SendRecordFromID(TempDBUser, TempRecordID)
 

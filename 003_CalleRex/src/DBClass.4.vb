@@ -41,7 +41,7 @@ Partial Public Class DBClass
 
         ' The result is indexed by field path. Single references give one value and collections
         ' give a list of WorkUIDs.
-        TempObject = CType(Prg.DB.GetPropertiesValues("Store", TempWorkUID, FieldsToGet), Object)
+        TempObject = Prg.DB.GetPropertiesValues("Store", TempWorkUID, FieldsToGet)
 
 
         ' With no property values, the store is returned without its address, contacts, lists,
@@ -174,7 +174,7 @@ Partial Public Class DBClass
         FieldsToGet.Add("Stores.WorkUID")
 
         ' The result is used without a Nothing check, so both fields must be present for the rep.
-        TempObject = CType(Prg.DB.GetPropertiesValues("SalesRep", TempWorkUID, FieldsToGet), Object)
+        TempObject = Prg.DB.GetPropertiesValues("SalesRep", TempWorkUID, FieldsToGet)
 
         'Get Person
         SalesRep.Person = CType(ProcessDataRequestGetPerson(TempObject("Person.WorkUID")), PersonClass)
@@ -214,7 +214,7 @@ Partial Public Class DBClass
         FieldsToGet.Add("Person.Emails.WorkUID")
 
         ' The WorkUID 0 is passed to request every rep rather than a single one.
-        TempObject = CType(Prg.DB.GetPropertiesValues("SalesReps", 0, FieldsToGet), Object)
+        TempObject = Prg.DB.GetPropertiesValues("SalesReps", 0, FieldsToGet)
 
         TempObject2 = Nothing
 

@@ -105,7 +105,7 @@ Public Class conShippingRateEditor
             List.Add(TempShippingService.WorkUID.ToString)
         End If
 
-        RaiseEvent EditOK(ItemToEdit.WorkUID, CObj(List))
+        RaiseEvent EditOK(ItemToEdit.WorkUID, List)
     End Sub
 
     Private Sub bCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bCancel.Click

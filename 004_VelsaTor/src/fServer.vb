@@ -480,7 +480,7 @@ Public Class fServer
                 Prg.SaveUsers(Prg.Settings.DataPath & UserClass.ClassFile)
                 Me.Invoke(ObjDelegate_gConnections_RemoveRow, TempList(1))
                 Prg.ChatServer.SendValue(TempClientName, "[UserDeleted]", TempList(1), False, True)
-                MonitorUserDeleted(CStr(TempList(1)))
+                MonitorUserDeleted(TempList(1))
             Else
                 Prg.ChatServer.SendMsgbox(TempClientName, Prg.Language.Translate("You can't delete your own account."), False, True)
             End If
