@@ -103,35 +103,35 @@ L0:
         MsgBox("Error in BarCodeDigits:" & Err.Description)
     End Function
     Public Function GetBarCodeCheck(ByVal Temp As String) As String
-        Dim LetterVatIdn As String
+        Dim CheckDigit As String
         Dim Pos As Integer
-        Dim Product1 As Double
-        Dim Product0 As Double
+        Dim OddDigitsSum As Double
+        Dim EvenDigitsSum As Double
         Dim ReturnValue As Integer = 0
-        Dim ControlDigit As Integer = 0
+        Dim Digit As Integer = 0
 
-        ControlDigit = 0
+        Digit = 0
         Pos = 0
-        LetterVatIdn = ""
+        CheckDigit = ""
 
         For Pos = 1 To Len(Temp)
-            ControlDigit = CInt(Val(Mid(Temp, Pos, 1)))
+            Digit = CInt(Val(Mid(Temp, Pos, 1)))
 
             If Pos / 2 <> Int(Pos / 2) Then
-                Product1 = Product1 + ControlDigit
+                OddDigitsSum = OddDigitsSum + Digit
             Else
-                Product0 = Product0 + ControlDigit
+                EvenDigitsSum = EvenDigitsSum + Digit
             End If
         Next Pos
 
-        Product1 = Product1 * 3
-        ReturnValue = Product0 + Product1
+        OddDigitsSum = OddDigitsSum * 3
+        ReturnValue = EvenDigitsSum + OddDigitsSum
         ReturnValue = CInt(Val(Microsoft.VisualBasic.Right(Str(ReturnValue), 1)))
         ReturnValue = 10 - ReturnValue
         If ReturnValue >= 10 Then ReturnValue = 0
 
-        LetterVatIdn = LTrim(Str(ReturnValue))
-        GetBarCodeCheck = LetterVatIdn
+        CheckDigit = LTrim(Str(ReturnValue))
+        GetBarCodeCheck = CheckDigit
     End Function
     Public Function Zip(ByVal TempString As String) As String
         Dim bytData() As Byte = StringToByteArray(TempString)

@@ -36,11 +36,11 @@ Partial Public Class DBClass
                 If TempImageString.Length > 0 Then
 
                     '17.04.2014
-                    Dim TempDim As System.Drawing.Image = Nothing
+                    Dim TempImage As System.Drawing.Image = Nothing
 
-                    TempDim = General.GetImageFromString(TempObj(1))
+                    TempImage = General.GetImageFromString(TempObj(1))
 
-                    TempCollection.Add(TempDim, TempFileWorkUID)
+                    TempCollection.Add(TempImage, TempFileWorkUID)
                 Else
                     TempCollection.Add(Nothing, TempFileWorkUID)
                 End If

@@ -36,7 +36,7 @@ Partial Public Class DBClass
     Public Event ObjectRemoved(TempItem As String, TempWorkUID As Long, TempRemovedFromObjectWorkUID As Integer)
     Public Event GotStartingData()
     Public Event UpdateAccess(ByRef TempAccess As List(Of String))
-    Public Event NormalizeThread(ByRef TempACustom As Object, ByRef TempB As Object)
+    Public Event NormalizeThread(ByRef TempRoutine As Object, ByRef TempData As Object)
     Public Event GotBusiness()
 
     ''' <summary>
