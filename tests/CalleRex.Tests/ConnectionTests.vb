@@ -2,7 +2,7 @@ Imports CalleRex
 Imports Xunit
 
 ''' <summary>
-''' C2: CalleRex connects through VelsaTor, the sales rep logs in, and the flow menu is built from
+''' CalleRex connects through VelsaTor, the sales rep logs in, and the flow menu is built from
 ''' the Business that RenleTra sends once the database is ready.
 ''' </summary>
 <Collection(CalleRexSession.Name)>

@@ -4,7 +4,7 @@ Imports DBClasses
 Imports Xunit
 
 ''' <summary>
-''' C10: Manage. Each screen is opened from the flow menu and its editors are used as a user does
+''' Manage. Each screen is opened from the flow menu and its editors are used as a user does
 ''' (demo panel, editor, OK); RenleTra saves, and its database file is read back.
 ''' </summary>
 <Collection(CalleRexSession.Name)>

@@ -5,7 +5,7 @@ Imports DBClasses
 Imports Xunit
 
 ''' <summary>
-''' C3 the point of sale's invoice, C4 the web orders, C5 the invoices: driven on CalleRex's own
+''' The point of sale's invoice, the web orders, the invoices: driven on CalleRex's own
 ''' screens as a user does, RenleTra answering through VelsaTor.
 ''' </summary>
 <Collection(CalleRexSession.Name)>

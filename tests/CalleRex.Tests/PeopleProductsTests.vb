@@ -3,7 +3,7 @@ Imports DBClasses
 Imports Xunit
 
 ''' <summary>
-''' C6-C9, C11: people, products, purchases, suppliers and the basket.
+''' People, products, purchases, suppliers and the basket.
 ''' </summary>
 Public Class PeopleProductsTests
 
@@ -84,7 +84,7 @@ Public Class PeopleProductsTests
 End Class
 
 ''' <summary>
-''' C6-C9, C11 from CalleRex's flow menu, as a user clicks them in edit mode, with RenleTra
+''' People, products, purchases, suppliers and the basket from CalleRex's flow menu, as a user clicks them in edit mode, with RenleTra
 ''' answering through VelsaTor. Each test closes what it opened and leaves the section it found.
 ''' </summary>
 <Collection(CalleRexSession.Name)>

@@ -3,7 +3,7 @@ Imports DBClasses
 Imports Xunit
 
 ''' <summary>
-''' C1: the POS keeps its settings in "POS Data.txt" (tag line, value line), copied from the
+''' The POS keeps its settings in "POS Data.txt" (tag line, value line), copied from the
 ''' Resources template on first start and written back by Configure and Global Settings.
 ''' </summary>
 Public Class SettingsTests

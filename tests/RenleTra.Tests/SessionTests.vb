@@ -2,7 +2,7 @@ Imports DBClasses
 Imports Xunit
 
 ''' <summary>
-''' A point of sale's session with RenleTra through VelsaTor (jobs R2-R4).
+''' A point of sale's session with RenleTra through VelsaTor.
 ''' </summary>
 <Collection("Sessions")>
 Public Class SessionTests
@@ -49,7 +49,7 @@ Public Class SessionTests
     Public Sub MultipleObjects_WithARemovedProduct_GivesTheOthers()
         Using TempPos As PosClient = LogIn(Fixture, "Pos1", True)
             Dim TempBusiness As BusinessClass = TempPos.RequestData("Business")
-            Dim TempProduct As ProductClass = JobsTests.AddProduct(TempPos)
+            Dim TempProduct As ProductClass = SearchInvoiceWebSiteTests.AddProduct(TempPos)
             ' As CalleRex's DBClass.RemoveObject removes it, while another point of sale still shows it.
             Assert.Equal("[DBEditOK]", TempPos.Request("[DBRemoveObject]", PosClient.General.EncodeMessage(New List(Of String)({TempBusiness.WorkUID.ToString, "Products", TempProduct.WorkUID.ToString, "0"})), "ModifyResult"))
             ' As CalleRex's DBClass.GetObjectsFromWorkUIDs asks for them.
@@ -61,7 +61,7 @@ Public Class SessionTests
     <Fact>
     Public Sub Thumbnail_OfASavedJpgPicture_IsNotEmpty()
         Using TempPos As PosClient = LogIn(Fixture, "Pos1", True)
-            Dim TempFileWorkUID As String = JobsTests.AddPicture(TempPos, JobsTests.AddProduct(TempPos))
+            Dim TempFileWorkUID As String = SearchInvoiceWebSiteTests.AddPicture(TempPos, SearchInvoiceWebSiteTests.AddProduct(TempPos))
             ' As CalleRex's DBClass.GetThumbnail asks for it (conProductGeneralInfos, conProductPictures).
             Dim TempThumbnails As Collection = PosClient.General.DeSerialize(TempPos.Request("[Data]", PosClient.General.EncodeMessage(New List(Of String)({"GetThumbnail", PosClient.General.EncodeMessage(New List(Of String)({TempFileWorkUID}))})), "Thumbnail"), True)
             Assert.NotEmpty(CStr(TempThumbnails(TempFileWorkUID)))

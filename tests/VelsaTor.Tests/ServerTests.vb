@@ -4,7 +4,7 @@ Imports VelsaTor
 Imports Xunit
 
 ''' <summary>
-''' The server's jobs (V2-V4, settings and users files) through ClientClass, as RenleTra and
+''' What the server does (logins, routing, user administration, settings and users files) through ClientClass, as RenleTra and
 ''' CalleRex log in. ClientClass's events are Shared: every client's messages land in one list,
 ''' so each test waits for messages that only the intended client can get.
 ''' </summary>

@@ -2,9 +2,9 @@ Imports DBClasses
 Imports Xunit
 
 ''' <summary>
-''' The jobs of DBClasses (L1-L7) as RenleTra and CalleRex call them.
+''' What DBClasses does as RenleTra and CalleRex call them.
 ''' </summary>
-Public Class LibraryJobsTests
+Public Class LibraryTests
 
     <Fact>
     Public Sub PersonWithAddress_SaveToListAndLoadFromList_RestoresTheLink()

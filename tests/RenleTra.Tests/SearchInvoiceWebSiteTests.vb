@@ -3,10 +3,10 @@ Imports DBClasses
 Imports Xunit
 
 ''' <summary>
-''' A point of sale's searches, confirmed invoices and web site update through VelsaTor (jobs R5-R7).
+''' A point of sale's searches, confirmed invoices and web site update through VelsaTor.
 ''' </summary>
 <Collection("Sessions")>
-Public Class JobsTests
+Public Class SearchInvoiceWebSiteTests
     Implements IClassFixture(Of SessionFixture)
 
     Private ReadOnly Fixture As SessionFixture
