@@ -157,12 +157,11 @@ Public Class PriceClass
     End Sub
 
     ''' <summary>
-    ''' Starts from the stored _Price field, not the Price property, so weight-based pricing never
-    ''' enters this result.
+    ''' Starts from the Price property, so a weight-based price replaces the fixed one here too.
     ''' </summary>
     Public Function GetFinalPrice(Optional ByVal BuyerIsMember As Boolean = False) As Decimal
         Dim TempFinalPrice As Decimal = 0
-        TempFinalPrice = _Price
+        TempFinalPrice = Price
 
         'Discount
         If Not (IsNothing(_Discount)) Then
