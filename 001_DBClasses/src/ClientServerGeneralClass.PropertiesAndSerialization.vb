@@ -165,7 +165,7 @@ Partial Public Class ClientServerGeneralClass
         Return TempReturn
     End Function
 
-    Public Function DeSerialize(ByRef TempObjectData As String, Optional ByVal TempUnZip As Boolean = True) As Object
+    Public Function DeSerialize(ByVal TempObjectData As String, Optional ByVal TempUnZip As Boolean = True) As Object
         ' ---------------------------------------------------------------
         ' DeSerialze an object
         '
@@ -443,7 +443,7 @@ Partial Public Class ClientServerGeneralClass
         ' Get children objects
         If IsNothing(TempMainChildren) = False Then
             For Each TempChildObject In TempMainChildren
-                If TempDetectedChildren.Contains(TempChildObject) = False Then TempDetectedChildren.Add(TempChildObject)
+                If IsNothing(TempChildObject) = False AndAlso TempDetectedChildren.Contains(TempChildObject) = False Then TempDetectedChildren.Add(TempChildObject)
             Next
         End If
 
@@ -461,7 +461,7 @@ Partial Public Class ClientServerGeneralClass
             ' -------------------------------
             ' Handle additional children objects  
             For Each TempChildObject In TempChildObjectChildren
-                If TempDetectedChildren.Contains(TempChildObject) = False Then TempDetectedChildren.Add(TempChildObject)
+                If IsNothing(TempChildObject) = False AndAlso TempDetectedChildren.Contains(TempChildObject) = False Then TempDetectedChildren.Add(TempChildObject)
             Next
 
             TempIndex += 1

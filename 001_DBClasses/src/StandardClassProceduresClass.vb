@@ -218,7 +218,7 @@ Imports System.Reflection
 
         If IsNothing(TempChildrenObjects) = False Then
             For Each TempObject In TempChildrenObjects
-                If TempChildrenObjectsUnique.Contains(TempObject) = False Then
+                If IsNothing(TempObject) = False AndAlso TempChildrenObjectsUnique.Contains(TempObject) = False Then
                     TempChildrenObjectsUnique.Add(TempObject)
                 End If
             Next
@@ -234,7 +234,7 @@ Imports System.Reflection
                 TempChildrenObjects = TempChildrenObjectsUnique(i).GetChildrenObjects
             End If
             For Each TempObject In TempChildrenObjects
-                If TempChildrenObjectsUnique.Contains(TempObject) = False Then
+                If IsNothing(TempObject) = False AndAlso TempChildrenObjectsUnique.Contains(TempObject) = False Then
                     TempChildrenObjectsUnique.Add(TempObject)
                 End If
             Next
