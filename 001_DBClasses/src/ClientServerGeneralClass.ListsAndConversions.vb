@@ -87,9 +87,9 @@ Partial Public Class ClientServerGeneralClass
         Dim Temp As Object
 
         For Each Temp In TempListOfString
-            ' SortedList.Add throws on a duplicate or Nothing key, so the entries must be distinct
-            ' and not Nothing.
-            Hold.Add(Temp, Temp)
+            ' SortedList.Add throws on a Nothing key, so the entries must not be Nothing. A
+            ' repeated entry is kept once.
+            If Not Hold.ContainsKey(Temp) Then Hold.Add(Temp, Temp)
         Next
 
         ' The caller's own list is cleared and refilled, so every reference to it sees the sorted

@@ -605,8 +605,8 @@ L0:
         Return TempList
 
     End Function
-    Function DecodeMessageUint64(ByVal TempMessage As String) As List(Of UInteger)
-        Dim TempList As New List(Of UInteger)
+    Function DecodeMessageUint64(ByVal TempMessage As String) As List(Of ULong)
+        Dim TempList As New List(Of ULong)
         Dim TempNumberStr As String
         Dim TempValue As String
 
@@ -701,7 +701,7 @@ L0:
         Dim TempResult As New SortedList()
 
         For Each TempStringValue In TempListOfString
-            TempResult.Add(TempStringValue, TempStringValue)
+            If Not TempResult.ContainsKey(TempStringValue) Then TempResult.Add(TempStringValue, TempStringValue)
         Next
 
         TempListOfString.Clear()
@@ -815,13 +815,13 @@ L0:
     Public Function FindObjectInCollection(ByRef TempCollection As Microsoft.VisualBasic.Collection, ByRef TempObject As Object) As Integer
         Dim TempIndex As Integer = -1
         Dim I As Integer = 1
-        Do
+        Do While TempIndex = -1 And I <= TempCollection.Count
             If TempCollection.Item(I) Is TempObject Then
                 TempIndex = I
             Else
             End If
             I = I + 1
-        Loop While TempIndex = -1 And I <= TempCollection.Count
+        Loop
         Return TempIndex
     End Function
     Public Function IsCharacterBetweenCharacters(ByVal TempString As String, ByVal TempCharacter As String, ByVal TempCharacters As String) As Boolean
