@@ -73,6 +73,7 @@ Public Class fAddressEditor
             ' Entries are written back only on confirm, so cancelling leaves every address as it
             ' was.
             TempAddressUserControl.SetAddress()
+            If Not WorkAddresses.Contains(TempAddressUserControl.Address) Then WorkAddresses.Add(TempAddressUserControl.Address)
         Next
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -85,7 +86,7 @@ Public Class fAddressEditor
     End Sub
 
     Private Sub bAddressAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAddressAdd.Click
-        AddTabPage(Nothing)
+        AddTabPage(New AddressClass)
     End Sub
 
     Private Sub SplitContainer1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SplitContainer1.Paint
