@@ -173,9 +173,8 @@ Public Class DBEventMonitorClass
                     For Each TempEvent In AllEvents
                         If TempEvent.EventToMonitor = TempEventType _
                             AndAlso (TempEvent.ParentObjectType = TempParentObjectType And TempEvent.ParentWorkUID = TempParentWorkUID) Then
-                            ' A monitor registered for ObjectAdded must have an actions array,
-                            ' because For Each over Nothing throws.
-                            For Each TempActionsToExecute In TempEvent.ActionsToPerform
+                            ' A monitor registered without an actions array has nothing to do.
+                            For Each TempActionsToExecute In If(TempEvent.ActionsToPerform, New eActionType() {})
                                 Select Case TempActionsToExecute
                                     Case eActionType.InvokeRoutine
                                         ' Each monitor is invoked at most once, even if its array
