@@ -64,6 +64,8 @@ Public Class LibraryTests
         Dim TempUnit As New WeightPriceUnitClass With {.Price = 3.99D, .RoundToClosest = 0.05D}
         Dim TempPrice As New PriceClass With {.UseWeightBasedPrice = True, .Weight = 2.5D, .WeightPercentageToAdd = 10D, .WeightUnit = TempUnit}
         Assert.Equal(11D, TempPrice.Price)
+        ' The point of sale bills the final price, which the weight-based price replaces too.
+        Assert.Equal(11D, TempPrice.GetFinalPrice())
     End Sub
 
     <Fact>
@@ -144,6 +146,35 @@ Public Class LibraryTests
         Assert.Equal("Thé vert €", TempBack.Name(0))
         Assert.Equal(4.25D, TempBack.Price.Price)
         Assert.Equal(TempData, TempLibraryGeneral.UnZip(TempLibraryGeneral.Zip(TempData)))
+
+        ' The zipped text a caller keeps can be read again.
+        TempProgramGeneral.DeSerialize(TempData, True)
+        Assert.Equal(4.25D, DirectCast(TempProgramGeneral.DeSerialize(TempData, True), ProductClass).Price.Price)
+    End Sub
+
+    <Fact>
+    Public Sub SaveObjectToString_WithSubObjects_PassesOverAnEmptyEntryOfAChildList()
+        Dim TempGeneral As New ClientServerGeneralClass With {.ErrorManager = New fErrors}
+        Dim TempPerson As New PersonClass With {.Name = "Ann Roy"}
+        TempPerson.Addresses.Add(New AddressClass With {.City = "Laval"})
+        TempPerson.Addresses.Add(Nothing)
+
+        Assert.Contains("Laval", TempGeneral.SaveObjectToString(TempPerson, CType(Nothing, List(Of String)), True))
+    End Sub
+
+    <Fact>
+    Public Sub ListHelpers_TakeRepeatedEntries_AnEmptyCollection_And64BitValues()
+        ' Two property definitions may share a name.
+        Dim TempNames As New List(Of String)({"Size", "Color", "Size"})
+        Call New ClientServerGeneralClass().SortListOfString(TempNames)
+        Assert.Equal({"Color", "Size"}, TempNames.ToArray)
+
+        Dim TempGeneral As New GeneralClass
+        Dim TempLibraryNames As New List(Of String)({"b", "a", "b"})
+        TempGeneral.SortListOfString(TempLibraryNames)
+        Assert.Equal({"a", "b"}, TempLibraryNames.ToArray)
+        Assert.Equal(-1, TempGeneral.FindObjectInCollection(New Collection, TempGeneral))
+        Assert.Equal(5000000000UL, CULng(TempGeneral.DecodeMessageUint64(TempGeneral.EncodeMessage(New List(Of ULong)({5000000000UL})))(0)))
     End Sub
 
     <Fact>
