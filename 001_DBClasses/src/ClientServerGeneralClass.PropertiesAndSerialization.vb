@@ -349,11 +349,11 @@ Partial Public Class ClientServerGeneralClass
 
                 If TempListOfObjects.Count > 0 Then
                     For Each TempChildObject In TempListOfObjects
-                        TempReturn.Add(TempChildObject)
-
                         ' --------------------
-                        ' Test for child object not set
-                        If IsNothing(TempChildObject) = True Then
+                        ' Test for child object not set: it is reported and left out
+                        If IsNothing(TempChildObject) = False Then
+                            TempReturn.Add(TempChildObject)
+                        Else
                             ShowError("GeneralClass->GetChildrenObjects (a): Child is referenced to nothing")
                         End If
                     Next
@@ -383,11 +383,11 @@ Partial Public Class ClientServerGeneralClass
 
                         If TempListOfObjects.Count > 0 Then
                             For Each TempChildObject In TempListOfObjects
-                                TempReturn.Add(TempChildObject)
-
                                 ' --------------------
-                                ' Test for child object not set
-                                If IsNothing(TempChildObject) = True Then
+                                ' Test for child object not set: it is reported and left out
+                                If IsNothing(TempChildObject) = False Then
+                                    TempReturn.Add(TempChildObject)
+                                Else
                                     ShowError("GeneralClass->GetChildrenObjects (b): Child is referenced to nothing")
                                 End If
                             Next
@@ -443,7 +443,7 @@ Partial Public Class ClientServerGeneralClass
         ' Get children objects
         If IsNothing(TempMainChildren) = False Then
             For Each TempChildObject In TempMainChildren
-                If IsNothing(TempChildObject) = False AndAlso TempDetectedChildren.Contains(TempChildObject) = False Then TempDetectedChildren.Add(TempChildObject)
+                If TempDetectedChildren.Contains(TempChildObject) = False Then TempDetectedChildren.Add(TempChildObject)
             Next
         End If
 
@@ -461,7 +461,7 @@ Partial Public Class ClientServerGeneralClass
             ' -------------------------------
             ' Handle additional children objects  
             For Each TempChildObject In TempChildObjectChildren
-                If IsNothing(TempChildObject) = False AndAlso TempDetectedChildren.Contains(TempChildObject) = False Then TempDetectedChildren.Add(TempChildObject)
+                If TempDetectedChildren.Contains(TempChildObject) = False Then TempDetectedChildren.Add(TempChildObject)
             Next
 
             TempIndex += 1

@@ -218,7 +218,7 @@ Imports System.Reflection
 
         If IsNothing(TempChildrenObjects) = False Then
             For Each TempObject In TempChildrenObjects
-                If IsNothing(TempObject) = False AndAlso TempChildrenObjectsUnique.Contains(TempObject) = False Then
+                If TempChildrenObjectsUnique.Contains(TempObject) = False Then
                     TempChildrenObjectsUnique.Add(TempObject)
                 End If
             Next
@@ -234,7 +234,7 @@ Imports System.Reflection
                 TempChildrenObjects = TempChildrenObjectsUnique(i).GetChildrenObjects
             End If
             For Each TempObject In TempChildrenObjects
-                If IsNothing(TempObject) = False AndAlso TempChildrenObjectsUnique.Contains(TempObject) = False Then
+                If TempChildrenObjectsUnique.Contains(TempObject) = False Then
                     TempChildrenObjectsUnique.Add(TempObject)
                 End If
             Next
@@ -296,7 +296,7 @@ Imports System.Reflection
     ''' <summary>
     ''' Collects child objects from read/write properties: the elements of "ListOf...Class" lists,
     ''' non-Nothing values of "DBClasses." types, and the elements of generic lists whose type name
-    ''' contains "DBClasses". Nothing elements in a list are still added, after a message.
+    ''' contains "DBClasses". Nothing elements in a list are left out, after a message.
     ''' </summary>
     Function GetChildrenObjects() As List(Of Object)
         'Returns a list of children objects.
@@ -313,8 +313,9 @@ Imports System.Reflection
                 Dim TempChildren = GetPropertyValue(TempPropertyName)
                 If TempChildren.Count > 0 Then
                     For Each TempChild In TempChildren
-                        TempChildrenObjects.Add(TempChild)
-                        If IsNothing(TempChild) Then
+                        If IsNothing(TempChild) = False Then
+                            TempChildrenObjects.Add(TempChild)
+                        Else
                             MsgBox("Child is referenced to nothing")
                         End If
                     Next
@@ -333,8 +334,9 @@ Imports System.Reflection
                         Dim TempObjectList = GetPropertyValue(TempPropertyName)
                         If TempObjectList.Count > 0 Then
                             For Each TempChild In TempObjectList
-                                TempChildrenObjects.Add(TempChild)
-                                If IsNothing(TempChild) Then
+                                If IsNothing(TempChild) = False Then
+                                    TempChildrenObjects.Add(TempChild)
+                                Else
                                     MsgBox("Child is referenced to nothing")
                                 End If
                             Next
